@@ -1,0 +1,55 @@
+Partial Class FormCloud
+  Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Obj_BarreMenu As System.Windows.Forms.ToolStrip
+    Friend WithEvents Obj_Bt_Quitter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Obj_Eti_Quitter As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Obj_Onglets As System.Windows.Forms.TabControl
+    Friend WithEvents Obj_Tables_Questionnaires As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Questionnaires_Bt_Supprimer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Questionnaire_Liste As System.Windows.Forms.ListView
+    Friend WithEvents Colonne_Questionnaire_Index As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Titre As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_NbQuizs As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Inscrits As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Tables_Groupes As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Tables_Questionnaire_Associés As System.Windows.Forms.TabControl
+    Friend WithEvents Obj_Questionnaire_Table_Groupes As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Questionnaires_Liste_Groupes As System.Windows.Forms.ListView
+    Friend WithEvents Colonne_Questionnaire_Groupes_Index As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Groupes_Nom As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Groupes_participants As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Groupes_Liste As System.Windows.Forms.ListView
+    Friend WithEvents Colonne_Groupes_Index As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Nom As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Description As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_NbParticipants As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Tables_Ressources As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Ressources_Liste As System.Windows.Forms.ListView
+    Friend WithEvents Colonne_Questionnaire_Icone As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Difficulte As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Groupes_Description As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Groupes_Icone As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Groupes_Table_Associés As System.Windows.Forms.TabControl
+    Friend WithEvents Obj_Groupes_Table_Participants As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Groupes_Liste_Participants As System.Windows.Forms.ListView
+    Friend WithEvents Colonne_Groupes_Participants_Icone As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Participants_Index As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Participants_Nom As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Participants_Adresse As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Participants_DernierAcces As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Groupes_Table_Questionnaires As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Groupes_Liste_Questionnaires As System.Windows.Forms.ListView
+    Friend WithEvents Colonne_Groupes_Questionnaires_Icone As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Questionnaires_Index As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Questionnaires_Titre As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Questionnaires_NbQuizs As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Questionnaires_Date As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Groupes_Icone As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_MiseAjour_Interface As System.Windows.Forms.Timer
+    Friend WithEvents Obj_Groupes_Bt_Supprimer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Groupes_Bt_Creer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Questionnaires_Bt_Retirer_Groupe As System.Windows.Forms.Button
+    Friend WithEvents Obj_Questionnaires_Bt_Ajouter_Groupe As System.Windows.Forms.Button
+    Friend WithEvents Obj_Groupes_Retirer_Participant As System.Windows.Forms.Button
+End Class

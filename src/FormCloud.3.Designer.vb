@@ -1,0 +1,62 @@
+Partial Class FormCloud
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Obj_Groupes_Ajouter_Participant As System.Windows.Forms.Button
+    Friend WithEvents Obj_Groupes_Retirer_Questionnaire As System.Windows.Forms.Button
+    Friend WithEvents Obj_Groupes_Ajouter_Questionnaire As System.Windows.Forms.Button
+    Friend WithEvents Colonne_Ressources_Icone As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Ressources_Index As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Ressources_Titre As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Ressources_Categorie As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Ressources_Media As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Ressources_DateCreation As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Tables_Messages As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Cadre_Message As System.Windows.Forms.GroupBox
+    Friend WithEvents Obj_Bt_Participant As System.Windows.Forms.Label
+    Friend WithEvents Obj_Messages_Eti_Groupe As System.Windows.Forms.Label
+    Friend WithEvents Obj_Messages_Bt_Envoyer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Messages_Liste As System.Windows.Forms.ListView
+    Friend WithEvents Colonne_Messages_Icone As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Messages_Date_Heure As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Messages_Participant As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Messages_Groupe As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Messages_Message As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Groupes_Information_Participant As System.Windows.Forms.Button
+    Friend WithEvents Obj_Groupes_Bt_Modifier As System.Windows.Forms.Button
+    Friend WithEvents Obj_Questionnaires_Bt_Modifier As System.Windows.Forms.Button
+    Friend WithEvents Obj_Message_Eti_Message As System.Windows.Forms.Label
+    Friend WithEvents Obj_Messages_Zt_Message As System.Windows.Forms.TextBox
+    Friend WithEvents Obj_Messages_Liste_Participants As System.Windows.Forms.ComboBox
+    Friend WithEvents Obj_Messages_Liste_Groupes As System.Windows.Forms.ComboBox
+    Friend WithEvents Column_Messages_Lus As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Messages_Eti_Etat As System.Windows.Forms.Label
+    Friend WithEvents Obj_Messages_Bt_Détruire As System.Windows.Forms.Button
+    Friend WithEvents Colonne_Questionnaire_Rubrique As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Questionnaire_Table_Inscrits As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Questionnaires_Liste_Inscrits As System.Windows.Forms.ListView
+    Friend WithEvents Colonne_Questionnaire_Participants_Icone As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Participants_Index As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Participants_Nom As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Participants_Adresse As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Participants_DernierAcces As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Colonne_Questionnaire_Groupes_Auteur As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Images_Listes As System.Windows.Forms.ImageList
+    Friend WithEvents Colonne_Questionnaire_Participants_NbReset As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Bt_Raffraichir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Obj_Eti_Raffraichir As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Obj_Ressources_Cadre As System.Windows.Forms.GroupBox
+    Friend WithEvents Obj_Ressources_Bt_Parcourir As System.Windows.Forms.Button
+    Friend WithEvents Obj_Ressources_Eti_Url As System.Windows.Forms.Label
+    Friend WithEvents Obj_Ressources_Liste_Categories As System.Windows.Forms.ComboBox
+    Friend WithEvents Obj_Ressources_Eti_Titre As System.Windows.Forms.Label
+    Friend WithEvents Obj_Ressources_Zt_Titre As System.Windows.Forms.TextBox
+    Friend WithEvents Obj_Ressources_Eti_Categories As System.Windows.Forms.Label
+    Friend WithEvents Obj_Ressources_Zt_Url As System.Windows.Forms.TextBox
+    Friend WithEvents Obj_Ressources_Bt_Envoyer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Ressources_Eti_Description As System.Windows.Forms.Label
+    Friend WithEvents Obj_Ressources_Zt_Description As System.Windows.Forms.TextBox
+    Friend WithEvents Obj_Ressources_Coche_Toujours As System.Windows.Forms.CheckBox
+    Friend WithEvents Obj_Ressources_Zt_Date As System.Windows.Forms.DateTimePicker
+
+End Class

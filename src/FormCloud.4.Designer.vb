@@ -1,0 +1,57 @@
+Partial Class FormCloud
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Colonne_Ressources_Description As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Ressources_DateExpiration As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Erreur As System.Windows.Forms.ErrorProvider
+    Friend WithEvents Obj_Messages_Coche_Actif As System.Windows.Forms.CheckBox
+    Friend WithEvents Obj_Messages_Nouveau As System.Windows.Forms.Button
+    Friend WithEvents Colonne_Messages_Id As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Messages_Eti_Index As System.Windows.Forms.Label
+    Friend WithEvents Obj_Ressources_Bt_Nouvelle As System.Windows.Forms.Button
+    Friend WithEvents Obj_Ressources_Bt_Supprimer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Ressources_Eti_Index As System.Windows.Forms.Label
+    Friend WithEvents Obj_Ressources_Coche_Actif As System.Windows.Forms.CheckBox
+    Friend WithEvents Obj_Questionnaires_Bt_VoirStats As System.Windows.Forms.Button
+    Friend WithEvents Obj_Questionnaire_Groupes_Bt_VoirStats As System.Windows.Forms.Button
+    Friend WithEvents Obj_Groupes_Bt_VoirStats As System.Windows.Forms.Button
+    Friend WithEvents Obj_Groupes_Participants_Bt_VoirStats As System.Windows.Forms.Button
+    Friend WithEvents Obj_Groupes_Questionnaires_Bt_VoirStats As System.Windows.Forms.Button
+    Friend WithEvents Obj_Questionnaire_Participants_Bt_VoirStats As System.Windows.Forms.Button
+    Friend WithEvents Colonne_Groupes_NbQuizzs As System.Windows.Forms.ColumnHeader
+    Friend WithEvents OBj_Separation_Aide As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Obj_Bt_Aide As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Obj_Questionnaire_Table_Ressources As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Questionnaires_Bt_Retirer_Ressource As System.Windows.Forms.Button
+    Friend WithEvents Obj_Questionnaires_Bt_Ajouter_Ressource As System.Windows.Forms.Button
+    Friend WithEvents Obj_Questionnaires_Liste_Ressources As System.Windows.Forms.ListView
+    Friend WithEvents Colonne_Questionnaire_Ressources_Icone As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Ressources_Id As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Ressources_Titre As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Ressources_Type As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Ressources_Description As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Colonne_Questionnaire_Ressources_Auteur As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Groupes_Table_Ressources As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Groupes_Bt_Retirer_Ressources As System.Windows.Forms.Button
+    Friend WithEvents Obj_Groupes_Bt_Ajouter_Ressources As System.Windows.Forms.Button
+    Friend WithEvents Obj_Groupes_Liste_Ressources As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Ressources_Table_Associés As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Ressources_Table_Questionnaires As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Ressources_Table_Groupes As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Ressources_Bt_Retirer_Questionnaire As System.Windows.Forms.Button
+    Friend WithEvents Obj_Ressources_Bt_Ajouter_Questionnaire As System.Windows.Forms.Button
+    Friend WithEvents Obj_Ressources_Liste_Questionnaires As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Ressources_Bt_Retirer_Groupe As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,31 @@
+Public Class FormPhoto
+    Dim url As String = ""
+    Public Sub New(media As CL_MEDIA, Optional ByVal fullscreen As Boolean = False)
+
+        ' Cet appel est requis par le concepteur.
+        InitializeComponent()
+        url = media.Fichier
+        ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
+
+    End Sub
+    Private Sub QuitterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles QuitterToolStripMenuItem.Click
+
+        Me.Close()
+    End Sub
+
+    Private Sub FormPhoto_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' The file name is taken relative to the questionnaire folder. A missing file closes the
+        ' window before any load is tried.
+        If IO.File.Exists(Questionnaire_Chemin & url) = False Then
+            MsgBox("Le fichier photo est introuvable : " & Questionnaire_Chemin & url)
+            Me.Close()
+            Exit Sub
+        End If
+        ' Image.FromFile keeps the file open while the image is in use.
+        Obj_Photo.Image = Image.FromFile(Questionnaire_Chemin & url)
+    End Sub
+
+    Private Sub Obj_Photo_Click(sender As Object, e As EventArgs) Handles Obj_Photo.Click
+
+    End Sub
+End Class

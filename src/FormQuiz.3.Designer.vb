@@ -1,0 +1,52 @@
+Partial Class FormQuiz
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MENU_MODIFIER_TOUT_SUPPRIMER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_AFFICHER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_AFFICHER_GROUPER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Obj_Coche_Question_Activee As System.Windows.Forms.CheckBox
+    Friend WithEvents MENU_FICHIER_FUSIONNER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_FICHIER_ANNULER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Obj_Groupe_Questionnaire As System.Windows.Forms.GroupBox
+    Friend WithEvents Obj_Eti_Questionnaire_Emplacement As System.Windows.Forms.Label
+    Friend WithEvents Obj_Bt_Question_Mise_En_Forme As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_Titre_Proprietes As System.Windows.Forms.Button
+    Friend WithEvents MENU_STYLE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_STYLE_QUESTION As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_STYLE_QUESTION_PERSONNALISER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_STYLE_QUESTION_RESET As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_STYLE_REPONSES As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_STYLE_REPONSES_TITRE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_STYLE_REPONSES_TITRE_PERSONNALISER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_STYLE_REPONSES_TITRE_RESET As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_STYLE_REPONSES_DESCRIPTION As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_STYLE_REPONSES_DESCRIPTION_PERSONNALISER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_STYLE_REPONSES_DESCRIPTION_RESET As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_STYLE_REPONSES_RESET As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_STYLE_RESET As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_FICHIER_IMPORTER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Obj_Bt_MiseEnFormeA2 As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_MiseEnFormeD2 As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_MiseEnFormeC2 As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_MiseEnFormeB2 As System.Windows.Forms.Button
+    Friend WithEvents Obj_Opt_RepD As System.Windows.Forms.RadioButton
+    Friend WithEvents Obj_Opt_RepC As System.Windows.Forms.RadioButton
+    Friend WithEvents Obj_Opt_RepB As System.Windows.Forms.RadioButton
+    Friend WithEvents Obj_Opt_RepA As System.Windows.Forms.RadioButton
+    Friend WithEvents Obj_Bt_Question_Slide_PressePapier As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_ImageCollerA As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_ImageCollerD As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_ImageCollerC As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_ImageCollerB As System.Windows.Forms.Button
+    Friend WithEvents obj_Opt_Modele3 As System.Windows.Forms.RadioButton
+    Friend WithEvents Obj_Eti_ModelSep As System.Windows.Forms.Label
+    Friend WithEvents Obj_Cadre_Theme As System.Windows.Forms.GroupBox
+    Friend WithEvents Obj_Eti_Theme As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,51 @@
+Partial Class FormQuiz
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Obj_Timer_Interface As System.Windows.Forms.Timer
+    Friend WithEvents Obj_Menu As System.Windows.Forms.MenuStrip
+    Friend WithEvents MENU_FICHIER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_FICHIER_NOUVEAU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_SEP06 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_FICHIER_OUVRIR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_SEP05 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_FICHIER_ENREGISTRER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_FICHIER_ENREGISTRER_SOUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_SEP04 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_FICHIER_FERMER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_MODIFIER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_MODIFIER_AJOUTER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_MODIFIER_DUPPLIQUER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_SEP02 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Obj_Cadre_Questionnaire As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Eti_Questionnaire_Auteur As System.Windows.Forms.Label
+    Friend WithEvents Obj_Zt_Questionnaire_Auteur As System.Windows.Forms.TextBox
+    Friend WithEvents Obj_Eti_Questionnaire_Titre As System.Windows.Forms.Label
+    Friend WithEvents Obj_Zt_Questionnaire_Titre As System.Windows.Forms.TextBox
+    Friend WithEvents Obj_Bt_Questionnaire_Parcourir As System.Windows.Forms.Button
+    Friend WithEvents Obj_Zt_Questionnaire_Chemin As System.Windows.Forms.TextBox
+    Friend WithEvents Obj_Bt_MiseEnFormeA As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_MiseEnFormeD As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_ImageD As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_MiseEnFormeC As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_ImageC As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_MiseEnFormeB As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_ImageB As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_Question_Slide_Reglage As System.Windows.Forms.Button
+    Friend WithEvents Obj_Bt_Question_Slide_Parcourir As System.Windows.Forms.Button
+    Friend WithEvents Obj_Eti_Reponse_Correction As System.Windows.Forms.Label
+    Friend WithEvents Obj_Temps_Correction As System.Windows.Forms.TextBox
+    Friend WithEvents Obj_Eti_Question_Point As System.Windows.Forms.Label
+    Friend WithEvents Obj_Zt_Question_Point As System.Windows.Forms.TextBox
+    Friend WithEvents Obj_Eti_Question_Categorie As System.Windows.Forms.Label
+    Friend WithEvents Obj_Liste_Question_Categorie As System.Windows.Forms.ComboBox
+    Friend WithEvents Obj_Bt_Gerer_Categories As System.Windows.Forms.Button
+    Friend WithEvents MENU_MODIFIER_ACTIVER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_SEP03 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_MODIFIER_DEPLACER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_MODIFIER_DEPLACER_TOUT_HAUT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_MODIFIER_DEPLACER_HAUT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_MODIFIER_DEPLACER_BAS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_MODIFIER_DEPLACER_TOUT_BAS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MENU_SEP01 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MENU_MODIFIER_SUPPRIMER As System.Windows.Forms.ToolStripMenuItem
+End Class
