@@ -239,7 +239,7 @@ DoReset:
         Return color
     End Function
 
-    Public Shared Sub FCT_INACTIVE(ByRef lV As ListView, ByVal id_auteur As Integer, ByVal actif As Boolean, ByVal publique As Boolean, ByVal equipes As Boolean, ByVal accesAuteur As Boolean)
+    Public Shared Sub FCT_INACTIVE(ByRef lV As ListView, ByVal id_auteur As Integer, ByVal actif As Boolean, Optional ByVal publique As Boolean = False, Optional ByVal equipes As Boolean = False, Optional ByVal accesAuteur As Boolean = False)
         Dim lvI As ListViewItem = lV.Items(lV.Items.Count - 1)
         Dim unUsual As Boolean = False
 
@@ -562,8 +562,10 @@ DoReset:
                         ACCES_LOGIN = CL_Outils.AES_Decrypt(str_tmp_auteur, CL_Variables.CRYPT_PASS)
                         ACCES_PASSWORD = CL_Outils.AES_Decrypt(str_tmp_password, CL_Variables.CRYPT_PASS)
 
-                        Dim str_retour As String = CL_CLOUD_SQL.Se_Connecter(ACCES_LOGIN, CL_Outils.CSTRMD5(ACCES_PASSWORD & MD5_CODE))
+                        Dim str_retour As TABLE_PARTICIPANTS = CL_CLOUD_SQL.Se_Connecter(ACCES_LOGIN, CL_Outils.CSTRMD5(ACCES_PASSWORD & MD5_CODE))
                     End If
+                Else
+                    CLOUD = False
                 End If
             Else
                 CLOUD = False
@@ -599,6 +601,7 @@ DoReset:
         FormCloud_Progression.Text = CL_Variables.Evvanex & " - Importation d'un questionnaire"
         FormCloud_Progression.Refresh()
         Config_FTP()
+        LISTE_FICHIERS_EXPORTS.Clear()
 
         '------------------------------------------------------------------------
 
@@ -689,7 +692,7 @@ DoReset:
                 End If
             End With
 
-            FormCloud_Progression.Mettre_A_Jour_Etape("SQL QUESTIONNAIRE", IIf(id_questionnaire > 0, FormCloud_Progression.ETAT_ICONE.Fleche_Valide_SUD, FormCloud_Progression.ETAT_ICONE.Incoherence), "Questionnaire # " & id_questionnaire, IIf(id_questionnaire > 0, "Terminé", "Erreur"))
+            FormCloud_Progression.Mettre_A_Jour_Etape("SQL QUESTIONNAIRE", IIf(id_questionnaire > 0, FormCloud_Progression.ETAT_ICONE.Ok, FormCloud_Progression.ETAT_ICONE.Probleme), "Questionnaire # " & id_questionnaire, IIf(id_questionnaire > 0, "Terminé", "Erreur"))
 
 
             CL_Outils.LOGS_ADD("█ QUESTIONNAIRE SQL : " & id_questionnaire, "CLOUD")
@@ -735,7 +738,7 @@ DoReset:
 
                 CL_Outils.LOGS_ADD("█    █ Ajout Catégorie SQL : " & item.Value.Id & " => " & resultat, "CLOUD")
 
-                FormCloud_Progression.Mettre_A_Jour_Etape("SQL CATEGORIES", IIf(resultat = -1, FormCloud_Progression.ETAT_ICONE.Incoherence, FormCloud_Progression.ETAT_ICONE.Fleche_Valide_SUD), nombreCategoriesIndex & " sur " & CL_Questionnaire.Liste_Categories.Count, Nothing)
+                FormCloud_Progression.Mettre_A_Jour_Etape("SQL CATEGORIES", IIf(resultat = -1, FormCloud_Progression.ETAT_ICONE.Probleme, FormCloud_Progression.ETAT_ICONE.Ok), nombreCategoriesIndex & " sur " & CL_Questionnaire.Liste_Categories.Count, Nothing)
 
                 If (resultat = -1) Then
                     nombreCategoriesEchec += 1
@@ -927,7 +930,7 @@ DoReset:
                     fichierTransfere = FTP_CLOUD_CLIENT.Upload(fichierChemin, "/" & FTP_CLOUD_AUTEUR & "/" & rep & "/" & item.Key)
                     Debug.Print(fichierChemin & " => /" & FTP_CLOUD_AUTEUR & "/" & rep & "/" & item.Key)
                 Else
-                    fichierTransfere = FTP_CLOUD_CLIENT.Upload(item.Value, "/" & FTP_CLOUD_AUTEUR & "/" & rep & "/" & Split(item.Value, "\").Last)
+                    fichierTransfere = FTP_CLOUD_CLIENT.Upload(item.Value, "/" & FTP_CLOUD_AUTEUR & "/" & rep & "/" & Path.GetFileName(item.Value))
                 End If
 
                 If (fichierTransfere = False) Then FormCloud_Progression.Ajouter_Erreur("La ressource (" & item.Key & ") n'a pas été envoyée sur le serveur.", FormCloud_Progression.ETAT_ICONE.Probleme)

@@ -125,7 +125,7 @@ Partial Public Class CL_CLOUD_SQL
         Try
 
             'Liens de la fonction
-            Dim ARG As String = FCT_URL("a=" & CL_CLOUD.AUTEUR_ID)
+            Dim ARG As String = FCT_URL({"a=" & CL_CLOUD.AUTEUR_ID})
 
             Dim myHttpWebRequest As Net.HttpWebRequest = HTTPWEBREQUEST(Url_Show_Messages & ARG)
 
@@ -210,10 +210,10 @@ Partial Public Class CL_CLOUD_SQL
         Try
 
             'Liens de la fonction
-            Dim ARG As String = FCT_URL("c=" & CL_CLOUD.COMPTE_ID _
+            Dim ARG As String = FCT_URL({"c=" & CL_CLOUD.COMPTE_ID _
                                         , "a=" & CL_CLOUD.AUTEUR_ID _
                                         , "id=" & id _
-                                        , "op=" & op)
+                                        , "op=" & op})
 
             Dim myHttpWebRequest As Net.HttpWebRequest = HTTPWEBREQUEST(Url_Show_Questionnaires & ARG)
 
@@ -318,14 +318,14 @@ Partial Public Class CL_CLOUD_SQL
         Try
 
             '= Liens de la fonction
-            Dim ARG As String = FCT_URL("c=" & CL_CLOUD.COMPTE_ID, _
+            Dim ARG As String = FCT_URL({"c=" & CL_CLOUD.COMPTE_ID, _
                                         "t=" & _titre, _
                                         "a=" & _id_auteur, _
                                         "d=" & _difficulte, _
                                         "s=" & CInt(_taille / 1000), _
                                         "tag=" & _tag, _
                                         "m=" & _media, _
-                                        "url=" & _url)
+                                        "url=" & _url})
 
             Dim myHttpWebRequest As Net.HttpWebRequest = HTTPWEBREQUEST(Url_Insert_Questionnaire & ARG)
 

@@ -20,7 +20,7 @@ Partial Public Class CL_CLOUD_SQL
             If _txt_reponsed Is Nothing Then _txt_reponsed = ""
 
             If _txt_question = "" And _txt_reponsea = "" And _txt_reponseb = "" And _txt_reponsec = "" And _txt_reponsed = "" Then
-                Return (1)
+                INSERT_Question_DATA = 1 : Exit Try
             End If
 
             If _txt_question.Length > 2 Then

@@ -197,7 +197,7 @@ Partial Public Class CL_CLOUD_SQL
         Return EQUIPES
     End Function
 
-    Public Shared Function SELECT_Liste_Membres_Equipe(_id_equipe As Integer, _ajout As Boolean) As List(Of CL_CLOUD.TABLE_PARTICIPANTS)
+    Public Shared Function SELECT_Liste_Membres_Equipe(_id_equipe As Integer, Optional _ajout As Boolean = False) As List(Of CL_CLOUD.TABLE_PARTICIPANTS)
         Dim PARTICIPANTS As New List(Of CL_CLOUD.TABLE_PARTICIPANTS)
         CL_CLOUD_WAIT.CHARGEMENT_EN_COURS(3)
         ' SELECTION DES MEMBRES DES EQUIPES
@@ -255,7 +255,7 @@ Partial Public Class CL_CLOUD_SQL
         Return PARTICIPANTS
     End Function
 
-    Public Shared Function _SELECT_Liste_Groupes_Equipe(_id_equipe As Integer, _ajout As Boolean) As List(Of CL_CLOUD.TABLE_GROUPES)
+    Public Shared Function _SELECT_Liste_Groupes_Equipe(_id_equipe As Integer, Optional _ajout As Boolean = False) As List(Of CL_CLOUD.TABLE_GROUPES)
         Dim GROUPES As New List(Of CL_CLOUD.TABLE_GROUPES)
         CL_CLOUD_WAIT.CHARGEMENT_EN_COURS(3)
         ' SELECTION DES EQUIPES ASSOCIEES AUX SOUS GROUPES  
@@ -315,7 +315,7 @@ Partial Public Class CL_CLOUD_SQL
         Return GROUPES
     End Function
 
-    Public Shared Function _SELECT_Liste_Questionnaires_Equipe(_id_equipe As Integer, _ajout As Boolean) As List(Of CL_CLOUD.TABLE_QUESTIONNAIRES)
+    Public Shared Function _SELECT_Liste_Questionnaires_Equipe(_id_equipe As Integer, Optional _ajout As Boolean = False) As List(Of CL_CLOUD.TABLE_QUESTIONNAIRES)
         Dim QUESTIONNAIRES As New List(Of CL_CLOUD.TABLE_QUESTIONNAIRES)
         CL_CLOUD_WAIT.CHARGEMENT_EN_COURS(3)
         ' SELECTION DES QUESTIONNAIRES ASSOCIEES AUX EQUIPES
@@ -381,7 +381,7 @@ Partial Public Class CL_CLOUD_SQL
         CL_CLOUD_WAIT.CHARGEMENT_TERMINE()
         Return QUESTIONNAIRES
     End Function
-    Public Shared Function _SELECT_Liste_Ressources_Equipe(_id_equipe As Integer, _ajout As Boolean) As List(Of CL_CLOUD.TABLE_RESSOURCES)
+    Public Shared Function _SELECT_Liste_Ressources_Equipe(_id_equipe As Integer, Optional _ajout As Boolean = False) As List(Of CL_CLOUD.TABLE_RESSOURCES)
         Dim RESSOURCES As New List(Of CL_CLOUD.TABLE_RESSOURCES)
         CL_CLOUD_WAIT.CHARGEMENT_EN_COURS(3)
         ' SELECTION DES RESSOURCES ASSOCIEES AUX DES EQUIPES

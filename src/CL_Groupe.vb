@@ -525,7 +525,7 @@ Public Class CL_Groupe
                                 ' Only the first three bad lines are shown, so a wrong file does
                                 ' not open a message box for every line.
                                 If _erreurcount < 4 Then
-                                    MsgBox("Ligne incorrecte : " & _txt, MsgBoxStyle.Information, Evvanex)
+                                    MsgBox("Ligne incorrecte : " & _txt, MsgBoxStyle.Information, CL_Variables.Evvanex)
                                 End If
                             End If
                         End If
@@ -534,7 +534,7 @@ Public Class CL_Groupe
                 _f.Close()
             End If
         Catch ex As Exception
-            MsgBox("Le programme a rencontré une erreur." & vbLf & "Erreur : " & ex.Message, MsgBoxStyle.Critical, Evvanex)
+            MsgBox("Le programme a rencontré une erreur." & vbLf & "Erreur : " & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message)
         End Try
         Return _rep

@@ -103,7 +103,7 @@ Public Class CL_ImportCSV_Utilisateurs
     Public Function Generer(ByRef liste As ListView) As Boolean Implements _IIMPORTCSV.Generer
         With FormCloud_Progression
             .Show()
-            .Text = Evvanex & " - Importation d'utilisateurs"
+            .Text = CL_Variables.Evvanex & " - Importation d'utilisateurs"
             .Obj_Bt_Terminer.Enabled = True
             .Refresh()
 
@@ -300,7 +300,7 @@ Public Class CL_ImportCSV_Utilisateurs
             FORM.Obj_Coche_Selection.Enabled = True
         Catch ex As Exception
             MsgBox("L'application a rencontré une erreur lors du traitement des questions CSV." &
-                   vbLf & "Erreur : " & ex.Message, MsgBoxStyle.Critical, Evvanex)
+                   vbLf & "Erreur : " & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
         End Try
 
     End Sub

@@ -84,7 +84,7 @@ Public Class CL_MASQUER
 
     Private Sub Initialiser_Etiquette_Masquer()
         ' Initialiser.
-        Masquer = (Trim(CL_INI.LIRE("FILTRES", Nom_Parametres & "_OPTION_MASQUER")) = "NON")
+        Masquer = (Trim(CL_INI.LIRE("FILTRES", Nom_Parametres & "_OPTION_MASQUER")) = "OUI")
         OBJ_Bt_Masquer = New Button
         With OBJ_Bt_Masquer
             .Location = New Point(_x - 1, _y - 7)
@@ -374,14 +374,14 @@ Public Class CL_MASQUER
         Dim _selection_inclusion As Boolean = False
         If Masquer = True Then
             _selection_inclusion = ( _
-            Doit_On_Afficher_Element_Des_Auteurs(_acces = CL_CLOUD.PARTICIPATION_TYPES.PARTICIPANT) And _
+            Doit_On_Afficher_Element_Des_Auteurs(_acces = CL_CLOUD.Acces.Participant) And _
             Doit_On_Afficher_Element_Des_Equipes(_aMoi, _nbAssociations) And _
             Doit_On_Afficher_Element_Public(_publique) And _
             Doit_On_Afficher_Element_Inactif(_actif) _
             )
         Else
             _selection_inclusion = ( _
-            Doit_On_Afficher_Uniquement_Element_Des_Auteurs(_acces = CL_CLOUD.PARTICIPATION_TYPES.PARTICIPANT) And _
+            Doit_On_Afficher_Uniquement_Element_Des_Auteurs(_acces = CL_CLOUD.Acces.Participant) And _
             Doit_On_Afficher_Uniquement_Element_Des_Equipes(_aMoi, _nbAssociations) And _
             Doit_On_Afficher_Uniquement_Element_Public(_publique) And _
             Doit_On_Afficher_Uniquement_Element_Inactif(_actif) _
@@ -389,7 +389,7 @@ Public Class CL_MASQUER
         End If
         Dim _criteres_textuels As Boolean = (Trim(OBJ_Zt_Rechercher.Text) = "")
 
-        If _acces <> CL_CLOUD.PARTICIPATION_TYPES.PARTICIPANT Then Compteur_Auteurs += 1
+        If _acces <> CL_CLOUD.Acces.Participant Then Compteur_Auteurs += 1
         If _actif = False Then Compteur_Inactifs += 1
         If _publique = True Then Compteur_Publics += 1
         If _aMoi = False And _nbAssociations > 0 Then Compteur_Equipes += 1

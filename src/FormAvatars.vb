@@ -24,7 +24,7 @@ Public Class FormAvatars
             stopTimer = True
 
             Obj_Eti_Message.Text = "Chargement de liste des avatars ..."
-            Dim request As HttpWebRequest = HTTPWEBREQUEST(Url_Avatars & "list.txt")
+            Dim request As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(Url_Avatars & "list.txt")
             If DEV_DEBUG Then Debug.Print(Url_Avatars & "list.txt")
             Try
                 Dim response As WebResponse = request.GetResponse()

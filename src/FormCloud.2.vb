@@ -13,18 +13,26 @@ Partial Public Class FormCloud
     Private GROUPES As FormCloud_GROUPES
     Private RESSOURCES As FormCloud_RESSOURCES
     Private EXAMENS As FormCloud_EXAMENS
+    Private QUESTIONNAIRES As FormCloud_QUESTIONNAIRES
+    Private MESSAGES As FormCloud_MESSAGES
+    Private STATS As FormCloud_STATISTIQUES
+
+    Private lvwColumnSorter_Questionnaires, lvwColumnSorter_Groupes_du_Questionnaire, lvwColumnSorter_Participants_du_Questionnaire,
+        lvwColumnSorter_Ressources_du_Questionnaire, lvwColumnSorter_Groupes, lvwColumnSorter_Participants_du_Groupe,
+        lvwColumnSorter_Questionnaires_du_Groupe, lvwColumnSorter_Ressources_du_Groupe, lvwColumnSorter_Ressources,
+        lvwColumnSorter_Questionnaires_de_la_Ressource, lvwColumnSorter_Groupes_de_la_Ressource, lvwColumnSorter_Messages As ListViewColumnSorter
 
     Friend WithEvents Obj_Examens_Liste As System.Windows.Forms.ListView
 
 #Region "--> EQUIPES"
 
-    Private Sub _Retirer_Ressource_Equipe(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _Retirer_Ressource_Equipe(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Equipes_Ressources_Bt_Retirer.Click
 
         EQUIPES.Bouton_Retirer_Ressource()
 
     End Sub
 
-    Private Sub Obj_Equipes_Liste_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Obj_Equipes_Liste_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Equipes_Liste.SelectedIndexChanged
 
         ' The list is marked before the team panel reloads for the new selection.
         MARQUE_SELECTION(CType(sender, ListView))
@@ -51,7 +59,7 @@ Partial Public Class FormCloud
 
     End Sub
 
-    Private Sub Obj_Equipes_Bt_Creer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Obj_Equipes_Bt_Creer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Equipes_Bt_Creer.Click
 
         EQUIPES.Bouton_Créer_Equipe()
 
@@ -63,7 +71,7 @@ Partial Public Class FormCloud
 
     End Sub
 
-    Private Sub Obj_Equipes_Bt_Supprimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Obj_Equipes_Bt_Supprimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Equipes_Bt_Supprimer.Click
 
         EQUIPES.Bouton_Supprime_Equipe()
 
@@ -281,13 +289,13 @@ Partial Public Class FormCloud
 
     End Sub
 
-    Private Sub Obj_Equipes_Ressources_Liste_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Obj_Equipes_Ressources_Liste_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Equipes_Ressources_Liste.SelectedIndexChanged
 
         MARQUE_SELECTION(CType(sender, ListView))
 
     End Sub
 
-    Private Sub Obj_Groupes_Bt_Exporter_Liste_Participants_HTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Obj_Groupes_Bt_Exporter_Liste_Participants_HTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Groupes_Bt_Exporter_Liste_Participants_HTML.Click
 
         ' The export is given the engine's report object, from MOTEUR.RAPPORT.
         GROUPES.Exporter_Liste_Participants_Associés(MOTEUR.RAPPORT)
@@ -304,7 +312,7 @@ Partial Public Class FormCloud
 
             If Obj_Questionnaire_Liste.SelectedIndices.Count < 1 Then
 
-                MsgBox("Vous devez sélectionner un questionnaire.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Evvanex)
+                MsgBox("Vous devez sélectionner un questionnaire.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, CL_Variables.Evvanex)
 
                 Exit Sub
 
@@ -325,7 +333,7 @@ Partial Public Class FormCloud
 
         Catch EX As Exception
 
-            MsgBox("Impossible d'acceder à la plateforme mobile. " & ControlChars.Lf & "Erreur : " & EX.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, Evvanex)
+            MsgBox("Impossible d'acceder à la plateforme mobile. " & ControlChars.Lf & "Erreur : " & EX.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, CL_Variables.Evvanex)
 
         End Try
 
@@ -337,10 +345,10 @@ Partial Public Class FormCloud
 
             ' In a single-line If, both the MsgBox and the Exit Sub after the colon run only when
             ' the condition is true.
-            If Obj_Questionnaire_Liste.SelectedIndices.Count < 1 Then MsgBox("Vous devez sélectionner un questionnaire.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Evvanex) : Exit Sub
+            If Obj_Questionnaire_Liste.SelectedIndices.Count < 1 Then MsgBox("Vous devez sélectionner un questionnaire.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, CL_Variables.Evvanex) : Exit Sub
             ' The questionnaire check comes first, so a missing questionnaire is reported before a
             ' missing group.
-            If Obj_Questionnaires_Liste_Groupes.SelectedIndices.Count < 1 Then MsgBox("Vous devez sélectionner un groupe.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Evvanex) : Exit Sub
+            If Obj_Questionnaires_Liste_Groupes.SelectedIndices.Count < 1 Then MsgBox("Vous devez sélectionner un groupe.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, CL_Variables.Evvanex) : Exit Sub
 
             ' The questionnaire and group identifiers both come from column 1 of their lists.
             Dim QUESTIONNAIRE As String = Obj_Questionnaire_Liste.SelectedItems(0).SubItems(1).Text
@@ -352,7 +360,7 @@ Partial Public Class FormCloud
 
         Catch EX As Exception
 
-            MsgBox("Impossible d'acceder à la plategorme mobile. " & ControlChars.Lf & "Erreur : " & EX.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, Evvanex)
+            MsgBox("Impossible d'acceder à la plategorme mobile. " & ControlChars.Lf & "Erreur : " & EX.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, CL_Variables.Evvanex)
 
         End Try
 
@@ -363,8 +371,8 @@ Partial Public Class FormCloud
 
         Try
 
-            If Obj_Questionnaire_Liste.SelectedIndices.Count < 1 Then MsgBox("Vous devez sélectionner un questionnaire.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Evvanex) : Exit Sub
-            If Obj_Questionnaires_Liste_Inscrits.SelectedIndices.Count < 1 Then MsgBox("Vous devez sélectionner un participant.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Evvanex) : Exit Sub
+            If Obj_Questionnaire_Liste.SelectedIndices.Count < 1 Then MsgBox("Vous devez sélectionner un questionnaire.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, CL_Variables.Evvanex) : Exit Sub
+            If Obj_Questionnaires_Liste_Inscrits.SelectedIndices.Count < 1 Then MsgBox("Vous devez sélectionner un participant.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, CL_Variables.Evvanex) : Exit Sub
 
             Dim QUESTIONNAIRE As String = Obj_Questionnaire_Liste.SelectedItems(0).SubItems(1).Text
             Dim PARTICIPANT As String = Obj_Questionnaires_Liste_Inscrits.SelectedItems(0).SubItems(1).Text
@@ -377,7 +385,7 @@ Partial Public Class FormCloud
 
         Catch EX As Exception
 
-            MsgBox("Impossible d'acceder à la plateforme mobile. " & ControlChars.Lf & "Erreur : " & EX.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, Evvanex)
+            MsgBox("Impossible d'acceder à la plateforme mobile. " & ControlChars.Lf & "Erreur : " & EX.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, CL_Variables.Evvanex)
 
         End Try
 
@@ -387,7 +395,7 @@ Partial Public Class FormCloud
 
 #Region "--> EXAMENS"
 
-    Private Sub Obj_Examens_Liste_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Obj_Examens_Liste_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Examens_Liste.SelectedIndexChanged
 
         MARQUE_SELECTION(CType(sender, ListView))
 
@@ -399,7 +407,7 @@ Partial Public Class FormCloud
 
     End Sub
 
-    Private Sub Obj_Examens_Bt_Creer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Obj_Examens_Bt_Creer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Examens_Bt_Creer.Click
 
         ' Creation mode passes False and -1 as the identifier, because no exam exists yet.
         Dim FMODELE As FormCloud_ModifierExamen = New FormCloud_ModifierExamen(False, -1)
@@ -409,7 +417,7 @@ Partial Public Class FormCloud
 
     End Sub
 
-    Private Sub Obj_Examens_Bt_Modifier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Obj_Examens_Bt_Modifier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Examens_Bt_Modifier.Click
 
         ' Column 1 of the exam list holds the numeric identifier, and CInt fails if that text is
         ' not a number.
@@ -425,7 +433,7 @@ Partial Public Class FormCloud
 
     End Sub
 
-    Private Sub Obj_Examens_Bt_Supprimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Obj_Examens_Bt_Supprimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Examens_Bt_Supprimer.Click
 
         EXAMENS.Bouton_Supprime_Examen()
 

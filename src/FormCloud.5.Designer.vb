@@ -56,4 +56,66 @@ Partial Class FormCloud
     Friend WithEvents Obj_Equipes_Questionnaires_Bt_Ajouter As System.Windows.Forms.Button
     Friend WithEvents Obj_Equipes_Questionnaires_Liste As System.Windows.Forms.ListView
     Friend WithEvents ColumnHeader29 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Groupes_Bt_Exporter_Liste_Participants_HTML As System.Windows.Forms.Button
+    Friend WithEvents Column_Messages_NomAuteur As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Tables_Examens As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Examens_Bt_Exporter As System.Windows.Forms.Button
+    Friend WithEvents Obj_Examens_Bt_Statistiques As System.Windows.Forms.Button
+    Friend WithEvents Obj_Examens_Bt_Resultats As System.Windows.Forms.Button
+    Friend WithEvents Obj_Examen_Resultats_Liste As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader60 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader72 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader68 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader69 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader70 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader71 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Examens_Bt_Supprimer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Examens_Bt_Modifier As System.Windows.Forms.Button
+    Friend WithEvents Obj_Examens_Bt_Creer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Colonne_Examen_Icones As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Colonne_Examen_Id As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Colonne_Examen_Date As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Colonne_Examen_Titre As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Colonne_Examen_Periode As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Colonne_Examen_Groupe As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Colonne_Examen_Etat As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader45 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents ColumnHeader47 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader53 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader50 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader51 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader28 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader52 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader30 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader31 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader32 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader33 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader34 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Equipes_Table_Ressources_Associees As System.Windows.Forms.TabPage
+    Friend WithEvents Obj_Equipes_Ressources_Bt_Retirer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Equipes_Ressources_Bt_Ajouter As System.Windows.Forms.Button
+    Friend WithEvents Obj_Equipes_Ressources_Liste As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader35 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader36 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader37 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader38 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader39 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader40 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Equipes_Eti_Liste As System.Windows.Forms.Label
+    Friend WithEvents Obj_Equipes_Bt_Supprimer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Equipes_Bt_Creer As System.Windows.Forms.Button
+    Friend WithEvents Obj_Equipes_Liste As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader48 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader49 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader41 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader44 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader42 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader46 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader43 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Obj_Patience As System.Windows.Forms.Panel
+    Friend WithEvents Obj_Patience_Eti As System.Windows.Forms.Label
+    Friend WithEvents Obj_Patience_Progress As System.Windows.Forms.ProgressBar
+    Friend WithEvents Obj_Panneau_Info As System.Windows.Forms.Panel
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -621,7 +621,7 @@ Partial Public Class FormCloud
         QUESTIONNAIRES.Bouton_Retirer_Ressource()
 	End Sub
 
-	Private Sub _Ajouter_Ressources_Equipe(sender As Object, e As EventArgs)
+	Private Sub _Ajouter_Ressources_Equipe(sender As Object, e As EventArgs) Handles Obj_Equipes_Ressources_Bt_Ajouter.Click
         EQUIPES.Bouton_Ajouter_Ressources()
     End Sub
 

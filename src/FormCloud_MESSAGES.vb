@@ -107,10 +107,9 @@ Public Class FormCloud_MESSAGES
                             CL_CLOUD.FCT_INACTIVE(.Obj_Messages_Liste, LIGNE.Id_Auteur, LIGNE.Actif, False, (LIGNE.Id_Auteur <> CL_CLOUD.AUTEUR_ID), False)
                         End With
 
+                        ' Application des résultats de recherche
+                        BARRE.Appliquer_Resultats_Recherche()
                     End If
-
-                    ' Application des résultats de recherche
-                    BARRE.Appliquer_Resultats_Recherche()
                 End With
             Next
 

@@ -358,7 +358,7 @@ Public Class FormCloud_ModifierExamen
                 Dim point As String = IIf(.Obj_Text_Point.BackColor = Me.cModif, Trim(.Obj_Text_Point.Text), "-1")
                 Dim xp As String = IIf(.Obj_Text_XP.BackColor = Me.cModif, Trim(.Obj_Text_XP.Text), "-1")
                 Dim duree As String = IIf(.Obj_Coche_Duree.BackColor = Me.cModif, IIf(.Obj_Coche_Duree.Checked, 1, 0), "-1")
-                duree = IIf(.Obj_Text_Duree.BackColor = Me.cModif, Trim(.Obj_Text_Duree.Text), "-1")
+                duree = IIf(.Obj_Text_Duree.BackColor = Me.cModif Or duree <> "-1", Trim(.Obj_Text_Duree.Text), "-1")
 
                 Dim date_Debut As String = IIf(.Obj_Liste_Date_Debut.BackColor = Me.cModif, Trim(.Obj_Liste_Date_Debut.Value.ToString), "-1")
                 Dim date_Fin As String = IIf(.Obj_Liste_Date_Fin.BackColor = Me.cModif, Trim(.Obj_Liste_Date_Fin.Value.ToString), "-1")

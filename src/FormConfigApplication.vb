@@ -181,7 +181,7 @@ Public Class FormConfigApplication
     End Sub
 
     Private Sub Obj_Bt_Aide_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Aide.Click
-        CL_Aide_En_Ligne.AIDE("133-aide-parametres-application")
+        _CL_Aide_En_Ligne._AIDE("133-aide-parametres-application")
     End Sub
 
     ''' <summary>

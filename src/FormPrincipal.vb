@@ -181,7 +181,7 @@ Partial Public Class FormPrincipal
         ' Title is the product name, "20" plus the first segment of Version, and the full version.
         ' For example, Version "19.2.1" gives "... 2019 ... (v19.2.1)". " CONNECT" is added when
         ' the receiver is disabled.
-        Me.Text = Evvanex & " 20" & Split(Version, ".").First & IIf(DesactiverRecepteur = True, " CONNECT", "") & "      (v" & Version & ")"
+        Me.Text = CL_Variables.Evvanex & " 20" & Split(CL_Variables.Version, ".").First & IIf(DesactiverRecepteur = True, " CONNECT", "") & "      (v" & CL_Variables.Version & ")"
 
 
         ' Startup time is DateAndTime.Timer minus TEMPS_CHARGEMENT, rounded to 4 decimals.

@@ -33,7 +33,7 @@ Partial Public Class FormQuiz
                         Call _f.ShowDialog()
                     End If
                 Else
-                    MsgBox("Fichier média introuvable : " + Questionnaire_Chemin + .Text, MsgBoxStyle.Exclamation, Evvanex)
+                    MsgBox("Fichier média introuvable : " + Questionnaire_Chemin + .Text, MsgBoxStyle.Exclamation, CL_Variables.Evvanex)
                 End If
             Else 'PAS DE FICHIER LOCAL : VIDEO YOUTUBE
                 ' Blank or whitespace-only text gets a warning instead of an empty player window.
@@ -41,7 +41,7 @@ Partial Public Class FormQuiz
                     Dim _f As New FormYoutube(_Media, False)
                     Call _f.ShowDialog()
                 Else
-                    MsgBox("Vous devez entrer le VideoID de la video Youtube.", MsgBoxStyle.Exclamation, Evvanex)
+                    MsgBox("Vous devez entrer le VideoID de la video Youtube.", MsgBoxStyle.Exclamation, CL_Variables.Evvanex)
                 End If
 
             End If
@@ -97,14 +97,14 @@ Partial Public Class FormQuiz
                         Call _f.ShowDialog()
                     End If
                 Else
-                    MsgBox("Fichier média introuvable : " + Questionnaire_Chemin + .Text, MsgBoxStyle.Exclamation, Evvanex)
+                    MsgBox("Fichier média introuvable : " + Questionnaire_Chemin + .Text, MsgBoxStyle.Exclamation, CL_Variables.Evvanex)
                 End If
             Else   'YOUTUBE
                 If Trim(.Text) <> "" Then
                     Dim _f As New FormYoutube(_Media, False)
                     Call _f.ShowDialog()
                 Else
-                    MsgBox("Vous devez entrer le VideoID de la video Youtube.", MsgBoxStyle.Exclamation, Evvanex)
+                    MsgBox("Vous devez entrer le VideoID de la video Youtube.", MsgBoxStyle.Exclamation, CL_Variables.Evvanex)
                 End If
             End If
         End With
@@ -136,14 +136,14 @@ Partial Public Class FormQuiz
                         My.Computer.Audio.Play(Questionnaire_Chemin + .Text)
                     End If
                 Else
-                    MsgBox("Fichier média introuvable : " + Questionnaire_Chemin + .Text, MsgBoxStyle.Exclamation, Evvanex)
+                    MsgBox("Fichier média introuvable : " + Questionnaire_Chemin + .Text, MsgBoxStyle.Exclamation, CL_Variables.Evvanex)
                 End If
             Else 'YOUTUBE
                 If Trim(.Text) <> "" Then
                     Dim _f As New FormYoutube(_Media, False)
                     Call _f.ShowDialog()
                 Else
-                    MsgBox("Vous devez entrer le VideoID de la video Youtube.", MsgBoxStyle.Exclamation, Evvanex)
+                    MsgBox("Vous devez entrer le VideoID de la video Youtube.", MsgBoxStyle.Exclamation, CL_Variables.Evvanex)
                 End If
             End If
         End With

@@ -520,7 +520,7 @@ Public Class _CL_RAPPORT
             Catch ex As Exception
                 MsgBox(MSG(22074) & ex.Message,
                        MsgBoxStyle.Critical,
-                       Evvanex)
+                       CL_Variables.Evvanex)
                 CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
             End Try
         End If
