@@ -357,6 +357,36 @@ Partial Public Class CL_CLOUD_SQL
         Return _retour
     End Function
 
+    ''' <summary>
+    ''' Participants inscrits au questionnaire : les 13 colonnes des participants du groupe, puis
+    ''' [liste_groupes_nom] et [nombre_reset] quand la réponse les donne.
+    ''' </summary>
+    Public Shared Function SELECT_Liste_Participants_du_Questionnaire(ByVal _id_questionnaire As Int32) As List(Of CL_CLOUD.TABLE_PARTICIPANTS)
+        Dim _retour As New List(Of CL_CLOUD.TABLE_PARTICIPANTS)
+        LIRE_LISTE(27, Url_Show_Participants_Du_Questionnaire & FCT_URL(New String() {"q=" & _id_questionnaire}), 13,
+                   Sub(array_champ)
+                       Dim row As New CL_CLOUD.TABLE_PARTICIPANTS
+                       With row
+                           .IDENTITE.Id = CInt(array_champ(0))
+                           .Id_Compte = Trim(UCase(array_champ(1)))
+                           .IDENTITE.Pseudo = Trim(array_champ(2))
+                           .IDENTITE.Nom = Trim(array_champ(3))
+                           .IDENTITE.Email = Trim(array_champ(4))
+                           .SECURITE.Mot_de_Passe = Trim(array_champ(5))
+                           .SECURITE.Niveau_Acess = CInt(array_champ(6))
+                           .Date_Creation = Trim(array_champ(7))
+                           .Date_Dernier_Acces = Trim(array_champ(8))
+                           .Date_Abonnement = Trim(array_champ(9))
+                           .Date_Expiration = Trim(array_champ(10))
+                           .IDENTITE.Actif = CInt(array_champ(11)) = 1
+                           .Commentaire = Trim(array_champ(12))
+                           If array_champ.Count > 14 Then .Liste_Groupes_Nom = Trim(array_champ(13)) : .Nombre_Reset = CInt(array_champ(14))
+                       End With
+                       _retour.Add(row)
+                   End Sub)
+        Return _retour
+    End Function
+
     Public Shared Function INSERT_Groupe(ByVal _nom As String,
                                   ByVal _description As String,
                                   ByVal _actif As Integer,

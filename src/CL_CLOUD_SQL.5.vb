@@ -197,6 +197,17 @@ Partial Public Class CL_CLOUD_SQL
         Return EQUIPES
     End Function
 
+    ''' <summary>
+    ''' Range dans CL_CLOUD.GROUPES_DE_TRAVAIL les ids (séparés par ",") des auteurs partageant une équipe avec
+    ''' l'auteur connecté.
+    ''' </summary>
+    Public Shared Sub SELECT_IDS_AUTEUR_EQUIPES()
+        If Not CL_CLOUD.CONNECTE Then Exit Sub
+        Dim IDS As New List(Of String)
+        LIRE_LISTE(3, CL_CLOUD.Url_Show_CoEquipies & CL_CLOUD.FCT_URL({"c=" & CL_CLOUD.COMPTE_ID, "a=" & CL_CLOUD.AUTEUR_ID}), 1, Sub(c) If IsNumeric(c(0)) Then IDS.Add(Trim(c(0))))
+        CL_CLOUD.GROUPES_DE_TRAVAIL = Join(IDS.ToArray, ",")
+    End Sub
+
     Public Shared Function SELECT_Liste_Membres_Equipe(_id_equipe As Integer, Optional _ajout As Boolean = False) As List(Of CL_CLOUD.TABLE_PARTICIPANTS)
         Dim PARTICIPANTS As New List(Of CL_CLOUD.TABLE_PARTICIPANTS)
         CL_CLOUD_WAIT.CHARGEMENT_EN_COURS(3)

@@ -486,6 +486,68 @@ Partial Public Class CL_CLOUD_SQL
 
 #End Region
 
+#Region "EXAMENS"
+
+    ''' <summary>
+    ''' Examens visibles par l'auteur connecté (colonnes dans l'ordre de TABLE_EXAMENS).
+    ''' </summary>
+    Public Shared Function SELECT_Liste_Examens() As List(Of CL_CLOUD.TABLE_EXAMENS)
+        Return LIRE_EXAMENS(33, CL_CLOUD.Url_Show_Examens & CL_CLOUD.FCT_URL({"c=" & CL_CLOUD.COMPTE_ID, "a=" & CL_CLOUD.AUTEUR_ID}))
+    End Function
+
+    ''' <summary>
+    ''' Un examen par son id ; un TABLE_EXAMENS vide s'il n'est pas trouvé.
+    ''' </summary>
+    Public Shared Function SELECT_Examen(ByVal id As Integer) As CL_CLOUD.TABLE_EXAMENS
+        Dim EXAMENS As List(Of CL_CLOUD.TABLE_EXAMENS) = LIRE_EXAMENS(34, CL_CLOUD.Url_Show_Examen & CL_CLOUD.FCT_URL({"id=" & id}))
+        Return If(EXAMENS.Count > 0, EXAMENS(0), New CL_CLOUD.TABLE_EXAMENS)
+    End Function
+
+    Private Shared Function LIRE_EXAMENS(ByVal code As Integer, ByVal url As String) As List(Of CL_CLOUD.TABLE_EXAMENS)
+        Dim EXAMENS As New List(Of CL_CLOUD.TABLE_EXAMENS)
+        LIRE_LISTE(code, url, 20, Sub(c) EXAMENS.Add(New CL_CLOUD.TABLE_EXAMENS With {
+            .Id = CInt(c(0)), .Id_Compte = Trim(UCase(c(1))), .Id_Auteur = CInt(c(2)), .Nom_Auteur = Trim(c(3)),
+            .Id_Questionnaire = CInt(c(4)), .Titre_Questionnaire = Trim(c(5)), .Date_Creation = Trim(c(6)), .Titre = Trim(c(7)),
+            .Actif = CInt(c(8)) = 1, .Tag = Trim(c(9)), .Date_Debut = Trim(c(10)), .Date_Fin = Trim(c(11)), .Duree = CInt(c(12)),
+            .Strict_Plage = CInt(c(13)) = 1, .Id_Groupe = CInt(c(14)), .Nom_Groupe = Trim(c(15)), .Points = CInt(c(16)),
+            .Xp = CInt(c(17)), .Nombre_Resultats = CInt(c(18)), .Nombre_Participants = CInt(c(19))}))
+        Return EXAMENS
+    End Function
+
+    ''' <summary>
+    ''' Résultats d'un examen : [date_creation] [id] [nom] [pseudo] [points] [points_penalites] [points_max] [temps]
+    ''' [justes] [faux] [total] [xp_total] [date_debut] [date_fin] [tentative].
+    ''' </summary>
+    Public Shared Function SELECT_Liste_Resultats_Examen(ByVal _id_examen As Integer) As List(Of CL_CLOUD.TABLE_RESULTATS)
+        Dim RESULTATS As New List(Of CL_CLOUD.TABLE_RESULTATS)
+        LIRE_LISTE(35, CL_CLOUD.Url_Show_Examen_Resultats & CL_CLOUD.FCT_URL({"id=" & _id_examen}), 15, Sub(c) RESULTATS.Add(New CL_CLOUD.TABLE_RESULTATS With {
+            .Date_Creation = Trim(c(0)), .PARTICIPANT = New CL_CLOUD.TABLE_PARTICIPANT With {.Id = CInt(c(1)), .Nom = Trim(c(2)), .Pseudo = Trim(c(3))},
+            .Points = CInt(c(4)), .Points_Pénalités = CInt(c(5)), .Points_Max = CInt(c(6)), .Temps = Val(c(7)), .Justes = CInt(c(8)),
+            .Faux = CInt(c(9)), .Total = CInt(c(10)), .XPS = New CL_CLOUD.TABLE_RESULTATS.TABLE_XPS With {.Xp_Total = CInt(c(11))},
+            .Date_Debut = Trim(c(12)), .Date_Fin = Trim(c(13)), .Tentative = CInt(c(14)), .Id_Examen = _id_examen}))
+        Return RESULTATS
+    End Function
+
+    ''' <summary>
+    ''' "-1" = valeur inchangée ; réponse 1 mis à jour, 0 rien de modifié.
+    ''' </summary>
+    Public Shared Function UPDATE_Examen(ByVal id As Integer, ByVal titre As String, ByVal questionnaire As String, ByVal groupe As String, ByVal xp As String, ByVal point As String,
+                                         ByVal duree As String, ByVal d_Debut As String, ByVal d_Fin As String, ByVal strictPlage As String, ByVal tag As String, ByVal actif As String) As CL_REPONSE_SQL
+        Return SQL_EXECUTE("UPDATE_Examen", CL_CLOUD.Url_Update_Examen, CL_CLOUD.FCT_URL({"id=" & id, "t=" & titre, "q=" & questionnaire, "g=" & groupe, "xp=" & xp, "p=" & point,
+                                                                                           "d=" & duree, "dd=" & d_Debut, "df=" & d_Fin, "s=" & strictPlage, "tag=" & tag, "e=" & actif}))
+    End Function
+
+    ''' <summary>
+    ''' Supprime un examen. Renvoie la dernière ligne numérique de la réponse, ou 0.
+    ''' </summary>
+    Public Shared Function _DELETE_Examen(ByVal _id As Integer) As Integer
+        Dim resultat As Integer = 0
+        LIRE_REPONSE(21, CL_CLOUD.Url_Delete_Examen & CL_CLOUD.FCT_URL({"id=" & _id}), Sub(l) If IsNumeric(l) Then resultat = CInt(l))
+        Return resultat
+    End Function
+
+#End Region
+
 #Region "PROFILS"
     ''' <summary>
     ''' The numbers are explicit, so reordering members leaves the values unchanged. Aucun = 0 is

@@ -15,7 +15,10 @@ Public Class CL_Categorie
             _Description = value
         End Set
     End Property
-    Public Property Liste_Etats As List(Of String)
+    Public Property Liste_Etats As New List(Of String)
+
+    Sub New()
+    End Sub
 
     Sub New(ByRef _m As CL_MOTEUR, _i As String, _d As String)
         _MOTEUR = _m

@@ -6,6 +6,17 @@ Imports System.Net
 
 Partial Public Class CL_CLOUD_SQL
 
+    Public Shared _ERR_CONNEXION As String = ""
+
+    ''' <summary>
+    ''' Suffixe ajouté à chaque requête après la signature (non signé) : auteur connecté et nom de la machine.
+    ''' </summary>
+    Public Shared ReadOnly Property STR_ARG_LOG As String
+        Get
+            Return "&log_a=" & CL_CLOUD.AUTEUR_ID & "&log_m=" & CL_Outils.URLENCODE(Environment.MachineName)
+        End Get
+    End Property
+
     Public Shared Function Se_Connecter(ByVal _identifiant As String, ByVal _codeEncodeMD5 As String) As CL_CLOUD.TABLE_PARTICIPANTS
 
         Dim cloud_participant As CL_CLOUD.TABLE_PARTICIPANTS = Nothing
@@ -493,6 +504,50 @@ Partial Public Class CL_CLOUD_SQL
         Return SQL_EXECUTE("DELETE_Utilisateurs", CL_CLOUD.Url_Delete_Utilisateurs_Compte, m_fct_Delete)
 
     End Function
+
+    ''' <summary>
+    ''' Requête dont la réponse est une ligne "resultat /* = */ erreur" : la dernière ligne non vide est lue.
+    ''' </summary>
+    Public Shared Function SQL_EXECUTE(ByVal nom As String, ByVal url As String, ByVal arguments As String) As CL_REPONSE_SQL
+        Dim m_ligne As String = Nothing
+        LIRE_REPONSE(30, url & arguments, Sub(l) If Trim(l) <> "" Then m_ligne = l)
+        If CL_CLOUD.DEV_DEBUG Then Debug.Print(nom & " => " & m_ligne)
+        Return New CL_REPONSE_SQL(m_ligne)
+    End Function
+
+    ''' <summary>
+    ''' Envoie la requête GET et passe chaque ligne de la réponse à lecture (attente affichée ; message et journal en cas d'erreur).
+    ''' </summary>
+    Private Shared Sub LIRE_REPONSE(ByVal code As Integer, ByVal url As String, ByVal lecture As Action(Of String))
+        CL_CLOUD_WAIT.CHARGEMENT_EN_COURS(code)
+        Try
+            If CL_CLOUD.DEV_DEBUG Then Debug.Print(url)
+            Using m_hwrp As WebResponse = CL_CLOUD.HTTPWEBREQUEST(url).GetResponse
+                Using m_strrd As New StreamReader(m_hwrp.GetResponseStream)
+                    Do Until m_strrd.EndOfStream
+                        lecture(m_strrd.ReadLine)
+                    Loop
+                End Using
+            End Using
+        Catch ex As Exception
+            MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
+            CL_Outils.LOGS_ADD("[ ERREUR ] [ " & Split(url, "?")(0) & " ] - " & ex.Message, "")
+        End Try
+        CL_CLOUD_WAIT.CHARGEMENT_TERMINE()
+    End Sub
+
+    ''' <summary>
+    ''' LIRE_REPONSE pour une liste : lignes séparées par "<br>", colonnes par "|*|" ; seules les lignes d'au moins
+    ''' nbColonnes colonnes sont passées à lecture.
+    ''' </summary>
+    Private Shared Sub LIRE_LISTE(ByVal code As Integer, ByVal url As String, ByVal nbColonnes As Integer, ByVal lecture As Action(Of String()))
+        LIRE_REPONSE(code, url, Sub(l)
+                                    For Each m_line As String In Split(l, "<br>")
+                                        Dim m_column As String() = Split(m_line, "|*|")
+                                        If m_column.Count >= nbColonnes Then lecture(m_column)
+                                    Next
+                                End Sub)
+    End Sub
 
     Public Shared Function INSERT_Message(ByVal _id_groupe As Integer, ByVal _id_destinataire As Integer, ByVal _message As String) As Integer
 

@@ -69,7 +69,7 @@ Public Class CL_Groupe
     ''' <summary>
     ''' This returns the index in the shared list, or -1 if no participant has that remote number.
     ''' </summary>
-    Public ReadOnly Property Trouver_IDListe_Participant_ID(ByVal _id As Integer) As Integer
+    Default Public ReadOnly Property Trouver_IDListe_Participant_ID(ByVal _id As Integer) As Integer
         Get
             Dim _i As Integer = 0
             For _i = 0 To Liste_Participants.Count - 1

@@ -227,7 +227,7 @@ Public Class CL_MOTEUR
             CL_Variables.DesactiverRecepteur = CInt(_ReceptorState) = 0
         End If
 
-        Me.COM = New _CL_PortSerie(Me, "COM16", 115200)
+        Me.COM = New _CL_PortSerie(Me, IIf(CL_INI.LIRE("USB", "VAR_PortUSB") = "", "COM16", CL_INI.LIRE("USB", "VAR_PortUSB")), 115200)
         If CL_Variables.DesactiverRecepteur = False Then
             ' The port dialog opens only when the receiver is enabled, the port is not open and
             ' PORTCOM_Notification is 0.

@@ -57,7 +57,7 @@ Public Class CL_Seance_Navigation
 
                     ' When answers are corrected at some point, the phase returns to Question
                     ' first. The call always moves to the next question.
-                    If CL_SEANCE.PROFILS._PROFIL.OPTION_Reponses_Correction <> _CL_PROFIL.Moment_Reponse.Aucune Then
+                    If CL_SEANCE.PROFILS._PROFIL.OPTION_Reponses_Correction <> _CL_PROFIL.Moment_Reponse.Desactiver Then
                         CL_SEANCE.Etape = CL_SEANCE.Phase.Question
                     End If
                     PASSER_A_QUESTION_SUIVANTE = True

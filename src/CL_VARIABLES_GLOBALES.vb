@@ -5,6 +5,8 @@
 Public Class CL_SOURCE
     Private _var_CorrectionSource As String = ""
 
+    Public Sub New()
+    End Sub
     Public Sub New(txt As String)
 
         Contenu = txt
@@ -69,6 +71,8 @@ Public Class CL_MEDIA
     Property Fichier As String = ""
     Property Debut As Integer = 0
     Property Fin As Integer = 0
+    Sub New()
+    End Sub
     Sub New(f As String)
         Me.Fichier = f
         Me.Debut = 0

@@ -162,7 +162,7 @@ Public Class FormConfigApplication
             Dim NUM As String
             Dim TL As String
             NUM = Obj_Config_Zt_IDBoitier.Text
-            TL = CL_LANGUAGE.MSG(22736)
+            TL = CL_LANGUAGE.MSG(22735)
             If Not IsNumeric(NUM) Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
             ' Receiver ID must be 1 to 255. For example, 210 sends "&1:210".
             If CInt(NUM) < 1 Or CInt(NUM) > 255 Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub

@@ -84,4 +84,7 @@ Public Class FormConfigTel
         Obj_Zt_Canal.Text = _CL_PARAMETRES.CanalRadio.ToString()
         Obj_Zt_IdBoitier.Text = _CL_PARAMETRES.IdBoitier.ToString()
     End Sub
+    Private Sub FormConfigTel_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        MOTEUR.COM._Transmission_Capture = False
+    End Sub
 End Class

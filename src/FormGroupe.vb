@@ -835,7 +835,8 @@ Public Class FormGroupe
 
         Dim Participant_CLOUD As CL_CLOUD.TABLE_PARTICIPANTS = CL_CLOUD_SQL._SELECT_Participant(Trim(LCase(Obj_Zt_AdresseElectronique.Text)))
 
-        If Not Participant_CLOUD Is Nothing Then
+        ' The query returns an empty participant for an unknown e-mail: no account id, no message.
+        If Not Participant_CLOUD Is Nothing AndAlso Participant_CLOUD.Id_Compte <> "" Then
 
             ' An e-mail found under another account leaves the participant without a user id.
             If Not Participant_CLOUD.Id_Compte = CL_CLOUD.COMPTE_ID Then

@@ -33,6 +33,7 @@ Public Class FormRemoteCalibrage
         OffSet = New Point((BMP.Width - (MaxX * T)) >> 1, (BMP.Height - (MaxY * T)) >> 1)
         Obj_Timer.Enabled = True
         MOTEUR.COM._Transmission_Capture = True
+        MOTEUR.COM._Transmission_Capture_Liste.Clear()
 
         For j As Integer = 0 To MaxX - 1
             For i As Integer = 0 To MaxY - 1
@@ -234,4 +235,7 @@ Public Class FormRemoteCalibrage
     End Sub
 
 
+    Private Sub FormRemoteCalibrage_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        MOTEUR.COM._Transmission_Capture = False
+    End Sub
 End Class

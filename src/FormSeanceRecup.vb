@@ -416,13 +416,13 @@ Public Class FormSeanceRecup
 
                 ' == MISE A JOUR DU MOTEUR ====================================================================================
                 CL_SEANCE.Etape = CL_SEANCE.Phase.Question
-                ' From here the engine is put in the question phase, and the timer deadline
-                ' becomes now plus the remaining time: TIMER() at 1000 with 12.5 left gives
-                ' 1012.5.
+                ' From here the engine is put in the question phase, and the question start
+                ' becomes now minus the elapsed time: TIMER() at 1000 with 12.5 elapsed gives
+                ' 987.5.
                 _MOTEUR.SEANCE.QUESTIONNAIRE.A_Démarré = True
 
                 ' == CHRONO SIMULE ======================
-                _MOTEUR.Vars_Temps_Timer = CL_Outils.TIMER() + _TEMPS_RESTANT
+                _MOTEUR.Vars_Temps_Timer = CL_Outils.TIMER() - _TEMPS_RESTANT
                 CL_Variables.VAR_Plein_Ecran = True
 
                 CL_MOTEUR2D.BACKBUFFER_OK = False

@@ -121,7 +121,7 @@ Public Class _CL_RAPPORT
 
         _Afficher_Message_Form_Patienter("Incrustration des statistiques")
         ' Each number becomes the div id content_N that the tab links from _Ajouter_Onglets point
-        ' to. When notes are hidden, no div 5 is written and the tab list shrinks to six entries.
+        ' to. When notes are hidden, no group div is written and the next two take 5 and 6, as the six tabs do.
         _Ajouter_Tableau_LISTE_FICHIERS(1)
         _Ajouter_Tableau_LISTE_PARAMETRES(2)
         _Ajouter_Tableau_LISTE_QUESTIONS(3)
@@ -131,9 +131,9 @@ Public Class _CL_RAPPORT
             _Ajouter_Tableau_RESULTAT_GROUPE(5)
         End If
 
-        _Ajouter_Tableau_RESULTAT_INDIVIDUEL(6, _fichier)
+        _Ajouter_Tableau_RESULTAT_INDIVIDUEL(IIf(Affich_Note_Questionnaire, 6, 5), _fichier)
 
-        _Ajouter_Tableau_RESULTAT_QUESTIONNAIRE(7)
+        _Ajouter_Tableau_RESULTAT_QUESTIONNAIRE(IIf(Affich_Note_Questionnaire, 7, 6))
 
         ' The progression tab is added only when at least two earlier sessions are loaded. Count =
         ' 1 gives stat = 0, so no tab.
@@ -553,6 +553,9 @@ Public Class _CL_RAPPORT
             }
         End If
 
+        ' The PROGRESSION div is written only when _Generer_Rapport_GLOBAL finds earlier sessions.
+        If Affich_Note_Questionnaire And _CL_STAT_Import_Progression.DONNEES.Count - 1 <= 0 Then Array.Resize(Liste_Tableaux, 7)
+
 
         Insertion_HTML.Add("<ul class=""tabs"">")
         For index_tableaux As Integer = 0 To Liste_Tableaux.Length - 1
@@ -610,8 +613,8 @@ Public Class _CL_RAPPORT
             Insertion_HTML.Add("                 <td>" & CL_Outils.get__SP(ELEMENT.NomComplet) & "</td>")                         'NOM PRENOM
 
             For Each Categorie As KeyValuePair(Of String, _CL_STAT_GROUPE._CL_STAT_GROUPES_STR._CL_STAT_GROUPES_CATEGORIE) In ELEMENT.ListeCategories
-                Insertion_HTML.Add("                 <td " & Categorie.Value.CouleurHTML & ">" & Categorie.Value.Taux & "%</td>")
                 Insertion_HTML.Add("                 <td " & Categorie.Value.CouleurHTML & ">" & Categorie.Value.Etat & "</td>")
+                Insertion_HTML.Add("                 <td " & Categorie.Value.CouleurHTML & ">" & Categorie.Value.Taux & "%</td>")
             Next
 
             ' Penalty points are appended only when penalty mode is on and the penalty is above 0.
@@ -953,7 +956,7 @@ Public Class _CL_RAPPORT
                     ' row and every question row.
                     Insertion_HTML.Add("                 <td colspan=2 rowspan=" & _p.ListeQuestions.Count + 1 & " align=middle bgcolor=#eeeeee><img width=100% src=""data:Image/png;base64," & CL_Outils.ConvertFileToBase64(cheminGraphique_Html64) & """/></td>") 'Tentative
                 Else
-                    Insertion_HTML.Add("                 <td colspan=2 rowspan=" & _p.ListeQuestions.Count + 1 & "align=middle>AUCUN</td>") 'Tentative
+                    Insertion_HTML.Add("                 <td colspan=2 rowspan=" & _p.ListeQuestions.Count + 1 & " align=middle>AUCUN</td>") 'Tentative
                 End If
             Else
                 ' On per-person pages the chart is written beside the page only when no such file
@@ -972,7 +975,7 @@ Public Class _CL_RAPPORT
                     ' it only while that file stays where it is.
                     Insertion_HTML.Add("                 <td colspan=2 rowspan=" & _p.ListeQuestions.Count + 1 & " align=middle bgcolor=#eeeeee><img width=100% src=""" & _fichierIndividu & ".png""/></td>") 'Tentative
                 Else
-                    Insertion_HTML.Add("                 <td colspan=2 rowspan=" & _p.ListeQuestions.Count + 1 & "align=middle>AUCUN</td>") 'Tentative
+                    Insertion_HTML.Add("                 <td colspan=2 rowspan=" & _p.ListeQuestions.Count + 1 & " align=middle>AUCUN</td>") 'Tentative
                 End If
 
             End If

@@ -83,7 +83,7 @@ Public Class _CL_PortSerie
             For Each _f As String In filePaths
 
                 Try
-                    If DateTime.Compare(IO.File.GetCreationTime(_f), Date.Now) > 30 Then
+                    If DateDiff(DateInterval.Day, IO.File.GetCreationTime(_f), Date.Now) > 30 Then
                         IO.File.Delete(_f)
                         CL_Outils.LOGS_ADD(Instance_methode_En_Cours & " - Purge activée => " & _f)
                     End If

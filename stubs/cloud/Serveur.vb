@@ -30,9 +30,9 @@ Module Serveur
     Dim ROUTES As New Dictionary(Of String, KeyValuePair(Of String, Func(Of String)))
 
     Sub Main(args As String())
-        For Each t In Split(SCHEMA, "|")
-            Dim dt = BASE.Tables.Add(Split(t, ":")(0))
-            For Each c In Split(Split(t, ":")(1)) : dt.Columns.Add(c).DefaultValue = "" : Next
+        For Each tdef In Split(SCHEMA, "|")
+            Dim dt = BASE.Tables.Add(Split(tdef, ":")(0))
+            For Each c In Split(Split(tdef, ":")(1)) : dt.Columns.Add(c).DefaultValue = "" : Next
         Next
         FICHIER = Path.GetFullPath(args(1))
         If Not File.Exists(FICHIER) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "seed.xml"), FICHIER)
@@ -110,9 +110,9 @@ Module Serveur
     Function SignatureOk(cles As String) As Boolean
         Dim texte = ""
         For Each k In Split(cles)
-            texte &= If(k.StartsWith("~"), Trim(V(k.Substring(1))), V(k))
+            texte &= If(k.StartsWith("~"), Trim(Arg(k.Substring(1))), Arg(k))
         Next
-        Return String.Equals(CSTRMD5(texte & MD5_CODE), V("md5"), StringComparison.OrdinalIgnoreCase)
+        Return String.Equals(CSTRMD5(texte & MD5_CODE), Arg("md5"), StringComparison.OrdinalIgnoreCase)
     End Function
 
     Function CSTRMD5(s As String) As String
@@ -123,8 +123,8 @@ Module Serveur
 
     ' STR_ARG_LOG: log_a (author id) and log_m (machine name) ride on every query, outside the signature.
     Sub Journal(ip As String)
-        Dim r = Ligne("participants", V("log_a"))
-        If r IsNot Nothing Then r("date_dernier_acces") = Maintenant() : r("ip") = ip : r("materiel") = V("log_m")
+        Dim r = Ligne("participants", Arg("log_a"))
+        If r IsNot Nothing Then r("date_dernier_acces") = Maintenant() : r("ip") = ip : r("materiel") = Arg("log_m")
     End Sub
 
 #Region "Endpoints"
@@ -141,18 +141,18 @@ Module Serveur
         Const XCOLS = "id id_compte id_auteur @id_auteur.nom id_questionnaire @id_questionnaire.titre date_creation titre actif tag date_debut date_fin duree strict_plage id_groupe @id_groupe.nom points xp @nb_resultats @nb_participants"
         ' participants and accounts
         Def("se_connecter_2020_v1", "u p", AddressOf Connexion)
-        Def("u/show_licences_v2020_v1", "c op", Function() Liste(De("participants", Function(r) Compte(r) AndAlso (S(r, "archiver") = "1") = (V("op") = "1")), "id id_compte identifiant email pseudo nom niveau_acces date_creation date_dernier_acces date_abonnement date_expiration actif nouveau photo tag @groupes mot_de_passe"))
+        Def("u/show_licences_v2020_v1", "c op", Function() Liste(De("participants", Function(r) Compte(r) AndAlso (S(r, "archiver") = "1") = (Arg("op") = "1")), "id id_compte identifiant email pseudo nom niveau_acces date_creation date_dernier_acces date_abonnement date_expiration actif nouveau photo tag @groupes mot_de_passe"))
         Def("u/insert_utilisateur_v2020_v1", "c p n em u p1 a r t", AddressOf NouvelUtilisateur)
         Def("u/update_utilisateurs_v2020_v1", "c ids p n em u p1 r a t e x ac", AddressOf MajUtilisateurs)
         Def("u/delete_utilisateurs_v2020", "c ids", Function() Rep(Supprimer("participants", "ids"), ""))
         Def("u/update_utilisateur_code_v2020", "id", Function() Modifier("participants", "id", "mot_de_passe:" & CSTRMD5("1234" & MD5_CODE)))
-        Def("u/show_participant_v2020", "e", Function() Liste(De("participants", Function(r) S(r, "email") = LCase(V("e"))), "id id_compte email pseudo nom niveau_acces date_creation date_dernier_acces date_abonnement date_expiration actif @id_compte.nom"))
-        Def("u/show_participants_v2020", "c g", Function() Liste(De("participants", Function(r) Compte(r) AndAlso (Val(V("g")) <= 0 OrElse Lie("g", V("g"), "u", S(r, "id")))), "id nom pseudo email date_dernier_acces actif niveau_acces"))
+        Def("u/show_participant_v2020", "e", Function() Liste(De("participants", Function(r) S(r, "email") = LCase(Arg("e"))), "id id_compte email pseudo nom niveau_acces date_creation date_dernier_acces date_abonnement date_expiration actif @id_compte.nom"))
+        Def("u/show_participants_v2020", "c g", Function() Liste(De("participants", Function(r) Compte(r) AndAlso (Val(Arg("g")) <= 0 OrElse Lie("g", Arg("g"), "u", S(r, "id")))), "id nom pseudo email date_dernier_acces actif niveau_acces"))
         Def("a/stats_connexions_v2020", "c a", AddressOf Connectes)
-        Def("u/show_participants_du_questionnaire_v2020", "q", Function() Liste(De("participants", Function(r) Lies("q", V("q"), "g").Any(Function(g) Lie("g", g, "u", S(r, "id")))), P13))
-        Def("u/show_participants_du_groupe_v2020", "g", Function() Liste(De("participants", Function(r) Lie("g", V("g"), "u", S(r, "id"))), P13))
+        Def("u/show_participants_du_questionnaire_v2020", "q", Function() Liste(De("participants", Function(r) Lies("q", Arg("q"), "g").Any(Function(g) Lie("g", g, "u", S(r, "id")))), P13))
+        Def("u/show_participants_du_groupe_v2020", "g", Function() Liste(De("participants", Function(r) Lie("g", Arg("g"), "u", S(r, "id"))), P13))
         ' groups
-        Def("g/show_groupes_v2020", "c a id op", Function() Liste(De("groupes", Function(r) Filtre(r, "qr", Val(V("op")), V("id"))), GCOLS))
+        Def("g/show_groupes_v2020", "c a id op", Function() Liste(De("groupes", Function(r) Filtre(r, "qr", Val(Arg("op")), Arg("id"))), GCOLS))
         Def("g/insert_groupe_v2020", "c a t d o1 o2 o3 tag", Function() S(Poser("groupes", "c=id_compte a=id_auteur t=nom d=description o1=actif o2=publique o3=highscore tag=tag"), "id"))
         Def("g/update_groupe_v2020", "g t d o1 o2 o3 tag", Function() Modifier("groupes", "g", "t=nom d=description o1=actif o2=publique o3=highscore tag=tag"))
         Def("g/delete_groupe_v2020", "g", Function() Supprimer("groupes", "g"))
@@ -162,7 +162,7 @@ Module Serveur
         Def("a/insert_groupes_au_questionnaire_v2020", "q g", Function() Lier("q", "q", "g", "g"))
         Def("a/delete_groupe_du_questionnaire_v2020", "g q", Function() Delier("g", "g", "q", "q"))
         ' questionnaires
-        Def("q/show_questionnaires_v2020", "c a id op", Function() Liste(De("questionnaires", Function(r) Filtre(r, "gr", Val(V("op")), V("id"))), QCOLS))
+        Def("q/show_questionnaires_v2020", "c a id op", Function() Liste(De("questionnaires", Function(r) Filtre(r, "gr", Val(Arg("op")), Arg("id"))), QCOLS))
         Def("q/insert_questionnaire_v2020", "c t a d s tag m url", Function() S(Poser("questionnaires", "c=id_compte t=titre a=id_auteur d=difficulte s=stockage tag=tag m=media url=url actif:1 publique:0 une:0"), "id"))
         Def("q/insert_categorie_v2020", "q ~id ~d ~l", Function() If(Poser("categories", "d=description l=liste_etats", "q=id_questionnaire id=id") Is Nothing, "0", "1"))
         Def("q/insert_question_v2020", "q q2 c m iq ia ib ic id b d p pp s", Function() If(Poser("questions", "c=categorie m=modele iq=img_q ia=img_a ib=img_b ic=img_c id=img_d b=bonne_reponse d=duree p=points pp=points_penalites s=source", "q=id_questionnaire q2=id") Is Nothing, "0", "1"))
@@ -171,7 +171,7 @@ Module Serveur
         Def("q/delete_questionnaire_v2020", "q", Function() Supprimer("questionnaires", "q", "categories:id_questionnaire questions:id_questionnaire"))
         Def("q/show_rubriques_compte_v2020", "c a", Function() String.Join("<br>", De("questionnaires", Function(r) Compte(r) AndAlso S(r, "rubrique") <> "").GroupBy(Function(r) S(r, "rubrique") & "|" & S(r, "id_auteur")).Select(Function(g) Champs(g.First, "rubrique id_auteur @id_auteur.nom") & "|*|" & g.Count)))
         ' resources
-        Def("r/show_ressources_v2020", "c a op id", Function() Liste(De("ressources", Function(r) Filtre(r, "qg", Val(V("op")), V("id"))), RCOLS))
+        Def("r/show_ressources_v2020", "c a op id", Function() Liste(De("ressources", Function(r) Filtre(r, "qg", Val(Arg("op")), Arg("id"))), RCOLS))
         Def("r/insert_ressource_2020", "c a ~t ~d ~z ~m s ~e ~u ~f", Function() S(Poser("ressources", "c=id_compte a=id_auteur t=titre d=description z=categorie m=type_media s=taille e=date_expiration u=url f=fichier actif:1"), "id"))
         Def("r/update_ressource_v2020", "id t d c ex e", Function() Modifier("ressources", "id", "t=titre d=description c=categorie ex=date_expiration e=actif"))
         Def("r/delete_ressource_v2020", "id", Function() Supprimer("ressources", "id"))
@@ -183,21 +183,21 @@ Module Serveur
         Def("a/insert_ressources_au_groupe_v2020", "g r", Function() Lier("g", "g", "r", "r"))
         ' exams
         Def("ex/update_examen", "id t q g xp p d dd df s tag e", AddressOf MajExamen)
-        Def("ex/show_examen", "id", Function() Liste(De("examens", Function(r) S(r, "id") = V("id")), XCOLS))
-        Def("ex/show_examens", "c a", Function() Liste(De("examens", Function(r) Compte(r) AndAlso (S(r, "id_auteur") = V("a") OrElse CoEquipiers(V("a")).Contains(S(r, "id_auteur")))), XCOLS))
-        Def("ex/show_examen_resultats", "id", Function() Liste(De("resultats", Function(r) S(r, "id_examen") = V("id")), "date_creation id_participant @id_participant.nom @id_participant.pseudo points points_penalites points_max temps justes faux total xp_total date_debut date_fin tentative"))
+        Def("ex/show_examen", "id", Function() Liste(De("examens", Function(r) S(r, "id") = Arg("id")), XCOLS))
+        Def("ex/show_examens", "c a", Function() Liste(De("examens", Function(r) Compte(r) AndAlso (S(r, "id_auteur") = Arg("a") OrElse CoEquipiers(Arg("a")).Contains(S(r, "id_auteur")))), XCOLS))
+        Def("ex/show_examen_resultats", "id", Function() Liste(De("resultats", Function(r) S(r, "id_examen") = Arg("id")), "date_creation id_participant @id_participant.nom @id_participant.pseudo points points_penalites points_max temps justes faux total xp_total date_debut date_fin tentative"))
         Def("ex/delete_examen", "id", Function() Supprimer("examens", "id", "resultats:id_examen"))
         ' messages
-        Def("m/show_messages_v2020", "a", Function() Liste(De("messages", Function(r) S(r, "id_auteur") = V("a") OrElse CoEquipiers(V("a")).Contains(S(r, "id_auteur"))), "id id_compte id_groupe @id_groupe.nom id_auteur id_destinataire @id_destinataire.nom message date_creation lu actif @id_auteur.nom @id_auteur.pseudo"))
+        Def("m/show_messages_v2020", "a", Function() Liste(De("messages", Function(r) S(r, "id_auteur") = Arg("a") OrElse CoEquipiers(Arg("a")).Contains(S(r, "id_auteur"))), "id id_compte id_groupe @id_groupe.nom id_auteur id_destinataire @id_destinataire.nom message date_creation lu actif @id_auteur.nom @id_auteur.pseudo"))
         Def("m/insert_message_v2020", "c g a d m", Function() S(Poser("messages", "c=id_compte g=id_groupe a=id_auteur d=id_destinataire m=message lu:0 actif:1"), "id"))
         Def("m/update_message_v2020", "id g d m e", Function() Modifier("messages", "id", "g=id_groupe d=id_destinataire m=message e=actif"))
         Def("m/delete_message_v2020", "id", Function() Supprimer("messages", "id"))
         ' teams
-        Def("e/show_equipes_v2020", "c a", Function() Liste(De("equipes", Function(r) Compte(r) AndAlso EquipeDe(r, V("a"))), "id nom date_creation id_auteur @id_auteur.nom #u mode"))
-        Def("e/show_membres_equipe_v2020", "c id op", Function() Liste(De("participants", Function(r) If(V("op") = "1", Compte(r) AndAlso Val(S(r, "niveau_acces")) <= 2 AndAlso Not Lie("e", V("id"), "u", S(r, "id")), Lie("e", V("id"), "u", S(r, "id")))), "id nom pseudo email actif tag"))
-        Def("e/show_equipe_groupes_v2020", "c id a op", Function() Liste(De("groupes", Function(r) Filtre(r, "qr", 5 + Val(V("op")), V("id"))), "id nom description actif id_auteur @id_auteur.nom #u publique #e"))
-        Def("e/show_equipe_questionnaires_v2020", "c a id op", Function() Liste(De("questionnaires", Function(r) Filtre(r, "gr", 5 + Val(V("op")), V("id"))), QCOLS))
-        Def("e/show_equipe_ressources_v2020", "c a id op", Function() Liste(De("ressources", Function(r) Filtre(r, "qg", 5 + Val(V("op")), V("id"))), RCOLS))
+        Def("e/show_equipes_v2020", "c a", Function() Liste(De("equipes", Function(r) Compte(r) AndAlso EquipeDe(r, Arg("a"))), "id nom date_creation id_auteur @id_auteur.nom #u mode"))
+        Def("e/show_membres_equipe_v2020", "c id op", Function() Liste(De("participants", Function(r) If(Arg("op") = "1", Compte(r) AndAlso Val(S(r, "niveau_acces")) <= 2 AndAlso Not EquipeDe(Ligne("equipes", Arg("id")), S(r, "id")), Lie("e", Arg("id"), "u", S(r, "id")))), "id nom pseudo email actif tag"))
+        Def("e/show_equipe_groupes_v2020", "c id a op", Function() Liste(De("groupes", Function(r) Filtre(r, "qr", 5 + Val(Arg("op")), Arg("id"))), "id nom description actif id_auteur @id_auteur.nom #u publique #e"))
+        Def("e/show_equipe_questionnaires_v2020", "c a id op", Function() Liste(De("questionnaires", Function(r) Filtre(r, "gr", 5 + Val(Arg("op")), Arg("id"))), QCOLS))
+        Def("e/show_equipe_ressources_v2020", "c a id op", Function() Liste(De("ressources", Function(r) Filtre(r, "qg", 5 + Val(Arg("op")), Arg("id"))), RCOLS))
         Def("e/insert_equipe_v2020", "c a t f", Function() S(Poser("equipes", "c=id_compte a=id_auteur t=nom f=mode"), "id"))
         Def("e/update_equipe_v2020", "e t f", Function() Modifier("equipes", "e", "t=nom f=mode"))
         Def("e/delete_equipe_v2020", "e", Function() Supprimer("equipes", "e"))
@@ -209,12 +209,12 @@ Module Serveur
         Def("e/delete_questionnaire_equipe_v2020", "e q", Function() Delier("e", "e", "q", "q"))
         Def("e/insert_ressources_equipe_v2020", "e ids", Function() Lier("e", "e", "r", "ids"))
         Def("e/delete_ressource_equipe_v2020", "e r", Function() Delier("e", "e", "r", "r"))
-        Def("e/show_ids_auteur_v2020", "c a", Function() String.Join("<br>", CoEquipiers(V("a"))))
+        Def("e/show_ids_auteur_v2020", "c a", Function() String.Join("<br>", CoEquipiers(Arg("a"))))
     End Sub
 
     ' Login: accepted (column 12 = 1) only for an active participant of an active account, neither expired.
     Function Connexion() As String
-        Dim r = De("participants", Function(x) (S(x, "identifiant") = LCase(V("u")) OrElse S(x, "email") = LCase(V("u"))) AndAlso String.Equals(S(x, "mot_de_passe"), V("p"), StringComparison.OrdinalIgnoreCase)).FirstOrDefault
+        Dim r = De("participants", Function(x) (S(x, "identifiant") = LCase(Arg("u")) OrElse S(x, "email") = LCase(Arg("u"))) AndAlso String.Equals(S(x, "mot_de_passe"), Arg("p"), StringComparison.OrdinalIgnoreCase)).FirstOrDefault
         If r Is Nothing Then Return "0"
         r("date_dernier_acces") = Maintenant()
         Dim c = Ligne("comptes", S(r, "id_compte"))
@@ -230,7 +230,7 @@ Module Serveur
 
     ' A new user: refused past the account's licence count and on a used e-mail or login.
     Function NouvelUtilisateur() As String
-        Dim c = Ligne("comptes", V("c"))
+        Dim c = Ligne("comptes", Arg("c"))
         If c Is Nothing Then Return Rep(-3, "Compte inconnu")
         If De("participants", AddressOf Compte).Count >= Val(S(c, "nb_licences")) Then Return Rep(-2, "Limite de licences atteinte")
         If Doublon("") <> "" Then Return Rep(-1, Doublon(""))
@@ -244,7 +244,7 @@ Module Serveur
 
     Function Doublon(moi As String) As String
         For Each p In {"em=email", "u=identifiant"}
-            Dim v = LCase(V(Split(p, "=")(0))), c = Split(p, "=")(1)
+            Dim v = LCase(Arg(Split(p, "=")(0))), c = Split(p, "=")(1)
             If v <> "" AndAlso v <> "-1" AndAlso De("participants", Function(r) S(r, c) = v AndAlso S(r, "id") <> moi).Any Then Return "Duplicate entry '" & v & "' for key '" & c & "'"
         Next
         Return ""
@@ -267,7 +267,7 @@ Module Serveur
     ' Exam update: "-1" leaves a field as it is; 1 = changed, 0 = nothing changed or a date it cannot read.
     Function MajExamen() As String
         For Each k In {"dd", "df"}
-            If V(k) <> "-1" AndAlso Not Date.TryParseExact(V(k), DATE_SQL, CultureInfo.InvariantCulture, DateTimeStyles.None, Nothing) Then Return Rep(0, "date")
+            If Arg(k) <> "-1" AndAlso Not Date.TryParseExact(Arg(k), DATE_SQL, CultureInfo.InvariantCulture, DateTimeStyles.None, Nothing) Then Return Rep(0, "date")
         Next
         CHANGEMENTS = 0
         Modifier("examens", "id", "t=titre q=id_questionnaire g=id_groupe xp=xp p=points d=duree dd=date_debut df=date_fin s=strict_plage tag=tag e=actif", True)
@@ -278,13 +278,13 @@ Module Serveur
 
 #Region "Generic handlers"
 
-    Function V(k As String) As String
+    Function Arg(k As String) As String
         Dim s As String = Nothing
         Return If(Q.TryGetValue(k, s), s, "")
     End Function
 
     Function Ids(k As String) As List(Of String)
-        Return Split(V(k).Replace(";", ",").Replace(" ", ","), ",").Where(Function(x) x <> "").ToList
+        Return Split(Arg(k).Replace(";", ",").Replace(" ", ","), ",").Where(Function(x) x <> "").ToList
     End Function
 
     Function T(nom As String) As DataTable
@@ -321,21 +321,21 @@ Module Serveur
     End Function
 
     Function Compte(r As DataRow) As Boolean
-        Return UCase(S(r, "id_compte")) = UCase(Trim(V("c")))
+        Return UCase(S(r, "id_compte")) = UCase(Trim(Arg("c")))
     End Function
 
     ' Rows of account c that author a owns, that are public, or that a team of a shares.
     Function Visible(r As DataRow) As Boolean
-        Return Compte(r) AndAlso (S(r, "id_auteur") = V("a") OrElse S(r, "publique") = "1" OrElse
-            Lies(Lettre(r.Table.TableName), S(r, "id"), "e").Any(Function(e) EquipeDe(Ligne("equipes", e), V("a"))))
+        Return Compte(r) AndAlso (S(r, "id_auteur") = Arg("a") OrElse S(r, "publique") = "1" OrElse
+            Lies(Lettre(r.Table.TableName), S(r, "id"), "e").Any(Function(e) EquipeDe(Ligne("equipes", e), Arg("a"))))
     End Function
 
     ' op: 1/2 linked to id (kinds xy(0)/xy(1)), 3/4 visible and not linked, 5/6 the same with a team, 7 visible and active.
     Function Filtre(r As DataRow, xy As String, op As Integer, id As String) As Boolean
-        Dim lie = Lie(Lettre(r.Table.TableName), S(r, "id"), If(op >= 5, "e", xy(1 - op Mod 2)), id)
+        Dim lien = Lie(Lettre(r.Table.TableName), S(r, "id"), If(op >= 5, "e", xy(1 - op Mod 2)), id)
         Select Case op
-            Case 1, 2, 5 : Return Compte(r) AndAlso lie
-            Case 3, 4, 6 : Return Visible(r) AndAlso Not lie
+            Case 1, 2, 5 : Return Compte(r) AndAlso lien
+            Case 3, 4, 6 : Return Visible(r) AndAlso Not lien
             Case 7 : Return Visible(r) AndAlso S(r, "actif") = "1"
         End Select
         Return Visible(r)
@@ -366,15 +366,15 @@ Module Serveur
     Function Lier(x As String, kx As String, y As String, ky As String) As Integer
         Dim n = 0
         For Each idy In Ids(ky)
-            If Lie(x, V(kx), y, idy) Then Continue For
-            If Split(TYPES_LIENS).Contains(x & y) Then T("liens").Rows.Add(x & y, V(kx), idy, "") Else T("liens").Rows.Add(y & x, idy, V(kx), "")
+            If Lie(x, Arg(kx), y, idy) Then Continue For
+            If Split(TYPES_LIENS).Contains(x & y) Then T("liens").Rows.Add(x & y, Arg(kx), idy, "") Else T("liens").Rows.Add(y & x, idy, Arg(kx), "")
             n += 1
         Next
         Return n
     End Function
 
     Function Delier(x As String, kx As String, y As String, ky As String) As Integer
-        Return Retirer(LiensDe(x, V(kx), y, V(ky)))
+        Return Retirer(LiensDe(x, Arg(kx), y, Arg(ky)))
     End Function
 
     Function Retirer(lignes As IEnumerable(Of DataRow)) As Integer
@@ -392,7 +392,7 @@ Module Serveur
             If p.Contains(":") Then
                 c = Split(p, ":")(0) : v = Split(p, ":")(1)
             Else
-                c = Split(p, "=")(1) : v = V(Split(p, "=")(0))
+                c = Split(p, "=")(1) : v = Arg(Split(p, "=")(0))
                 If sautMoinsUn AndAlso v = "-1" Then Continue For
             End If
             If c = "id_compte" Then v = UCase(Trim(v))
@@ -404,7 +404,7 @@ Module Serveur
 
     ' Insert, or with cle ("param=colonne ...") update the row those keys name (insert when none).
     Function Poser(table As String, map As String, Optional cle As String = "") As DataRow
-        Dim r = If(cle = "", Nothing, Lignes(table).FirstOrDefault(Function(x) Split(cle).All(Function(p) S(x, Split(p, "=")(1)) = V(Split(p, "=")(0)))))
+        Dim r = If(cle = "", Nothing, Lignes(table).FirstOrDefault(Function(x) Split(cle).All(Function(p) S(x, Split(p, "=")(1)) = Arg(Split(p, "=")(0)))))
         If r Is Nothing Then
             r = T(table).NewRow
             If cle = "" Then r("id") = Lignes(table).Select(Function(x) CInt(Val(S(x, "id")))).DefaultIfEmpty(0).Max + 1
@@ -429,7 +429,7 @@ Module Serveur
     ' ("table:colonne ..." holding the id).
     Function Supprimer(table As String, cle As String, Optional enfants As String = "") As Integer
         Dim n = 0
-        For Each r In Ids(cle).Select(Function(id) Ligne(table, id)).Where(Function(x) x IsNot Nothing AndAlso (V("c") = "" OrElse Compte(x))).ToList
+        For Each r In Ids(cle).Select(Function(id) Ligne(table, id)).Where(Function(x) x IsNot Nothing AndAlso (Arg("c") = "" OrElse Compte(x))).ToList
             Dim id = S(r, "id"), l = Lettre(table)
             Retirer(De("liens", Function(k) (S(k, "t")(0) = l AndAlso S(k, "a") = id) OrElse (S(k, "t")(1) = l AndAlso S(k, "b") = id)))
             For Each e In Split(enfants).Where(Function(x) x <> "")
@@ -464,7 +464,7 @@ Module Serveur
                 Case "@nb_participants" : v = Lies("g", S(r, "id_groupe"), "u").Count
                 Case "@nb_resultats" : v = De("resultats", Function(x) S(x, "id_examen") = id).Count
                 Case "@groupes" : v = String.Join(", ", Lies("u", id, "g").Select(Function(g) S(Ligne("groupes", g), "nom")))
-                Case "@commentaire" : v = S(LiensDe("g", V("g"), "u", id).FirstOrDefault, "commentaire")
+                Case "@commentaire" : v = S(LiensDe("g", Arg("g"), "u", id).FirstOrDefault, "commentaire")
                 Case Else : v = S(r, c)
             End Select
         End If
