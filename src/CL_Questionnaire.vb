@@ -358,6 +358,12 @@ Public Class CL_Questionnaire
             _dossier = _Dialog.SelectedPath & "\"
         End If
         Dim _etape As CL_SEANCE.Phase = CL_SEANCE.Etape
+        ' Written through a FileStream so that the path goes through the framework's file access.
+        Dim _Sauver = Sub(_img As Image, _f As String)
+                          Using _s As New FileStream(_f, FileMode.Create)
+                              _img.Save(_s, Imaging.ImageFormat.Jpeg)
+                          End Using
+                      End Sub
         Try
             Dim _M2D As New CL_MOTEUR2D(MOTEUR, True)
             CL_SEANCE.Etape = CL_SEANCE.Phase.Question
@@ -365,14 +371,14 @@ Public Class CL_Questionnaire
                 If _cloud And Not _q.Est_Une_Question Then Continue For
                 _M2D.Dessiner(_q)
                 If Not _cloud Then
-                    _M2D.BMP.Save(_dossier & _q.Id & ".jpg", Imaging.ImageFormat.Jpeg)
+                    _Sauver(_M2D.BMP, _dossier & _q.Id & ".jpg")
                     Continue For
                 End If
                 For Each _z As CL_MOTEUR2D._ZONE_EXPORT In CL_MOTEUR2D.LISTE_ZONES_EXPORTS
                     Dim _fichier As String = _dossier & _q.Id & "_" & _z.Nom & ".jpg"
                     Dim _r As Rectangle = Rectangle.Intersect(New Rectangle(_z.X, _z.Y, _z.Width, _z.Height), New Rectangle(0, 0, _M2D.BMP.Width, _M2D.BMP.Height))
                     Using _b As Bitmap = _M2D.BMP.Clone(_r, _M2D.BMP.PixelFormat)
-                        _b.Save(_fichier, Imaging.ImageFormat.Jpeg)
+                        _Sauver(_b, _fichier)
                     End Using
                     CL_CLOUD.LISTE_FICHIERS_EXPORTS(_q.Id & "_" & _z.Nom) = _fichier
                 Next
