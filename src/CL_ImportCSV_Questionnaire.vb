@@ -355,6 +355,7 @@ Public Class CL_ImportCSV_Questionnaire
                 If ques.Categorie.Contains("-") Then
                     _categorie_id = Trim(Split(ques.Categorie, "-").First)
                     _categorie_titre = Trim(Split(ques.Categorie, "-").Last)
+                    ques.Categorie = _categorie_id
                 End If
                 ' Categories are keyed by id only. The first question with a given id sets its
                 ' title, and titles on later questions with that id are ignored.

@@ -24,6 +24,7 @@ Public Class FormRemoteVirtuel
     End Sub
 
     Private Sub Obj_Zt_Numero_ValueChanged(sender As Object, e As System.EventArgs) Handles Obj_Zt_Numero.ValueChanged
+        If Not Me.IsHandleCreated Then Exit Sub ' valeur du concepteur, avant Load
         CL_Variables.Virtuel_Telecommande.Remove(Numero)
         Numero = CInt(Obj_Zt_Numero.Value)
         CL_Variables.Virtuel_Telecommande.Add(Numero)

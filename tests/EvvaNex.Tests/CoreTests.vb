@@ -1,5 +1,9 @@
 ' Règles de CL_INI, CL_LANGUAGE et CL_Outils (une seule classe : les modules sont partagés).
 Public Class CoreTests
+    Public Sub New()
+        Programme.Preparer()
+    End Sub
+
     <Fact>
     Public Sub Ini_Ecrit_Enregistre_Et_Relit()
         Dim Nom As String = CL_INI.Nom_Fichier_Configuration, Old As String = CL_INI.Nom_Fichier_Configuration_Old
