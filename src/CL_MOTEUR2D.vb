@@ -461,7 +461,7 @@ Public Class CL_MOTEUR2D
                     Dim img As Bitmap = _IMG_modifier
                     ' A missing file falls back to the edit icon.
                     If IO.File.Exists(Questionnaire_Chemin & _idQuiz.Select_Reponse(N).Image.NomFichier) Then
-                        img = Image.FromFile(Questionnaire_Chemin & _idQuiz.Select_Reponse(N).Image.NomFichier)
+                        img = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Questionnaire_Chemin & _idQuiz.Select_Reponse(N).Image.NomFichier)))
                     End If
                     Dim zo As Rectangle = New Rectangle(0, 0, img.Width, img.Height)
                     ' An empty selection uses the whole picture.
@@ -2091,7 +2091,7 @@ Public Class CL_MOTEUR2D
     ' ///////////////////////////////////////////////////////////////////////////////////////////////
     Private Function Charger_Image_Question(ByVal _idQuiz As CL_QUIZ) As Bitmap
         ' Returns Nothing when the file is missing; the log line is written only if a file name
-        ' was set. Image.FromFile keeps the file open for as long as the image exists.
+        ' was set. The image is read from the file's bytes, so the file is not kept open.
         Dim _nFctName As String = New StackFrame().GetMethod().Name
         Charger_Image_Question = Nothing
         Try
@@ -2099,7 +2099,7 @@ Public Class CL_MOTEUR2D
             Questionnaire_Chemin & _idQuiz.Slide_Fichier.NomFichier
 
             If IO.File.Exists(imgPath) Then
-                Charger_Image_Question = Image.FromFile(imgPath)
+                Charger_Image_Question = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(imgPath)))
             Else
                 If Trim(_idQuiz.Slide_Fichier.NomFichier) <> "" Then LOGS_ADD("Fichier Slide introuvable : " & imgPath, "")
             End If

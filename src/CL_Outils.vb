@@ -137,7 +137,9 @@ Public Module CL_Outils
     Public Function CopyFromClipboard(ByVal chemin As String) As String
         Try
             Using I As Image = Clipboard.GetImage()
-                I.Save(chemin, Imaging.ImageFormat.Jpeg)
+                Using S As Stream = File.Create(chemin)
+                    I.Save(S, Imaging.ImageFormat.Jpeg)
+                End Using
             End Using
             Return ""
         Catch ex As Exception

@@ -172,6 +172,8 @@ Public Class CL_QUIZ
                     ' ShowDialog blocks until the window closes.
                     Dim YOUTUBE_VIDEO_ENTRE As New FormVideo(Media, True)
                     YOUTUBE_VIDEO_ENTRE.ShowDialog()
+                ElseIf Media.isPhoto Then
+                    Call New FormPhoto(Media, True).ShowDialog()
                 Else
                     Dim YOUTUBE_VIDEO_ENTRE As New FormYoutube(Media, True)
                     YOUTUBE_VIDEO_ENTRE.ShowDialog()

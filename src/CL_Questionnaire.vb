@@ -148,8 +148,8 @@ Public Class CL_Questionnaire
             ' The questions are added to the current questionnaire, which keeps its file.
             Lecture_Fichier_Questionnaire(True, _Dialog.FileName)
         Else
-            Questionnaire_NomFichier = Split(_Dialog.FileName, "\").Last
-            Questionnaire_Chemin = Replace(_Dialog.FileName, Questionnaire_NomFichier, "")
+            Questionnaire_NomFichier = Path.GetFileName(_Dialog.FileName)
+            Questionnaire_Chemin = Path.GetDirectoryName(_Dialog.FileName)
             Lecture_Fichier_Questionnaire(False)
         End If
     End Sub
@@ -190,7 +190,7 @@ Public Class CL_Questionnaire
             For Each _c As CL_Categorie In _d.Categories
                 If Not Liste_Categories.ContainsKey(_c.Id) Then Liste_Categories.Add(_c.Id, _c)
             Next
-            _Copier_Ressources(_d.Questions, Nothing, Replace(_fichier, Split(_fichier, "\").Last, ""), Questionnaire_Chemin)
+            _Copier_Ressources(_d.Questions, Nothing, Path.GetDirectoryName(_fichier) & "\", Questionnaire_Chemin)
             QUESTIONNAIRE_MODIFIE = True
         Else
             Liste_Questionnaires_Recents.Add(_fichier)
@@ -223,10 +223,11 @@ Public Class CL_Questionnaire
             Dim _Dialog As New SaveFileDialog
             _Dialog.Title = "Enregistrer le questionnaire"
             _Dialog.Filter = "Questionnaires|*" & _EXTENSION
+            _Dialog.SupportMultiDottedExtensions = True
             _Dialog.InitialDirectory = Questionnaire_Chemin
             If _Dialog.ShowDialog() <> DialogResult.OK Then Exit Sub
-            Questionnaire_NomFichier = Split(_Dialog.FileName, "\").Last
-            Questionnaire_Chemin = Replace(_Dialog.FileName, Questionnaire_NomFichier, "")
+            Questionnaire_NomFichier = Path.GetFileName(_Dialog.FileName)
+            Questionnaire_Chemin = Path.GetDirectoryName(_Dialog.FileName)
         End If
         CL_INI.ECRIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire", Questionnaire_Chemin & Questionnaire_NomFichier)
         CL_INI.ECRIRE("AUTEUR_RECENT", "NOM", Auteur)
@@ -340,7 +341,7 @@ Public Class CL_Questionnaire
     Public Sub _FIN_SEANCE_GENERATION_RAPPORT()
         Dim _dossier As String = If(Trim(Rapport_Chemin) = "", Chemin_Application, Rapport_Chemin)
         If Right(_dossier, 1) <> "\" Then _dossier &= "\"
-        MOTEUR.RAPPORT._Generer(_dossier & CL_Outils.Generer_DateFichier()(0) & "_" & Split(Questionnaire_NomFichier, ".").First & ".html", False)
+        MOTEUR.RAPPORT._Generer(_dossier & CL_Outils.Generer_DateFichier()(0) & "_" & Split(Path.GetFileName(Questionnaire_NomFichier), ".").First & ".html", False)
     End Sub
 
     ''' <summary>

@@ -161,9 +161,14 @@ Public Class CL_SEANCE
 
             If _Fichier_Correct = False Then
                 MsgBox(CL_LANGUAGE.MSG(8307), MsgBoxStyle.Critical, CL_LANGUAGE.MSG(8306))
-                CL_Variables.Groupe_NomFichier = ""
+                CL_Variables.Seance_NomFichier = ""
                 Exit Sub
             End If
+
+            ' The séance loads the three files it names, as the recovery does.
+            If Trim(CL_Variables.Questionnaire_NomFichier) <> "" Then QUESTIONNAIRE.Lecture_Fichier_Questionnaire(False)
+            If Trim(CL_Variables.Groupe_NomFichier) <> "" Then GROUPE.Charger_Fichier()
+            If Trim(CL_Variables.Profil_NomFichier) <> "" Then PROFILS._Charger_Fichier("")
 
             CL_INI.ENREGISTRER()
             CL_Groupe._Reinitialisation_Votes()

@@ -347,8 +347,7 @@ Public Class FormCloud_EQUIPES
             If FORM.Obj_Equipes_Liste.SelectedItems.Count = 0 Then Exit Sub
             Dim idEquipe As Integer = CInt(FORM.Obj_Equipes_Liste.SelectedItems(0).SubItems(1).Text)
             Dim Titre As String = FORM.Obj_Equipes_Liste.SelectedItems(0).SubItems(2).Text
-            ' Equipe is passed as the listing mode of the questionnaire picker.
-            Dim FORM_Select As New FormCloud_AssocierQuestionnaires(idEquipe, CL_CLOUD_SQL.ENUM_SELECT_Liste_Questionnaire.Equipe, Titre)
+            Dim FORM_Select As New FormCloud_AssocierQuestionnaires(idEquipe, CL_CLOUD_SQL.ENUM_SELECT_Liste_Questionnaire.NotEquipe, Titre)
             FORM_Select.ShowDialog()
             If FORM_Select.Resultat > 0 Then Afficher_Liste_Questionnaires()
         Catch ex As Exception

@@ -139,7 +139,8 @@ Partial Public Class FormImage
         ' Shown handler checks.
         If IO.File.Exists(CL_Variables.Questionnaire_Chemin & _imgSrc.NomFichier) Then
             InitializeComponent()
-            BMP_SRC = Image.FromFile(CL_Variables.Questionnaire_Chemin & _imgSrc.NomFichier)
+            _Zone = _imgSrc
+            BMP_SRC = Image.FromStream(New MemoryStream(File.ReadAllBytes(CL_Variables.Questionnaire_Chemin & _imgSrc.NomFichier)))
             dimensionImageVoulue = _dd
             zoneSelection = New Rectangle(0, 0, dimensionImageVoulue.Width, dimensionImageVoulue.Height)
         End If
@@ -209,7 +210,10 @@ Partial Public Class FormImage
     End Sub
 
     Private Sub Obj_Bt_Enregistrer_Click(sender As System.Object, e As System.EventArgs) Handles Obj_Bt_Enregistrer.Click
-        Return
+        ' The crop in source pixels, as drawn in the preview.
+        _Zone.ZoneSelectionnee = New Rectangle(zoneSelection.X, zoneSelection.Y, zoneSelection.Width * zoom, zoneSelection.Height * zoom)
+        CL_Questionnaire.QUESTIONNAIRE_MODIFIE = True
+        Me.Close()
     End Sub
 
     Private Sub FormImage_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load

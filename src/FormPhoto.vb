@@ -21,8 +21,8 @@ Public Class FormPhoto
             Me.Close()
             Exit Sub
         End If
-        ' Image.FromFile keeps the file open while the image is in use.
-        Obj_Photo.Image = Image.FromFile(Questionnaire_Chemin & url)
+        ' Read through the file API so the path's separators are mapped; the file is not kept open.
+        Obj_Photo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Questionnaire_Chemin & url)))
     End Sub
 
     Private Sub Obj_Photo_Click(sender As Object, e As EventArgs) Handles Obj_Photo.Click

@@ -526,15 +526,15 @@ Partial Public Class FormPrincipal
                 .Visible = CL_Variables.Liste_Seances_Recentes.Count > 0
                 ' Session slots set Text only when visible. The group and profile slots set Text
                 ' whenever the entry exists, even when hidden by DesactiverRecepteur.
-                If .Visible Then .Text = "1. " & CL_Variables.Liste_Seances_Recentes(CL_Variables.Liste_Seances_Recentes.Count - 1)
+                If .Available Then .Text = "1. " & CL_Variables.Liste_Seances_Recentes(CL_Variables.Liste_Seances_Recentes.Count - 1)
             End With
             With MENU_RECENTS_SEANCES2
                 .Visible = CL_Variables.Liste_Seances_Recentes.Count > 1
-                If .Visible Then .Text = "2. " & CL_Variables.Liste_Seances_Recentes(CL_Variables.Liste_Seances_Recentes.Count - 2)
+                If .Available Then .Text = "2. " & CL_Variables.Liste_Seances_Recentes(CL_Variables.Liste_Seances_Recentes.Count - 2)
             End With
             With MENU_RECENTS_SEANCES3
                 .Visible = CL_Variables.Liste_Seances_Recentes.Count > 2
-                If .Visible Then .Text = "3. " & CL_Variables.Liste_Seances_Recentes(CL_Variables.Liste_Seances_Recentes.Count - 3)
+                If .Available Then .Text = "3. " & CL_Variables.Liste_Seances_Recentes(CL_Variables.Liste_Seances_Recentes.Count - 3)
             End With
 
             'menu recents groupes

@@ -275,7 +275,7 @@ Partial Public Class FormQuiz
 
 
     'ACTIVER / DESACTIVER
-    Private Sub ActiverToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles MENU_CONTEX_Activer_Question.Click
+    Private Sub ActiverToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles MENU_CONTEX_Activer_Question.Click, MENU_MODIFIER_ACTIVER.Click
         FCT._Menu_Activer()
     End Sub
 

@@ -149,15 +149,20 @@ Partial Public Class FormQuiz
         End With
     End Sub
 
-    Private Sub Obj_Bt_Regenerer_Tags_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Obj_Bt_Regenerer_Tags_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Bt_Regenerer_Tags.Click
         ' Only Yes regenerates. No and Cancel leave the tags untouched.
         If MsgBox("La régénération des tags du questionnaire rendra impossible la correspondance avec les rapports précédents. Êtes-vous sûr de vouloir continuer ?", MsgBoxStyle.YesNoCancel, "EvvaNex - Régénération Tags") = MsgBoxResult.Yes Then
             Call CL_Questionnaire.Regenerer_Tous_Tags()
-            ' The list is redrawn so it shows the new tags.
+            ' The thumbnails are keyed by tag, so they are rebuilt before the list is redrawn.
+            FCT.Générer_Miniatures(True)
             Call FCT.Afficher_Questions_Dans_La_Liste()
             ' Marks the questionnaire as changed so the regenerated tags count as unsaved work.
             CL_Questionnaire.QUESTIONNAIRE_MODIFIE = True
         End If
+    End Sub
+
+    Private Sub Obj_Bt_Titre_Proprietes_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Titre_Proprietes.Click
+        FCT.Modifier_Style(MOTEUR.SEANCE.QUESTIONNAIRE.Titre, True)
     End Sub
 
     Private Sub Obj_Zt_Questionnaire_Difficulte_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Zt_Questionnaire_Difficulte.SelectedIndexChanged

@@ -282,7 +282,7 @@ Public Class FormSeanceRecup
                             ' Each header sets the file name and folder first, since the load call
                             ' that follows takes no path.
                             If Ligne.Contains("## QUIZ =") Then
-                                Dim _Chemin As String = Split(Ligne, "=").Last
+                                Dim _Chemin As String = Trim(Split(Ligne, "=").Last)
                                 CL_Variables.Questionnaire_NomFichier = Split(_Chemin, "\").Last
                                 ' The folder is the path with the file name removed, e.g.
                                 ' C:\Quiz\Test.ulti leaves C:\Quiz\ with its trailing backslash.
@@ -293,7 +293,7 @@ Public Class FormSeanceRecup
 
                             ElseIf Ligne.Contains("## GROUPE =") Then
 
-                                Dim _Chemin = Split(Ligne, "=").Last
+                                Dim _Chemin = Trim(Split(Ligne, "=").Last)
                                 CL_Variables.Groupe_NomFichier = Split(_Chemin, "\").Last
                                 CL_Variables.Groupe_Chemin = Replace(_Chemin, CL_Variables.Groupe_NomFichier, "")
 
@@ -302,7 +302,7 @@ Public Class FormSeanceRecup
 
                             ElseIf Ligne.Contains("## PROFIL =") Then
 
-                                Dim _Chemin = Split(Ligne, "=").Last
+                                Dim _Chemin = Trim(Split(Ligne, "=").Last)
                                 CL_Variables.Profil_NomFichier = Split(_Chemin, "\").Last
                                 CL_Variables.Profil_Chemin = Replace(_Chemin, CL_Variables.Profil_NomFichier, "")
 
@@ -313,7 +313,7 @@ Public Class FormSeanceRecup
                                 ' This split expects ", " between tags. Tags absent from the
                                 ' loaded quiz are skipped, so the session list can be shorter than
                                 ' the recorded order.
-                                Dim _Ordre As String() = Split(Split(Ligne, "=").Last, ", ")
+                                Dim _Ordre As String() = Split(Trim(Split(Ligne, "=").Last), ", ")
 
                                 For Each _ID_POS As String In _Ordre
                                     Dim _Question As CL_QUIZ = CL_Questionnaire.Trouver_Question_A_Partir_TagCode(_ID_POS)

@@ -117,7 +117,7 @@ Public Class _CL_PortSerie
 
         Try
 
-            _SAVE = New IO.StreamWriter(_NomFichier_Flag, _append)
+            _SAVE = New IO.StreamWriter(_NomFichier_Flag, _append) With {.AutoFlush = True}
             _SAVE.WriteLine("## ###################################################################################### ##")
             _SAVE.WriteLine("# Configuration")
             _SAVE.WriteLine("## ###################################################################################### ##")

@@ -100,7 +100,7 @@ Module Serveur
         Console.WriteLine(code & " " & chemin & " -> " & Left(reponse, 200))
         Dim octets = New UTF8Encoding(False).GetBytes(reponse)
         ctx.Response.StatusCode = code
-        ctx.Response.ContentType = "text/plain; charset=utf-8"
+        ctx.Response.ContentType = If(chemin.StartsWith("/sql/stats/"), "text/html", "text/plain") & "; charset=utf-8"
         ctx.Response.ContentLength64 = octets.Length
         ctx.Response.OutputStream.Write(octets, 0, octets.Length)
         ctx.Response.Close()
@@ -147,9 +147,14 @@ Module Serveur
         Def("u/delete_utilisateurs_v2020", "c ids", Function() Rep(Supprimer("participants", "ids"), ""))
         Def("u/update_utilisateur_code_v2020", "id", Function() Modifier("participants", "id", "mot_de_passe:" & CSTRMD5("1234" & MD5_CODE)))
         Def("u/show_participant_v2020", "e", Function() Liste(De("participants", Function(r) S(r, "email") = LCase(Arg("e"))), "id id_compte email pseudo nom niveau_acces date_creation date_dernier_acces date_abonnement date_expiration actif @id_compte.nom"))
-        Def("u/show_participants_v2020", "c g", Function() Liste(De("participants", Function(r) Compte(r) AndAlso (Val(Arg("g")) <= 0 OrElse Lie("g", Arg("g"), "u", S(r, "id")))), "id nom pseudo email date_dernier_acces actif niveau_acces"))
+        Def("u/show_participants_v2020", "c g", Function() Liste(De("participants", Function(r) Compte(r) AndAlso Not Lie("g", Arg("g"), "u", S(r, "id"))), "id nom pseudo email date_dernier_acces actif niveau_acces"))   ' candidates for group g
         Def("a/stats_connexions_v2020", "c a", AddressOf Connectes)
-        Def("u/show_participants_du_questionnaire_v2020", "q", Function() Liste(De("participants", Function(r) Lies("q", Arg("q"), "g").Any(Function(g) Lie("g", g, "u", S(r, "id")))), P13))
+        ' the statistics pages a browser opens (FormCloud's "Voir statistiques" buttons)
+        For Each p In {"questionnaire a q g", "questionnaire_groupe a q g", "questionnaire_participant q u"}
+            Dim cles = p.Substring(p.IndexOf(" ") + 1)
+            Def("stats/stats_" & Split(p)(0) & "_v2020", cles, Function() "<html><body><h1>Statistiques</h1><p>" & String.Join(", ", Split(cles).Select(Function(k) k & "=" & Arg(k))) & "</p></body></html>")
+        Next
+        Def("u/show_participants_du_questionnaire_v2020", "q", Function() Liste(De("participants", Function(r) Lies("q", Arg("q"), "g").Any(Function(g) Lie("g", g, "u", S(r, "id")))), P13 & " @groupes @nb_reset"))
         Def("u/show_participants_du_groupe_v2020", "g", Function() Liste(De("participants", Function(r) Lie("g", Arg("g"), "u", S(r, "id"))), P13))
         ' groups
         Def("g/show_groupes_v2020", "c a id op", Function() Liste(De("groupes", Function(r) Filtre(r, "qr", Val(Arg("op")), Arg("id"))), GCOLS))
@@ -463,7 +468,8 @@ Module Serveur
                 Case "@nb_inscrits" : v = Lies("q", id, "g").SelectMany(Function(g) Lies("g", g, "u")).Distinct.Count
                 Case "@nb_participants" : v = Lies("g", S(r, "id_groupe"), "u").Count
                 Case "@nb_resultats" : v = De("resultats", Function(x) S(x, "id_examen") = id).Count
-                Case "@groupes" : v = String.Join(", ", Lies("u", id, "g").Select(Function(g) S(Ligne("groupes", g), "nom")))
+                Case "@groupes" : v = String.Join(", ", Lies("u", id, "g").Where(Function(g) Arg("q") = "" OrElse Lie("g", g, "q", Arg("q"))).Select(Function(g) S(Ligne("groupes", g), "nom")))
+                Case "@nb_reset" : v = "0"   ' resets happen on the mobile platform, not stored here
                 Case "@commentaire" : v = S(LiensDe("g", Arg("g"), "u", id).FirstOrDefault, "commentaire")
                 Case Else : v = S(r, c)
             End Select
