@@ -85,6 +85,6 @@ Public Class FormConfigTel
         Obj_Zt_IdBoitier.Text = _CL_PARAMETRES.IdBoitier.ToString()
     End Sub
     Private Sub FormConfigTel_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
-        MOTEUR.COM._Transmission_Capture = False
+        MOTEUR.COM._Transmission_Capture = False : Obj_Timer.Enabled = False ' the closed dialog lives on: its timer would drain the queue
     End Sub
 End Class

@@ -54,7 +54,7 @@ Public Class FormConnect
                 Me.Close()
             Else
                 CL_CLOUD.COMPTE_ID = ""
-                MsgBox(IIf(CL_CLOUD_SQL._ERR_CONNEXION <> "", CL_CLOUD_SQL._ERR_CONNEXION, "Connexion refusée."), vbExclamation, CL_Variables.Evvanex)
+                MsgBox(IIf(CL_CLOUD_SQL._ERR_CONNEXION <> "", CL_CLOUD_SQL._ERR_CONNEXION, CL_LANGUAGE.MSG(22080)), vbExclamation, CL_Variables.Evvanex)
             End If
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical, CL_Variables.Evvanex)

@@ -236,6 +236,6 @@ Public Class FormRemoteCalibrage
 
 
     Private Sub FormRemoteCalibrage_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
-        MOTEUR.COM._Transmission_Capture = False
+        MOTEUR.COM._Transmission_Capture = False : Obj_Timer.Enabled = False ' the closed dialog lives on: its timer would drain the queue
     End Sub
 End Class

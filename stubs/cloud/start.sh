@@ -13,8 +13,10 @@ id ftpvirt >/dev/null 2>&1 || useradd -r -s /usr/sbin/nologin ftpvirt
 rm -f "$W/pureftpd.passwd" "$W/pureftpd.pdb"
 mono "$EXE" --ftp "$DATA" | while read -r U P; do
   mkdir -p "$W/ftp/$U"
-  printf '%s\n%s\n' "$P" "$P" | pure-pw useradd "$U" -u ftpvirt -d "$W/ftp/$U" -f "$W/pureftpd.passwd" -F "$W/pureftpd.pdb" -m >/dev/null
+  # pure-pw's own argon2 hash costs seconds per login: a crypt(3) SHA-512 hash, in pure-pw's line format
+  echo "$U:$(openssl passwd -6 "$P"):$(id -u ftpvirt):$(id -g ftpvirt)::$W/ftp/$U/./::::::::::::" >>"$W/pureftpd.passwd"
 done
+pure-pw mkdb "$W/pureftpd.pdb" -f "$W/pureftpd.passwd"
 chown -R ftpvirt: "$W/ftp"
 pure-ftpd -l puredb:"$W/pureftpd.pdb" -S 127.0.0.1,"$FTP" -p "${PASV_PORTS:-30000:30009}" -E -4 -B -g "$W/pureftpd.pid"
 nohup mono "$EXE" "$HTTP" "$DATA" >"$W/cloud.log" 2>&1 &
