@@ -462,6 +462,8 @@ Partial Public Class FormQuiz
 #Region "QUESTION IDENTIFICATEUR"
 
     Private Sub Obj_Bt_Generer_Code_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Generer_Code.Click
+        ' The box takes the focus so that its TextChanged handler stores the new tag in the question.
+        Obj_Zt_Question_Code.Focus()
         Obj_Zt_Question_Code.Text = CL_Questionnaire.Generer_Tag()
         CL_Questionnaire.QUESTIONNAIRE_MODIFIE = True
     End Sub
@@ -472,6 +474,8 @@ Partial Public Class FormQuiz
         If Obj_Zt_Question_Code.Focused = False Or CL_Questionnaire.QuestionCourante Is Nothing Then Exit Sub
         ' The tag is stored trimmed. An empty box gives an empty tag.
         CL_Questionnaire.QuestionCourante.Tag = Trim(Obj_Zt_Question_Code.Text)
+        ' The list items and thumbnails are keyed by tag, so the list is rebuilt on the new one.
+        FCT.Raffraichir_Liste(Obj_Liste_Miniatures.SelectedIndices(0), False)
         CL_Questionnaire.QUESTIONNAIRE_MODIFIE = True
     End Sub
 

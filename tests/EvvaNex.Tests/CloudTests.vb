@@ -21,9 +21,8 @@ Public Class CloudTests
                                              Dim t = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                              If t Is Nothing Then Return repondre IsNot Nothing AndAlso repondre(f)
                                              vus.Add(CStr(t.GetValue(f)))
-                                             Dim b = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) oui AndAlso x.DialogResult = DialogResult.Yes)
-                                             If b IsNot Nothing Then b.PerformClick()
-                                             Return b IsNot Nothing
+                                             If oui Then f.DialogResult = DialogResult.Yes
+                                             Return oui
                                          End Function)
         Return vus
     End Function
@@ -132,7 +131,7 @@ Public Class CloudTests
                     Assert.Equal({"L'utilisateur a été créé.", "Vous avez atteint la limite autorisée."}, vus)
                     Assert.Equal(n + 1, l.Obj_Liste.Items.Count)
                     Assert.Null(Participant("licence2"))
-                    l.Obj_Liste.Parent.Controls.OfType(Of TextBox).First(Function(t) t.MaxLength = 32).Text = "licence"
+                    l.Obj_Liste.Parent.Controls.OfType(Of TextBox).Last().Text = "licence"     ' the filter bar's search box
                     Assert.Equal({"licence1"}, l.Obj_Liste.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
                     l.Obj_Liste.Items(0).Selected = True
                     l.Obj_Zt_Nom.Text = "Licence Un" : l.Obj_Zt_Code.Text = "secret"

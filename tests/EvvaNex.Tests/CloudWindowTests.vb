@@ -46,16 +46,24 @@ Public Class CloudWindowTests
         Next
         Assert.True(Nuage.Connecter())
         Assert.True(Programme.Attendre(Function() Programme.Fenetre.MENU_CLOUD_GERER.Enabled))
-        Dim erreur As Exception = Nothing
+        Dim erreur As Exception = Nothing, pilote As Boolean = False
         Programme.Avec_Dialogues(Sub() Programme.Fenetre.MENU_CLOUD_GERER.PerformClick(),
                                  Function(f)
+                                     If pilote Then Return True ' agir answers the dialogs it opens
                                      If Not TypeOf f Is FormCloud Then Return False
-                                     Try
-                                         agir(CType(f, FormCloud))
-                                     Catch ex As Exception
-                                         erreur = ex
-                                     End Try
-                                     CType(f, FormCloud).Obj_Bt_Quitter.PerformClick()
+                                     Dim fc = CType(f, FormCloud)
+                                     Dim piloter As Action = Sub()
+                                                                 pilote = True
+                                                                 Try
+                                                                     agir(fc)
+                                                                 Catch ex As Exception
+                                                                     erreur = ex
+                                                                 End Try
+                                                                 pilote = False
+                                                                 fc.Obj_Bt_Quitter.PerformClick()
+                                                             End Sub
+                                     ' Seen from Load (it pumps the messages): wait for Shown, which loads the first list.
+                                     If fc.Obj_Patience_Progress.Maximum = 0 Then piloter() Else AddHandler fc.Shown, Sub() piloter()
                                      Return True
                                  End Function)
         If erreur IsNot Nothing Then Throw New Exception(erreur.Message, erreur)
@@ -99,16 +107,18 @@ Public Class CloudWindowTests
     Private Shared Function Associer(ParamArray ids() As Integer) As Func(Of Form, Boolean)
         Return Dialogue(Of FormCloud_Associer)(Sub(a)
                                                    For Each i In a.Obj_Liste.Items.Cast(Of ListViewItem).Where(Function(x) ids.Contains(CInt(x.Text)))
-                                                       i.Checked = True : i.Selected = True
+                                                       If a.Obj_Liste.CheckBoxes Then i.Checked = True Else i.Selected = True
                                                    Next
                                                    a.Obj_Bt_Confirmer.PerformClick()
                                                End Sub)
     End Function
 
+    ' Answers Yes to a Yes/No/Cancel message box (Mono's: its accept button reads "Yes").
     Private Shared Function Oui(f As Form) As Boolean
-        Dim b = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.Yes)
-        If b IsNot Nothing Then b.PerformClick()
-        Return b IsNot Nothing
+        Dim b = TryCast(f.AcceptButton, Button)
+        If b Is Nothing OrElse b.Text <> "Yes" Then Return False
+        b.PerformClick()
+        Return True
     End Function
 
     ' Answers a file dialog as the user does: the path in the name box, then Open.
@@ -354,6 +364,7 @@ Public Class CloudWindowTests
                     Cliquer(f.Obj_Examens_Bt_Modifier, Dialogue(Of FormCloud_ModifierExamen)(Sub(d)
                                                                                                 d.Obj_Zt_Titre_Examen.Focus() : d.Obj_Zt_Titre_Examen.Text = "X6 Examen final"
                                                                                                 d.Obj_Coche_Duree.Focus() : d.Obj_Coche_Duree.Checked = True ' its 60 minutes alone
+                                                                                                Montrer(d.Obj_Bt_Parcourir_Questionnaire)
                                                                                                 Programme.Avec_Dialogues(Sub() d.Obj_Bt_Parcourir_Questionnaire.PerformClick(), Associer(q2))
                                                                                                 Programme.Avec_Dialogues(Sub() d.Obj_Bt_Parcourir_Groupe.PerformClick(), Associer(g2))
                                                                                                 d.Obj_Bt_Enregistrer.PerformClick()

@@ -34,7 +34,8 @@ Public Class GroupeTests
                    Dim z As ComboBox = Tous(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                    If z Is Nothing Then Return False
                    z.Text = chemin
-                   Tous(f).OfType(Of Button).First(Function(b) b.Visible AndAlso b.DialogResult = DialogResult.None).PerformClick()
+                   ' Un fichier existant fait demander « remplacer ? » : oui.
+                   Programme.Avec_Dialogues(Sub() Tous(f).OfType(Of Button).First(Function(b) b.Visible AndAlso b.DialogResult = DialogResult.None).PerformClick(), AddressOf Oui)
                    Return True
                End Function
     End Function
@@ -50,7 +51,7 @@ Public Class GroupeTests
     <Fact>
     Public Sub Groupe_Gerer_Enregistrer_Et_Charger()
         Dim g As String = Path.Combine(Dossier, "Classe.groupe.xml")
-        File.Delete(g) : File.Delete(g & ".old")
+        Dim fen = F : File.Delete(g) : File.Delete(g & ".old")
         Dans(Of FormGroupe)(F.MENU_GROUPE_GERER,
             Sub(fg)
                 Programme.Avec_Dialogues(Sub() fg.Obj_Bt_Nouveau.PerformClick(), AddressOf Oui)

@@ -53,6 +53,10 @@ Public Module Nuage
             Catch
             End Try
         Next
+        Try
+            Directory.Delete(_Dossier, True)
+        Catch
+        End Try
         _Dossier = Nothing
     End Sub
 

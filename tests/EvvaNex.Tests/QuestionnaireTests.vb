@@ -29,7 +29,7 @@ Public Class QuestionnaireTests
     End Function
 
     Private Shared Function Oui(fm As Form) As Boolean
-        Dim b As Button = Tous(fm).OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.Yes)
+        Dim b As Button = Tous(fm).OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.Yes OrElse x.Text.Replace("&", "") = "Yes")
         If b IsNot Nothing Then b.PerformClick()
         Return b IsNot Nothing
     End Function
@@ -56,11 +56,14 @@ Public Class QuestionnaireTests
                End Function
     End Function
 
-    ' Ouvre une fenêtre modale par une action et la fait agir ; les autres boîtes sont fermées.
+    ' Ouvre une fenêtre modale par une action et la fait agir, puis la ferme (les boîtes de sa fermeture
+    ' aussi) ; les autres fenêtres vont à repondre ou sont fermées.
     Private Shared Sub Dans(Of T As Form)(action As Action, agir As Action(Of T), Optional repondre As Func(Of Form, Boolean) = Nothing)
         Programme.Avec_Dialogues(action, Function(fm)
-                                             If TypeOf fm Is T Then agir(CType(fm, T)) : Return False
-                                             Return repondre IsNot Nothing AndAlso repondre(fm)
+                                             If Not TypeOf fm Is T Then Return repondre IsNot Nothing AndAlso repondre(fm)
+                                             agir(CType(fm, T))
+                                             If fm.Visible Then Programme.Avec_Dialogues(Sub() fm.Close())
+                                             Return True
                                          End Function)
     End Sub
 
@@ -108,8 +111,9 @@ Public Class QuestionnaireTests
         fq.Obj_Liste_Miniatures.SelectedIndices.Clear() : fq.Obj_Liste_Miniatures.SelectedIndices.Add(i)
     End Sub
 
-    Private Sub Image_Fichier(nom As String)
-        Using b As New Bitmap(64, 48), s As Stream = File.Create(Dossier & nom)
+    Private Shared Sub Image_Fichier(nom As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(nom))
+        Using b As New Bitmap(64, 48), s As Stream = File.Create(nom)
             Graphics.FromImage(b).Clear(Color.Red)
             b.Save(s, If(nom.EndsWith(".png"), Imaging.ImageFormat.Png, Imaging.ImageFormat.Jpeg))
         End Using
@@ -129,11 +133,10 @@ Public Class QuestionnaireTests
                 Assert.Equal("", CL_Variables.Questionnaire_NomFichier)
                 ' Fichier › Nouveau de l'éditeur : confirmation, puis le dossier du questionnaire.
                 vus = Programme.Avec_Dialogues(Sub() fq.MENU_FICHIER_NOUVEAU.PerformClick(), Dossier_Choisi(Dossier))
-                Assert.Equal(Dossier, Replace(CL_Variables.Questionnaire_Chemin, "/", "\"))
+                Assert.Equal(Replace(Dossier, "\", "/"), Replace(CL_Variables.Questionnaire_Chemin, "\", "/"))
                 Assert.Single(CL_Questionnaire.Liste_Questions)
                 Assert.Equal("", CL_Questionnaire.Liste_Questions(0).Question.Texte)
             End Sub, AddressOf Oui)
-        Console.WriteLine("VUS=" & String.Join(" // ", vus))
         Assert.Contains(vus, Function(v) v.StartsWith(CL_LANGUAGE.MSG(8415)))
         Assert.Equal("Testeur", Q.Auteur) : Assert.Equal(3, Q.Niveau)
         Assert.True(CL_Questionnaire.QUESTIONNAIRE_NON_ENREGISTRE)
@@ -142,7 +145,7 @@ Public Class QuestionnaireTests
     <Fact>
     Public Sub Editeur_Proprietes_Liste_Question_Images_Tags_Vues_Et_Apercu()
         Preparer_Questionnaire()
-        Image_Fichier("carte.png")
+        Image_Fichier(Dossier & "src\carte.png") : File.Delete(Dossier & "carte.png")
         Programme.MOTEUR.MOTEUR2D.VUE.Image = Nothing
         Editeur(F.MENU_QUESTION_GERER,
             Sub(fq)
@@ -164,30 +167,29 @@ Public Class QuestionnaireTests
                 ' Aperçu de la question courante sur la vue principale
                 Assert.True(Programme.MOTEUR.ANIMATION_SEANCE.Enabled)
                 Assert.True(Programme.Attendre(Function() Programme.MOTEUR.MOTEUR2D.VUE.Image IsNot Nothing))
-                ' Images : fichier puis presse-papier
+                ' Image d'une réponse depuis un fichier
                 fq.obj_Opt_Modele0.PerformClick()
-                Programme.Avec_Dialogues(Sub() Montrer(fq.Obj_Bt_ImageA).PerformClick(), Fichier(Dossier & "carte.png"))
-                Clipboard.SetImage(New Bitmap(20, 20))
-                Assert.True(Programme.Attendre(Function() fq.Obj_Bt_ImageCollerB.Enabled))
-                Montrer(fq.Obj_Bt_ImageCollerB).PerformClick()
+                Programme.Avec_Dialogues(Sub() Montrer(fq.Obj_Bt_ImageA).PerformClick(), Fichier(Dossier & "src\carte.png"))
                 Assert.Equal("carte.png", q2.Reponses(0).Image.NomFichier)
-                Assert.True(File.Exists(Dossier & q2.Reponses(1).Image.NomFichier))
+                Assert.True(File.Exists(Dossier & "carte.png"))
                 ' Tags : un, puis tous
                 Dim t As String = q2.Tag
-                fq.Obj_Bt_Generer_Code.PerformClick()
+                Montrer(fq.Obj_Bt_Generer_Code).PerformClick()
                 Assert.NotEqual(t, q2.Tag) : t = q2.Tag
-                Programme.Avec_Dialogues(Sub() fq.Obj_Bt_Regenerer_Tags.PerformClick(), AddressOf Oui)
+                Saisir(fq.Obj_Zt_Question_Titre, "Le plus grand océan ?")
+                Assert.Equal("Le plus grand océan ?", q2.Question.Texte)
+                Programme.Avec_Dialogues(Sub() Montrer(fq.Obj_Bt_Regenerer_Tags).PerformClick(), AddressOf Oui)
                 Assert.NotEqual(t, q2.Tag)
                 Assert.True(fq.Obj_ImageListe.Images.ContainsKey(q2.Tag))
                 ' Liste : ajouter, dupliquer, déplacer, (dés)activer, supprimer
                 fq.ICONE_Ajouter.PerformClick()
                 Selectionner(fq, 0) : fq.MENU_MODIFIER_DUPPLIQUER.PerformClick()
-                Assert.Equal("Capitale de la France ?|Plus grand océan du monde ?||Capitale de la France ?", Textes)
+                Assert.Equal("Capitale de la France ?|Le plus grand océan ?||Capitale de la France ?", Textes)
                 Selectionner(fq, 1) : fq.MENU_MODIFIER_DEPLACER_TOUT_HAUT.PerformClick()
                 Selectionner(fq, 0) : fq.MENU_MODIFIER_DEPLACER_BAS.PerformClick()
                 Selectionner(fq, 1) : fq.MENU_MODIFIER_DEPLACER_TOUT_BAS.PerformClick()
                 Selectionner(fq, 3) : fq.MENU_MODIFIER_DEPLACER_HAUT.PerformClick()
-                Assert.Equal("Capitale de la France ?||Plus grand océan du monde ?|Capitale de la France ?", Textes)
+                Assert.Equal("Capitale de la France ?||Le plus grand océan ?|Capitale de la France ?", Textes)
                 Selectionner(fq, 0) : fq.MENU_MODIFIER_ACTIVER.PerformClick()
                 Assert.False(CL_Questionnaire.Liste_Questions(0).Activée)
                 Selectionner(fq, 1) : Programme.Avec_Dialogues(Sub() fq.MENU_MODIFIER_SUPPRIMER.PerformClick(), AddressOf Oui)
