@@ -312,9 +312,9 @@ Public Class CL_Groupe
                         'Autorise
                     ElseIf LCase(_txt).Contains("<autorise>") Then
                         Dim _tx As String = Split(Split(_txt, ">")(1), "<").First
-                        ' Only "oui", in any case, authorises the remote. Save writes "Oui" or
-                        ' "Non".
-                        tmp_autorise = (LCase(_tx) = "oui")
+                        ' Only "oui", in any case, authorises the remote. Save writes "Oui " or
+                        ' "Non " (a space before the closing tag), hence the Trim.
+                        tmp_autorise = (LCase(Trim(_tx)) = "oui")
                         'Fin Telecommande Data Complete
                     ElseIf LCase(_txt).Contains("</telecommande>") Then
                         ' A participant is created only when its closing tag is reached, using
@@ -381,10 +381,11 @@ Public Class CL_Groupe
                 _MOTEUR.Liste_Recents_Update()
             End If
 
-            ' Every occurrence of the extension text in the lowercased path gets ".old" appended.
+            ' Every occurrence of the extension text, in any case, gets ".old" appended; the rest of the
+            ' path keeps its case (a lowercased folder is another folder on Linux).
             ' The old backup is deleted and the current file is renamed to it, so only one backup
             ' level exists.
-            Dim fichierRenomme As String = Replace(LCase(Groupe_Chemin & Groupe_NomFichier), CL_LANGUAGE.MSG(6003), CL_LANGUAGE.MSG(6003) & ".old")
+            Dim fichierRenomme As String = Replace(Groupe_Chemin & Groupe_NomFichier, CL_LANGUAGE.MSG(6003), CL_LANGUAGE.MSG(6003) & ".old", Compare:=CompareMethod.Text)
             If File.Exists(fichierRenomme) = True Then File.Delete(fichierRenomme)
             If File.Exists(Groupe_Chemin & Groupe_NomFichier) = True Then
                 Rename(Groupe_Chemin & Groupe_NomFichier, fichierRenomme)

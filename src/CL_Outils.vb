@@ -137,9 +137,7 @@ Public Module CL_Outils
     Public Function CopyFromClipboard(ByVal chemin As String) As String
         Try
             Using I As Image = Clipboard.GetImage()
-                Using S As Stream = File.Create(chemin)
-                    I.Save(S, Imaging.ImageFormat.Jpeg)
-                End Using
+                I.Save(chemin, Imaging.ImageFormat.Jpeg)
             End Using
             Return ""
         Catch ex As Exception

@@ -200,11 +200,10 @@ Public Class CL_SEANCE
             End If
 
             If LCase(_txt).Contains("<groupe>") Then
-                ' Matching is case-insensitive so the <Groupe> tag written on save is found. The
-                ' stored path is therefore lowercase, and the tag must open and close on the same
-                ' line.
-                Dim groupe_chemin As String = Split(LCase(_txt), "<groupe>").Last
-                groupe_chemin = Split(groupe_chemin, "</groupe>").First
+                ' Matching is case-insensitive so the <Groupe> tag written on save is found; the
+                ' path keeps its case. The tag must open and close on the same line.
+                Dim groupe_chemin As String = Split(_txt, "<groupe>", -1, CompareMethod.Text).Last
+                groupe_chemin = Split(groupe_chemin, "</groupe>", -1, CompareMethod.Text).First
                 CL_Variables.Groupe_NomFichier = Split(Trim(groupe_chemin), "\").Last
                 CL_Variables.Groupe_Chemin = Replace(groupe_chemin, CL_Variables.Groupe_NomFichier, "")
                 Debug.Print("       + " & CL_Variables.Groupe_Chemin & CL_Variables.Groupe_NomFichier)
@@ -212,8 +211,8 @@ Public Class CL_SEANCE
             End If
 
             If LCase(_txt).Contains("<questionnaire>") Then
-                Dim questionnaire_chemin As String = Split(LCase(_txt), "<questionnaire>").Last
-                questionnaire_chemin = Split(questionnaire_chemin, "</questionnaire>").First
+                Dim questionnaire_chemin As String = Split(_txt, "<questionnaire>", -1, CompareMethod.Text).Last
+                questionnaire_chemin = Split(questionnaire_chemin, "</questionnaire>", -1, CompareMethod.Text).First
                 CL_Variables.Questionnaire_NomFichier = Split(Trim(questionnaire_chemin), "\").Last
                 CL_Variables.Questionnaire_Chemin = Replace(questionnaire_chemin, CL_Variables.Questionnaire_NomFichier, "")
                 Debug.Print("       + " & CL_Variables.Questionnaire_Chemin & CL_Variables.Questionnaire_NomFichier)
@@ -221,8 +220,8 @@ Public Class CL_SEANCE
             End If
 
             If LCase(_txt).Contains("<profil>") Then
-                Dim profil_chemin As String = Split(LCase(_txt), "<profil>").Last
-                profil_chemin = Split(profil_chemin, "</profil>").First
+                Dim profil_chemin As String = Split(_txt, "<profil>", -1, CompareMethod.Text).Last
+                profil_chemin = Split(profil_chemin, "</profil>", -1, CompareMethod.Text).First
                 CL_Variables.Profil_NomFichier = Split(Trim(profil_chemin), "\").Last
                 CL_Variables.Profil_Chemin = Replace(profil_chemin, CL_Variables.Profil_NomFichier, "")
                 Debug.Print("       + " & CL_Variables.Profil_Chemin & CL_Variables.Profil_NomFichier)

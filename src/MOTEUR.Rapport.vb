@@ -948,7 +948,8 @@ Public Class _CL_RAPPORT
                 If IO.File.Exists(cheminGraphique_Html64) Then IO.File.Delete(cheminGraphique_Html64)
 
                 If _p.Graphique IsNot Nothing Then
-                    _p.Graphique.Save(cheminGraphique_Html64, System.Drawing.Imaging.ImageFormat.Png)
+                    ' Written through a FileStream so that the path goes through the framework's file access.
+                    Using _png As IO.Stream = IO.File.Create(cheminGraphique_Html64) : _p.Graphique.Save(_png, System.Drawing.Imaging.ImageFormat.Png) : End Using
                 End If
 
                 If IO.File.Exists(cheminGraphique_Html64) Then
@@ -964,7 +965,7 @@ Public Class _CL_RAPPORT
                 ' error is logged and the "AUCUN" cell is used.
                 If Not IO.File.Exists(_fichierIndividu & ".png") Then
                     Try
-                        _p.Graphique.Save(_fichierIndividu & ".png", System.Drawing.Imaging.ImageFormat.Png)
+                        Using _png As IO.Stream = IO.File.Create(_fichierIndividu & ".png") : _p.Graphique.Save(_png, System.Drawing.Imaging.ImageFormat.Png) : End Using
                     Catch ex As Exception
                         CL_Outils.LOGS_ADD(_NomFonction & "/!\ ERREUR /!\ " & ex.Message & " => " & _fichierIndividu, "")
                     End Try

@@ -131,7 +131,7 @@ Public Class _CL_PROFILS
         '
         Dim _QUESTINNAIRE_SAVE As String
         '
-        _QUESTINNAIRE_SAVE = Replace(LCase(Profil_Chemin + Profil_NomFichier), MSG(6402), MSG(6402) + ".old")
+        _QUESTINNAIRE_SAVE = Replace(Profil_Chemin + Profil_NomFichier, MSG(6402), MSG(6402) + ".old", Compare:=CompareMethod.Text)
         ' Only one backup is kept, so an older ".old" file is deleted first.
         If File.Exists(_QUESTINNAIRE_SAVE) = True Then
             File.Delete(_QUESTINNAIRE_SAVE)

@@ -1,7 +1,8 @@
 #!/bin/bash
 # Starts the stand-ins for the program's cloud hosts: its web service (CloudStandIn.exe, this folder) on
 # 127.0.0.1:<http port> and its FTP server (Debian pure-ftpd, one virtual user per account of the data file,
-# cloudsql.md §6.4) on 127.0.0.1:<ftp port>; prints on stdout the config.ini lines that point the program at them.
+# cloudsql.md §6.4) on 127.0.0.1:<ftp port>; prints on stdout the config.ini lines that point the program at them
+# (its proxy settings) and turn its cloud on.
 # usage: start.sh <http port> <ftp port> <work folder>   (data: <work>/cloud.xml, made from seed.xml when missing)
 # stop:  kill $(cat <work>/cloud.pid) $(cat <work>/pureftpd.pid)      needs root (pure-ftpd, useradd)
 set -e
@@ -22,4 +23,4 @@ pure-ftpd -l puredb:"$W/pureftpd.pdb" -S 127.0.0.1,"$FTP" -p "${PASV_PORTS:-3000
 nohup mono "$EXE" "$HTTP" "$DATA" >"$W/cloud.log" 2>&1 &
 echo $! >"$W/cloud.pid"
 for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/"$HTTP") 2>/dev/null && break; sleep 0.2; done
-printf '[PROXY]\nACTIF=1\nSERVEUR_HTTP=127.0.0.1:%s\nSERVEUR_FTP=127.0.0.1:%s\n' "$HTTP" "$FTP"
+printf '[PROXY]\nACTIF=1\nSERVEUR_HTTP=127.0.0.1:%s\nSERVEUR_FTP=127.0.0.1:%s\n[CLOUD]\nACTIF=1\n' "$HTTP" "$FTP"

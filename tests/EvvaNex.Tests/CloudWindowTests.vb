@@ -94,11 +94,12 @@ Public Class CloudWindowTests
         Return lv.Items.Cast(Of ListViewItem).Select(Function(i) CInt(i.SubItems(1).Text)).ToArray
     End Function
 
-    ' Answers the dialog of type T: agir fills it and confirms; the message boxes that follow are closed.
+    ' Answers the dialog of type T: agir fills it and confirms; the message boxes that follow are closed (a picker
+    ' opened by agir is answered by its own Associer).
     Private Shared Function Dialogue(Of T As Form)(agir As Action(Of T)) As Func(Of Form, Boolean)
         Return Function(f)
                    If Not TypeOf f Is T Then Return False
-                   Programme.Avec_Dialogues(Sub() agir(CType(f, T)))
+                   Programme.Avec_Dialogues(Sub() agir(CType(f, T)), Function(x) TypeOf x Is FormCloud_Associer)
                    Return Not f.Visible
                End Function
     End Function
@@ -199,7 +200,9 @@ Public Class CloudWindowTests
                         Dim vu = Navigateur(s.Item2)
                         Assert.Empty(Cliquer(s.Item1))
                         Assert.True(Programme.Attendre(Function() File.Exists(vu)), s.Item2)
-                        Assert.Contains("Statistiques", New StreamReader(CL_CLOUD.HTTPWEBREQUEST(s.Item2).GetResponse().GetResponseStream()).ReadToEnd())
+                        Using page = CL_CLOUD.HTTPWEBREQUEST(s.Item2).GetResponse(), l As New StreamReader(page.GetResponseStream())
+                            Assert.Contains("<h1>Statistiques</h1>", l.ReadToEnd()) ' the page answers the signed URL
+                        End Using
                     Next
                     Environment.CurrentDirectory = dossier
 

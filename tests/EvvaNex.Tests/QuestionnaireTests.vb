@@ -34,6 +34,14 @@ Public Class QuestionnaireTests
         Return b IsNot Nothing
     End Function
 
+    ' Note le texte de chaque boîte de message (Mono le dessine, sans Label) puis la ferme.
+    Private Shared Function Noter(messages As List(Of String)) As Func(Of Form, Boolean)
+        Return Function(fm)
+                   messages.Add(CStr(fm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(fm)))
+                   Return False
+               End Function
+    End Function
+
     ' Boîte de fichier : le chemin dans la zone du nom, puis Ouvrir/Enregistrer.
     Private Shared Function Fichier(chemin As String) As Func(Of Form, Boolean)
         Return Function(fm)
@@ -77,13 +85,15 @@ Public Class QuestionnaireTests
             End Sub, repondre)
     End Sub
 
-    ' Comme l'utilisateur : l'onglet du contrôle d'abord, puis le focus et le texte, ou le clic.
+    ' Comme l'utilisateur : l'onglet du contrôle d'abord, le contrôle actif (certains le deviennent par le
+    ' minuteur de l'éditeur), puis le focus et le texte, ou le clic.
     Private Shared Function Montrer(Of T As Control)(c As T) As T
         Dim p As Control = c.Parent
         Do Until p Is Nothing
             If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
             p = p.Parent
         Loop
+        Programme.Attendre(Function() c.Enabled)
         Return c
     End Function
 
@@ -103,16 +113,31 @@ Public Class QuestionnaireTests
         CL_Questionnaire.ReNumeroter_Questions()
     End Sub
 
+    Private Shared Function Norme(chemin As String) As String
+        Return Replace(chemin, "\", "/")
+    End Function
+
+    ' Ce qu'un questionnaire enregistré doit rendre : questions, réponses, catégories, styles, médias.
+    Private Shared Function Empreinte() As String
+        Return String.Join("¤", CL_Questionnaire.Liste_Questions.Select(Function(x) String.Join("|", x.Tag, x.Question.Texte, x.Question._Police, x.Question._Couleur._ARGB, x.Question._Par_Defaut,
+                    String.Join(",", x.Reponses.Select(Function(r) r.Titre.Texte & "/" & r.Titre._Police & "/" & r.Description.Texte)), x.BonneReponse, x.Categorie, x.Slide_Fichier.NomFichier, x.Media.Fichier))) &
+               "¤" & String.Join(",", CL_Questionnaire.Liste_Categories.Values.Select(Function(c) c.Id & ":" & c.Description & ":" & String.Join("/", c.Liste_Etats))) & "¤" & Q.Titre.Texte
+    End Function
+
     Private Shared Function Textes() As String
         Return String.Join("|", CL_Questionnaire.Liste_Questions.Select(Function(x) x.Question.Texte))
     End Function
 
+    Private Shared Sub Choisir(l As ListView, i As Integer)
+        l.SelectedIndices.Clear() : l.SelectedIndices.Add(i)
+    End Sub
+
     Private Shared Sub Selectionner(fq As FormQuiz, i As Integer)
-        fq.Obj_Liste_Miniatures.SelectedIndices.Clear() : fq.Obj_Liste_Miniatures.SelectedIndices.Add(i)
+        Choisir(fq.Obj_Liste_Miniatures, i)
     End Sub
 
     Private Shared Sub Image_Fichier(nom As String)
-        Directory.CreateDirectory(Path.GetDirectoryName(nom))
+        Directory.CreateDirectory(Path.GetDirectoryName(Norme(nom)))
         Using b As New Bitmap(64, 48), s As Stream = File.Create(nom)
             Graphics.FromImage(b).Clear(Color.Red)
             b.Save(s, If(nom.EndsWith(".png"), Imaging.ImageFormat.Png, Imaging.ImageFormat.Jpeg))
@@ -166,7 +191,7 @@ Public Class QuestionnaireTests
                 Assert.Equal({"Plus grand océan du monde ?", "Indien", "3e", "C", "1", "Atlas", "4"}, {q2.Question.Texte, q2.Reponses(2).Titre.Texte, q2.Reponses(2).Description.Texte, q2.BonneReponse, CStr(q2.Modele), q2.CorrectionSource.Titre, CStr(q2.Point)})
                 ' Aperçu de la question courante sur la vue principale
                 Assert.True(Programme.MOTEUR.ANIMATION_SEANCE.Enabled)
-                Assert.True(Programme.Attendre(Function() Programme.MOTEUR.MOTEUR2D.VUE.Image IsNot Nothing))
+                Assert.True(Programme.Attendre(Function() Programme.MOTEUR.MOTEUR2D.VUE.Image Is Programme.MOTEUR.MOTEUR2D.BMP))
                 ' Image d'une réponse depuis un fichier
                 fq.obj_Opt_Modele0.PerformClick()
                 Programme.Avec_Dialogues(Sub() Montrer(fq.Obj_Bt_ImageA).PerformClick(), Fichier(Dossier & "src\carte.png"))
@@ -208,5 +233,248 @@ Public Class QuestionnaireTests
                 Assert.Empty(CL_Questionnaire.Liste_Questions)
             End Sub)
         Assert.False(Programme.MOTEUR.ANIMATION_SEANCE.Enabled)
+    End Sub
+    <Fact>
+    Public Sub Enregistrer_Ouvrir_Recents_Fusionner_Deplacer_Annuler()
+        ' Un autre questionnaire, à fusionner.
+        Programme.MOTEUR.SEANCE.Nouveau_Questionnaire()
+        _CL_CATEGORIES._ADD(Programme.MOTEUR, "H", "Histoire")
+        CL_Questionnaire.Liste_Questions.Add(New CL_QUIZ With {.Categorie = "H", .BonneReponse = "B"})
+        Q.Enregistrer_Fichier(Dossier & "autre.quiz.xml", False, Dossier)
+        Preparer_Questionnaire()
+        Image_Fichier(Dossier & "fond.png")
+        _CL_CATEGORIES._ADD(Programme.MOTEUR, "G", "Géographie") : _CL_CATEGORIES._Generer_Etats_Par_Defaut("G")
+        With CL_Questionnaire.Liste_Questions(0)
+            .Categorie = "G" : .Slide_Fichier.NomFichier = "fond.png" : .Media.Fichier = "son.wav"
+            .Question.Texte = "Capitale" & vbCrLf & "de la France ?" : .Question._Par_Defaut = False
+            .Question._Couleur = New CL_STYLE._COULEUR_COMPOSITION(255, 0, 0)
+            .Question._FontOld = Nothing : .Question._Font = New Font("Arial", 30, FontStyle.Italic)
+        End With
+        Q.Titre.Texte = "Géo"
+        Dim avant As String = Empreinte(), copie As String = Dossier & "copie\geo.quiz.xml"
+        For Each d In {"copie", "deplace"}
+            If Directory.Exists(Dossier & d) Then Directory.Delete(Dossier & d, True)
+            Directory.CreateDirectory(Dossier & d)
+        Next
+        Editeur(F.MENU_QUESTION_GERER,
+            Sub(fq)
+                Programme.Avec_Dialogues(Sub() fq.MENU_FICHIER_ENREGISTRER_SOUS.PerformClick(), Fichier(Dossier & "copie\geo"))
+                Assert.True(File.Exists(copie)) : Assert.True(File.Exists(Dossier & "copie\fond.png"))
+                fq.ICONE_Ajouter.PerformClick()
+                Programme.Avec_Dialogues(Sub() fq.MENU_FICHIER_ANNULER.PerformClick())
+                Assert.Equal(avant, Empreinte())
+                Programme.Avec_Dialogues(Sub() fq.MENU_FICHIER_FUSIONNER.PerformClick(), Fichier(Dossier & "autre.quiz.xml"))
+                Assert.Equal(3, fq.Obj_Liste_Miniatures.Items.Count)
+                Assert.Equal("Histoire", CL_Questionnaire.Liste_Categories("H").Description)
+                Programme.Avec_Dialogues(Sub() Montrer(fq.Obj_Bt_Questionnaire_Parcourir).PerformClick(), Dossier_Choisi(Dossier & "deplace"))
+                Assert.Equal(Norme(Dossier & "deplace\"), Norme(CL_Variables.Questionnaire_Chemin))
+                Assert.True(File.Exists(Dossier & "deplace\geo.quiz.xml")) : Assert.True(File.Exists(Dossier & "deplace\fond.png"))
+            End Sub)
+        Programme.MOTEUR.SEANCE.Nouveau_Questionnaire()
+        Programme.Avec_Dialogues(Sub() F.MENU_QUESTION_CHARGER.PerformClick(), Fichier(copie))
+        Assert.Equal(avant, Empreinte())
+        Assert.Equal(Norme(copie), Norme(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire")))
+        Assert.Equal(Norme(copie), Norme(CL_INI.LIRE("RECENTS", "QUESTIONNAIRE_1")))
+        ' Le menu des récents est rafraîchi toutes les 20 secondes.
+        Dim Affiche As Func(Of Boolean) = Function() Norme(F.MENU_RECENTS_QUESTIONNAIRES1.Text) = "1. " & Norme(copie)
+        Dim rien As Boolean = Programme.Attendre(Affiche) OrElse Programme.Attendre(Affiche) OrElse Programme.Attendre(Affiche)
+        Assert.Equal("1. " & Norme(copie), Norme(F.MENU_RECENTS_QUESTIONNAIRES1.Text))
+        Programme.MOTEUR.SEANCE.Nouveau_Questionnaire()
+        F.MENU_RECENTS_QUESTIONNAIRES1.PerformClick()
+        Assert.Equal(avant, Empreinte())
+    End Sub
+
+    <Fact>
+    Public Sub Styles_Par_Bouton_Et_Menu_Puis_Retour_Au_Theme()
+        Preparer_Questionnaire()
+        Dim themes() As CL_STYLE.CL_TEXTE = {CL_MOTEUR2D._VAR2_THEME_QUESTION, CL_MOTEUR2D._VAR2_THEME_REPONSES_TITRE(0), CL_MOTEUR2D._VAR2_THEME_REPONSES_DESCRIPTION(0)}
+        Dim gardes() As CL_STYLE.CL_TEXTE = themes.Select(Function(t) t.Clone).ToArray
+        Dim q1 As CL_QUIZ = CL_Questionnaire.Liste_Questions(0)
+        Dim Styler = Sub(ouvrir As Action, marge As Integer)
+                         Dans(Of FormProprietesTexte)(ouvrir, Sub(fp)
+                                                                 Programme.Attendre(Function() fp.Obj_Liste_Alignement.Items.Count > 0)
+                                                                 Saisir(fp.Obj_Zt_Marges_Gauche, CStr(marge))
+                                                                 fp.Obj_Bt_Enregistrer.PerformClick()
+                                                             End Sub)
+                     End Sub
+        Try
+            Editeur(F.MENU_QUESTION_GERER,
+                Sub(fq)
+                    Selectionner(fq, 0)
+                    Dim boutons() As Button = {fq.Obj_Bt_Question_Mise_En_Forme, fq.Obj_Bt_MiseEnFormeA, fq.Obj_Bt_MiseEnFormeB, fq.Obj_Bt_MiseEnFormeC, fq.Obj_Bt_MiseEnFormeD,
+                                               fq.Obj_Bt_MiseEnFormeA2, fq.Obj_Bt_MiseEnFormeB2, fq.Obj_Bt_MiseEnFormeC2, fq.Obj_Bt_MiseEnFormeD2}
+                    Dim textes() As CL_STYLE.CL_TEXTE = {q1.Question}.Concat(q1.Reponses.Select(Function(r) r.Titre)).Concat(q1.Reponses.Select(Function(r) r.Description)).ToArray
+                    For i As Integer = 0 To 8
+                        Dim b As Button = boutons(i)
+                        Styler(Sub() Montrer(b).PerformClick(), 10 + i)
+                        Assert.Equal(10 + i, textes(i)._Marges.Gauche) : Assert.False(textes(i)._Par_Defaut)
+                    Next
+                    Styler(Sub() fq.MENU_STYLE_QUESTION_PERSONNALISER.PerformClick(), 31)
+                    Styler(Sub() fq.MENU_STYLE_REPONSES_TITRE_PERSONNALISER.PerformClick(), 32)
+                    Styler(Sub() fq.MENU_STYLE_REPONSES_DESCRIPTION_PERSONNALISER.PerformClick(), 33)
+                    Assert.Equal({31, 32, 33}, themes.Select(Function(t) t._Marges.Gauche).ToArray)
+                    fq.MENU_STYLE_QUESTION_RESET.PerformClick()
+                    Assert.True(q1.Question._Par_Defaut) : Assert.Equal(31, q1.Question._Marges.Gauche)
+                    Assert.Equal("Capitale de la France ?", q1.Question.Texte)
+                    fq.MENU_STYLE_REPONSES_RESET.PerformClick()
+                    Assert.All(q1.Reponses, Sub(r) Assert.Equal({32, 33}, {r.Titre._Marges.Gauche, r.Description._Marges.Gauche}))
+                    Assert.Equal("Paris", q1.Reponses(0).Titre.Texte)
+                End Sub)
+        Finally
+            For i As Integer = 0 To 2
+                gardes(i).CopyTo(themes(i))
+            Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Categories_Ajouter_Decrire_Etats_Defauts_Reaffecter_Lister()
+        Preparer_Questionnaire()
+        Dim vus As New List(Of String)
+        Try
+            Editeur(F.MENU_QUESTION_GERER,
+                Sub(fq)
+                    Dans(Of FormCategories)(Sub() Montrer(fq.Obj_Bt_Gerer_Categories).PerformClick(),
+                        Sub(fc)
+                            Programme.Attendre(Function() fc.Obj_Liste_Categories.Items.Count > 0)
+                            Saisir(fc.Obj_Zt_Categorie, "b") : Saisir(fc.Obj_Zt_Description, "Bio") : fc.Obj_Bt_Ajouter_Categorie.PerformClick()
+                            Assert.Equal(3, CL_Questionnaire.Liste_Categories("B").Liste_Etats.Count)
+                            Choisir(fc.Obj_Liste_Categories, 1)
+                            Saisir(fc.Obj_Zt_Description, "Biologie") : fc.Obj_Bt_Ajouter_Categorie.PerformClick()
+                            Choisir(fc.Obj_Liste_Categories, 1)
+                            Saisir(fc.Obj_Zt_Etat_Score, "90") : Saisir(fc.Obj_Zt_Etat_Description, "Expert") : fc.Obj_Bt_Etat_Ajouter.PerformClick()
+                            Choisir(fc.Obj_Liste_Etats, 0) : fc.Obj_Bt_Etat_Supprimer.PerformClick()
+                            Assert.Equal("050,075,090|*|Expert", String.Join(",", CL_Questionnaire.Liste_Categories("B").Liste_Etats).Replace("|*|" & CL_LANGUAGE.MSG(7202), "").Replace("|*|" & CL_LANGUAGE.MSG(7203), ""))
+                            fc.Obj_Bt_Defaut.PerformClick()
+                            Saisir(fc.Obj_Zt_Categorie, "C") : fc.Obj_Bt_Ajouter_Categorie.PerformClick()
+                            Assert.Equal(CL_Questionnaire.Liste_Categories("B").Liste_Etats, CL_Questionnaire.Liste_Categories("C").Liste_Etats)
+                            Choisir(fc.Obj_Liste_Categories, 0)
+                            Dans(Of FormCategories)(Sub() fc.Obj_Bt_Reaffecter_Questions.PerformClick(),
+                                Sub(sel)
+                                    Choisir(sel.Obj_Liste_Categories, 1)
+                                    sel.Obj_Bt_Valider.PerformClick()
+                                End Sub, AddressOf Oui)
+                            Assert.All(CL_Questionnaire.Liste_Questions, Sub(x) Assert.Equal("B", x.Categorie))
+                            Choisir(fc.Obj_Liste_Categories, 1)
+                            Programme.Avec_Dialogues(Sub() fc.Obj_Bt_Voir_Questions_Categorie.PerformClick(), Noter(vus))
+                        End Sub)
+                    Assert.Equal(3, fq.Obj_Liste_Question_Categorie.Items.Count)
+                End Sub)
+        Finally
+            CL_INI.ECRIRE("CATEGORIES", "ETATS_DEFAUTS", "")
+        End Try
+        Assert.Contains("Biologie", vus.Single) : Assert.Contains("1" & vbTab & "Capitale de la France ?", vus.Single)
+        Assert.Contains("2" & vbTab & "Plus grand océan ?", vus.Single)
+    End Sub
+    <Fact>
+    Public Sub Medias_Video_Son_Photo_Youtube_Et_Recadrage()
+        Preparer_Questionnaire()
+        File.WriteAllBytes(Dossier & "clip.mp4", {0}) : File.WriteAllBytes(Dossier & "clip.avi", {0})
+        Using w As New BinaryWriter(File.Create(Dossier & "son.wav"))
+            w.Write("RIFF".ToCharArray) : w.Write(36 + 1600) : w.Write("WAVEfmt ".ToCharArray) : w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1))
+            w.Write(8000) : w.Write(16000) : w.Write(CShort(2)) : w.Write(CShort(16)) : w.Write("data".ToCharArray) : w.Write(1600) : w.Write(New Byte(1599) {})
+        End Using
+        Image_Fichier(Dossier & "photo.jpg") : Image_Fichier(Dossier & "src\fond.png")
+        Dim ouverts As New List(Of String)
+        Dim Noter_Media As Func(Of Form, Boolean) = Function(fm)
+                                                        Dim v As FormVideo = TryCast(fm, FormVideo)
+                                                        If v IsNot Nothing Then Programme.Attendre(Function() v.Obj_Video.playState = WMPLib.WMPPlayState.wmppsPlaying)
+                                                        ouverts.Add(fm.GetType.Name & If(v Is Nothing, "", " " & Path.GetFileName(Norme(v.Obj_Video.URL)) & " " & v.Obj_Video.playState.ToString) &
+                                                                    If(TypeOf fm Is FormPhoto, " " & (CType(fm, FormPhoto).Obj_Photo.Image IsNot Nothing), ""))
+                                                        Return False
+                                                    End Function
+        Editeur(F.MENU_QUESTION_GERER,
+            Sub(fq)
+                Selectionner(fq, 0)
+                For Each m In {({"clip.mp4", "M"}), ({"clip.avi", "C"}), ({"son.wav", "M"}), ({"photo.jpg", "M"}), ({"dQw4w9WgXcQ", "M"})}
+                    Saisir(If(m(1) = "M", fq.Obj_Zt_Question_Media_Url, fq.Obj_Zt_Question_MediaCorrection_Url), m(0))
+                    Programme.Avec_Dialogues(Sub() Montrer(If(m(1) = "M", fq.Obj_Bt_Question_Media_Play, fq.Obj_Zt_Question_MediaCorrection_Lecture)).PerformClick(), Noter_Media)
+                Next
+                Montrer(fq.obj_Opt_Modele2).PerformClick()
+                Programme.Avec_Dialogues(Sub() Montrer(fq.Obj_Bt_Question_Slide_Parcourir).PerformClick(), Fichier(Dossier & "src\fond.png"))
+                Assert.Equal("fond.png", CL_Questionnaire.Liste_Questions(0).Slide_Fichier.NomFichier)
+                Dans(Of FormImage)(Sub() Montrer(fq.Obj_Bt_Question_Slide_Reglage).PerformClick(),
+                    Sub(fi)
+                        Programme.Attendre(Function() fi.Init)
+                        fi.Obj_Bt_Right.PerformClick() : fi.Obj_Bt_Right.PerformClick() : fi.Obj_Bt_Enregistrer.PerformClick()
+                        Assert.False(fi.Visible)
+                    End Sub)
+                Dim z As Rectangle = CL_Questionnaire.Liste_Questions(0).Slide_Fichier.ZoneSelectionnee
+                Assert.Equal({2, 64}, {z.X, z.Width}) : Assert.True(z.Height > 0)
+            End Sub)
+        Assert.Equal({"FormVideo clip.mp4 wmppsPlaying", "FormVideo clip.avi wmppsPlaying", "FormPhoto True", "FormYoutube"}, ouverts)
+        ' En séance, le média photo d'une question va à FormPhoto.
+        ouverts.Clear()
+        CL_Questionnaire.Liste_Questions(0).Media.Fichier = "photo.jpg"
+        Programme.Avec_Dialogues(Sub() CL_Questionnaire.Liste_Questions(0).Lecture_Media(), Noter_Media)
+        Assert.Equal({"FormPhoto True"}, ouverts)
+    End Sub
+
+    <Fact>
+    Public Sub Export_Html_Menu_Et_Editeur_Puis_Jpeg()
+        Preparer_Questionnaire()
+        Dim html As String = CL_Variables.Chemin_Application & CL_LANGUAGE.MSG(4003) & ".html"
+        File.Delete(html)
+        Programme.Avec_Dialogues(Sub() F.MENU_QUESTION_EXPORTER_HTML.PerformClick())
+        Assert.Contains("Capitale de la France", File.ReadAllText(html))
+        File.Delete(html)
+        Editeur(F.MENU_QUESTION_GERER, Sub(fq) Programme.Avec_Dialogues(Sub() fq.Obj_Barre_Icones.Items("ICONE_Export").PerformClick()))
+        Assert.Contains("Plus grand oc", File.ReadAllText(html))
+        Dim d As String = Dossier & "jpg\"
+        If Directory.Exists(d) Then Directory.Delete(d, True)
+        Directory.CreateDirectory(d)
+        Programme.Avec_Dialogues(Sub() F.MENU_QUESTION_EXPORTER_JPG.PerformClick(), Dossier_Choisi(d))
+        Dim jpg As Byte()() = {File.ReadAllBytes(d & "1.jpg"), File.ReadAllBytes(d & "2.jpg")}
+        Assert.NotEqual(jpg(0), jpg(1))
+        Using i As Image = Image.FromStream(New MemoryStream(jpg(0)))
+            Assert.Equal(New Size(1024, 768), i.Size)
+        End Using
+    End Sub
+
+    ' Le fichier CSV passe les quatre étapes de l'assistant ; champs : catégorie, question, A à D, bonne réponse.
+    Private Shared Function Importer(csv As String, Optional mappe As Boolean = True) As List(Of String)
+        Dim codes() As String = {"CA", "Q", "RAT", "RBT", "RCT", "RDT", "BR"}, messages As New List(Of String)
+        Dans(Of FormImportCSV)(Sub() F.MENU_QUESTION_IMPORTER.PerformClick(),
+            Sub(fi)
+                Programme.Avec_Dialogues(Sub() fi.Obj_Bt_Charger.PerformClick(), Function(fm) Fichier(csv)(fm) OrElse Noter(messages)(fm))
+                Programme.Avec_Dialogues(Sub() fi.Obj_Bt_Suivant.PerformClick(), Noter(messages))
+                If Not mappe Then Return
+                For Each c As ListViewItem In fi.Obj_Liste_Champs_Possible.Items
+                    c.Checked = codes.Contains(c.Name)
+                Next
+                fi.Obj_Bt_Suivant.PerformClick()
+                For Each z As ComboBox In fi.OBJ_Zt_Champs
+                    z.SelectedItem = "#" & Array.IndexOf(codes, z.Name)
+                Next
+                fi.Obj_Bt_Suivant.PerformClick()
+                Programme.Avec_Dialogues(Sub() fi.Obj_Bt_Etape4_Suivant.PerformClick(), Function(fm) Oui(fm) OrElse Noter(messages)(fm))
+            End Sub)
+        Return messages
+    End Function
+
+    <Fact>
+    Public Sub Import_Csv_En_Quatre_Etapes_Avec_Categories()
+        Preparer_Questionnaire()
+        File.WriteAllText(Dossier & "quiz.csv", "# Catégorie;Question;A;B;C;D;Bonne" & vbCrLf &
+                          "2 - Histoire;Année de la prise de la Bastille ?;1789;1792;1804;1815;a" & vbCrLf &
+                          "G - Géographie;Capitale de l'Italie ?;Rome;Milan;;;B" & vbCrLf & "2;Fin de la Première Guerre mondiale ?;1918;1945;;;A" & vbCrLf)
+        Dim messages As List(Of String) = Importer(Dossier & "quiz.csv")
+        Assert.Equal("Année de la prise de la Bastille ?|Capitale de l'Italie ?|Fin de la Première Guerre mondiale ?", Textes)
+        Assert.Equal({"2", "G", "2"}, CL_Questionnaire.Liste_Questions.Select(Function(x) x.Categorie))
+        Assert.Equal({"A", "B", "A"}, CL_Questionnaire.Liste_Questions.Select(Function(x) x.BonneReponse))
+        Assert.Equal("Milan", CL_Questionnaire.Liste_Questions(1).Reponses(1).Titre.Texte)
+        Assert.Equal("Histoire", CL_Questionnaire.Liste_Categories("2").Description)
+        Assert.Equal("Géographie", CL_Questionnaire.Liste_Categories("G").Description)
+        Assert.Contains(messages, Function(m) m.Contains("3 questions"))
+    End Sub
+
+    <Fact>
+    Public Sub Import_Csv_Fichier_Vide_Ou_Faux_Donne_Le_Message()
+        Preparer_Questionnaire()
+        File.WriteAllText(Dossier & "vide.csv", "")
+        File.WriteAllText(Dossier & "faux.csv", "Une ligne sans séparateur" & vbCrLf)
+        Assert.Equal({"Aucune question n'a été trouvée."}, Importer(Dossier & "vide.csv", False))
+        Assert.Equal({"Ligne incorrecte : Une ligne sans séparateur", "Aucune question n'a été trouvée."}, Importer(Dossier & "faux.csv", False))
+        Assert.Equal(2, CL_Questionnaire.Liste_Questions.Count)
     End Sub
 End Class

@@ -7,7 +7,7 @@ Imports System.Windows.Forms
 ' stand-in's pty (Recepteur below; the test host runs with LD_PRELOAD=libptyshim.so).
 Public Class SeanceTests
     Private ReadOnly M As CL_MOTEUR
-    Private ReadOnly D As String = AppDomain.CurrentDomain.BaseDirectory & "seance_test/"
+    Private ReadOnly D As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "seance_test") & "/"
 
     Public Sub New()
         Programme.Preparer()
@@ -68,7 +68,7 @@ Public Class SeanceTests
     Public Sub Seance_Enregistree_Rechargee_Par_Les_Recents_Et_Animateur()
         Charger()
         Dim F As FormPrincipal = Programme.Fenetre
-        Assert.Contains("<Questionnaire>" & D.ToLower & "test.quiz.xml</Questionnaire>", File.ReadAllText(D & "test.seance.xml").ToLower)
+        Assert.Contains("<Questionnaire>" & D & "test.quiz.xml</Questionnaire>", File.ReadAllText(D & "test.seance.xml"))
         F.MENU_SEANCE_NOUVELLE.PerformClick()
         Assert.Empty(CL_Questionnaire.Liste_Questions)
         GetType(FormPrincipal).GetMethod("Mise_A_Jour_Recents", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, Nothing)
@@ -90,7 +90,7 @@ Public Class SeanceTests
         CL_Variables.Seance_NomFichier = D & "faux.seance.xml"
         Assert.Contains(CL_LANGUAGE.MSG(8307), String.Join("|", Programme.Avec_Dialogues(Sub() M.SEANCE.Charger_Fichier())))
         Assert.Equal("", CL_Variables.Seance_NomFichier)
-        Assert.Equal(D.ToLower & "test.groupe.xml", CL_Variables.Groupe_NomFichier)
+        Assert.Equal(D & "test.groupe.xml", CL_Variables.Groupe_NomFichier)
     End Sub
 
     <Fact>
@@ -386,12 +386,12 @@ End Class
 ' tests, and hands its output lines ("< cmd" received, "> line" sent).
 Public Class Recepteur
     Implements IDisposable
-    Public ReadOnly Lien As String = AppDomain.CurrentDomain.BaseDirectory & "recepteur_test"
+    Public ReadOnly Lien As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "recepteur_test")
     Private ReadOnly Processus As Process
     Private ReadOnly Lignes As New List(Of String)
 
     Public Sub New(Optional arguments As String = "")
-        Dim Exe As String = Path.GetFullPath(AppDomain.CurrentDomain.BaseDirectory & "../../../../../stubs/device/bin/Debug/net48/Recepteur.exe")
+        Dim Exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/device/bin/Debug/net48/Recepteur.exe"))
         Processus = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ """ & Lien & """ " & arguments) With {
                                   .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
         AddHandler Processus.OutputDataReceived, Sub(s, e)
