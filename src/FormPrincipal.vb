@@ -524,8 +524,7 @@ Partial Public Class FormPrincipal
             'menu recents seance
             With MENU_RECENTS_SEANCES1
                 .Visible = CL_Variables.Liste_Seances_Recentes.Count > 0
-                ' Session slots set Text only when visible. The group and profile slots set Text
-                ' whenever the entry exists, even when hidden by DesactiverRecepteur.
+                ' Available, not Visible: Visible reads False while the drop-down is closed.
                 If .Available Then .Text = "1. " & CL_Variables.Liste_Seances_Recentes(CL_Variables.Liste_Seances_Recentes.Count - 1)
             End With
             With MENU_RECENTS_SEANCES2

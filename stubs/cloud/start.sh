@@ -19,7 +19,8 @@ mono "$EXE" --ftp "$DATA" | while read -r U P; do
 done
 pure-pw mkdb "$W/pureftpd.pdb" -f "$W/pureftpd.passwd"
 chown -R ftpvirt: "$W/ftp"
-pure-ftpd -l puredb:"$W/pureftpd.pdb" -S 127.0.0.1,"$FTP" -p "${PASV_PORTS:-30000:30009}" -E -4 -B -g "$W/pureftpd.pid"
+nohup pure-ftpd -l puredb:"$W/pureftpd.pdb" -S 127.0.0.1,"$FTP" -p "${PASV_PORTS:-30000:30009}" -E -4 >/dev/null 2>&1 &
+echo $! >"$W/pureftpd.pid"
 nohup mono "$EXE" "$HTTP" "$DATA" >"$W/cloud.log" 2>&1 &
 echo $! >"$W/cloud.pid"
 for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/"$HTTP") 2>/dev/null && break; sleep 0.2; done

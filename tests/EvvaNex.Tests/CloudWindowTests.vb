@@ -181,7 +181,6 @@ Public Class CloudWindowTests
         Dim r = Poser("ressources", "titre=Q2 Carte"), r2 = Poser("ressources", "titre=Q2 Atlas")
         Dim u = Poser("participants", "nom=Q2 Élève")
         Poser("liens", "t=gq|a=" & g & "|b=" & q) : Poser("liens", "t=gu|a=" & g & "|b=" & u) : Poser("liens", "t=rq|a=" & r & "|b=" & q)
-        Dim dossier As String = Environment.CurrentDirectory
         Fenetre(Sub(f)
                     f.Obj_Liste_Questionnaire_FiltreTag.Text = "q2tag"
                     Assert.Equal({q}, Ids(f.Obj_Questionnaire_Liste))
@@ -192,8 +191,6 @@ Public Class CloudWindowTests
                     Assert.Equal({r}, Ids(f.Obj_Questionnaires_Liste_Ressources))
 
                     Choisir(f.Obj_Questionnaires_Liste_Groupes, g) : Choisir(f.Obj_Questionnaires_Liste_Inscrits, u)
-                    Environment.CurrentDirectory = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CloudWindowTests")
-                    Directory.CreateDirectory(Environment.CurrentDirectory)
                     For Each s In {(f.Obj_Questionnaires_Bt_VoirStats, CL_CLOUD.Url_Statistiques_Questionnaires & CL_CLOUD.FCT_URL({"a=1", "q=" & q, "g=-1"})),
                                    (f.Obj_Questionnaire_Groupes_Bt_VoirStats, CL_CLOUD.Url_Statistiques_Groupes_pour_le_Questionnaire & CL_CLOUD.FCT_URL({"a=1", "q=" & q, "g=" & g})),
                                    (f.Obj_Questionnaire_Participants_Bt_VoirStats, CL_CLOUD.Url_Statistiques_Participant_pour_le_Questionnaire & CL_CLOUD.FCT_URL({"q=" & q, "u=" & u}))}
@@ -204,7 +201,6 @@ Public Class CloudWindowTests
                             Assert.Contains("<h1>Statistiques</h1>", l.ReadToEnd()) ' the page answers the signed URL
                         End Using
                     Next
-                    Environment.CurrentDirectory = dossier
 
                     Cliquer(f.Obj_Questionnaires_Bt_Ajouter_Groupe, Associer(g2))
                     Assert.Equal({g, g2}, Ids(f.Obj_Questionnaires_Liste_Groupes))

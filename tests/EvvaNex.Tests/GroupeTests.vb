@@ -40,6 +40,11 @@ Public Class GroupeTests
                End Function
     End Function
 
+    ' Le texte d'une boîte de message (Mono le dessine : aucun contrôle ne le porte).
+    Private Shared Function Texte(f As Form) As String
+        Return CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f))
+    End Function
+
     ' Ouvre une fenêtre modale par son menu et la fait agir (les boîtes ouvertes ensuite sont fermées).
     Private Shared Sub Dans(Of T As Form)(menu As ToolStripMenuItem, agir As Action(Of T))
         Programme.Avec_Dialogues(Sub() menu.PerformClick(), Function(fm)
@@ -48,6 +53,8 @@ Public Class GroupeTests
                                                             End Function)
     End Sub
 
+    ' Groupe › gérer : nouveau groupe, participants ajoutés puis remplacé (télécommande 2) et supprimé, renommé, enregistré
+    ' deux fois (une copie .old) ; rechargé par Groupe › charger et par le récent, les autres télécommandes « inconnu ».
     <Fact>
     Public Sub Groupe_Gerer_Enregistrer_Et_Charger()
         Dim g As String = Path.Combine(Dossier, "Classe.groupe.xml")
@@ -92,13 +99,16 @@ Public Class GroupeTests
             Assert.Equal(_CL_PARAMETRES.NombreMaxTelecommandes, CL_Groupe.Liste_Participants.Count)
             With CL_Groupe.Trouver_Participant_ID(1)
                 Assert.Equal({"Alice", "Alice Martin", "alice@ecole.example"}, {Trim(.Nom), Trim(.NomComplet), Trim(.AdresseElectronique)})
-                Assert.True(.Autorise, "autorise") : Assert.Equal(12, .Numero_Utilisateur)
+                Assert.True(.Autorise) : Assert.Equal(12, .Numero_Utilisateur)
             End With
             Assert.Equal(CL_LANGUAGE.MSG(1000), CL_Groupe.Trouver_Participant_ID(3).Nom)
             Assert.Equal(CL_LANGUAGE.MSG(1001) & " 3", CL_Groupe.Trouver_Participant_ID(3).NomComplet)
         Next
         Assert.Equal(g, CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe"))
     End Sub
+
+    ' Profil › gérer : chaque réglage changé, enregistré (deux fois : une copie .old), modèle créé, listé et appliqué ;
+    ' puis Profil › charger et le profil par défaut.
     <Fact>
     Public Sub Profil_Gerer_Enregistrer_Charger_Modele_Et_Defaut()
         Dim fen = F, p As String = Path.Combine(Dossier, "Examen.profil.xml"), m As String = CL_Variables.Chemin_Application & "Modeles\Test_Modele.profil.xml"
@@ -171,6 +181,7 @@ Public Class GroupeTests
         Assert.Equal(CL_LANGUAGE.MSG(1000), CL_Groupe.Trouver_Participant_ID(1).Nom)
         Assert.Equal(4, CL_SEANCE.PROFILS._PROFIL.OPTION_Mode_MortSubite_Nb_Chances)
     End Sub
+
     ' Une séance jouée jusqu'au bout depuis Séance › démarrer : Q1 (A, 2 points, pénalité 1) et Q2 (A, 2 points) de la
     ' catégorie A, Q3 (B, 1 point, pénalité 1) de la catégorie B ; Alice répond juste partout, Bruno se trompe à Q2,
     ' Chloé à Q1 et Q3. Rend le rapport écrit par la fin de séance.
@@ -207,9 +218,12 @@ Public Class GroupeTests
         Next
         CL_Variables.VAR_Plein_Ecran = False : CL_Variables.VAR_Menu_Visible = True
         Assert.Equal(CL_SEANCE.Phase.Fin, CL_SEANCE.Etape)
+        M.SEANCE.NAVIGATION.ACTION_Abandonner() ' l'animation de fin arrêtée pour les tests suivants
         Return _CL_RAPPORT.Dernier_Fichier_Rapport
     End Function
 
+    ' Le rapport de fin de séance (dossier des rapports) : un volet par onglet, fichiers, questions, participants, notes,
+    ' états et taux par catégorie dans l'ordre de l'en-tête, graphiques ; les pages par participant ; Rapport › consulter.
     <Fact>
     Public Sub Rapport_De_Fin_De_Seance_Et_Pages_Par_Participant()
         Dim fen = F, h As String = Jouer_Seance(True)
@@ -231,11 +245,15 @@ Public Class GroupeTests
             Assert.True(File.Exists(d & "\" & n & x), x)
         Next
         Assert.Contains("Chloé Roux", File.ReadAllText(d & "\" & n & "_INDIVIDUEL_3_Chloé.html"))
-        ' Rapport › consulter ouvre ce dernier rapport (sans navigateur ici, l'erreur nomme le fichier).
-        For Each m In Programme.Avec_Dialogues(Sub() F.MENU_RAPPORT_CONSULTER.PerformClick())
-            Assert.DoesNotContain(CL_LANGUAGE.MSG(22730), m)
-        Next
+        ' Rapport › consulter ouvre ce dernier rapport (sans navigateur ici, le seul message est l'erreur qui le nomme).
+        Dim vus As New List(Of String)
+        Programme.Avec_Dialogues(Sub() F.MENU_RAPPORT_CONSULTER.PerformClick(), Function(b)
+                                                                                    vus.Add(Texte(b))
+                                                                                    Return False
+                                                                                End Function)
+        Assert.All(vus, Sub(m) Assert.Contains(h, m))
     End Sub
+
     ' Sans notes, pas de volet du groupe : six onglets pour six volets, les réponses par participant en 5, par question en 6.
     <Fact>
     Public Sub Rapport_Sans_Notes_Un_Volet_Par_Onglet()
@@ -277,6 +295,7 @@ Public Class GroupeTests
         Assert.Equal({0, 0, 2, 1}, Q(2).Reponses)
         Assert.Equal({1, 0, 1}, Q.Select(Function(x) x.PointPénalité))
     End Sub
+
     ' Groupe › exporter : le tableau des participants (sans les télécommandes « inconnu ») dans le dossier de l'application.
     <Fact>
     Public Sub Groupe_Exporter_Html()
@@ -304,7 +323,7 @@ Public Class GroupeTests
                     fg.Obj_Zt_Nom.Text = "" : fg.Obj_Zt_NumeroUtilisateur.Text = "" : fg.Obj_Zt_AdresseElectronique.Text = a
                     Assert.True(Programme.Attendre(Function() fg.Obj_Bt_Verifier.Enabled))
                     Programme.Avec_Dialogues(Sub() fg.Obj_Bt_Verifier.PerformClick(), Function(b)
-                                                                                         vus.Add(CStr(b.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(b)))
+                                                                                         vus.Add(Texte(b))
                                                                                          Return Oui(b)
                                                                                      End Function)
                     If a.StartsWith("g") Then Assert.Equal({"Gestion", "Gestionnaire Démo", "1"}, {fg.Obj_Zt_Nom.Text, fg.Obj_Zt_NomComplet.Text, fg.Obj_Zt_NumeroUtilisateur.Text})

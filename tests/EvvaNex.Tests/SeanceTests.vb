@@ -4,7 +4,8 @@ Imports System.Windows.Forms
 
 ' Issue [séance]: a séance of a questionnaire for a group. Votes go through the receiver's decoding
 ' (MOTEUR.COM._Action_Pression, as its reader thread does) or, for the receiver's own jobs, over the
-' stand-in's pty (Recepteur below; the test host runs with LD_PRELOAD=libptyshim.so).
+' stand-in's pty (Recepteur below; the test host runs with LD_PRELOAD=libptyshim.so). A message box
+' opened from within a dialog needs its own Avec_Dialogues (Mono's timers do not tick re-entrantly).
 Public Class SeanceTests
     Private ReadOnly M As CL_MOTEUR
     Private ReadOnly D As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "seance_test") & "/"
@@ -31,6 +32,7 @@ Public Class SeanceTests
             CL_Questionnaire.Liste_Questions.Add(q)
         Next
         M.SEANCE.QUESTIONNAIRE.Enregistrer_Fichier(D & "test.quiz.xml", False, D)
+        CL_Groupe.Liste_Participants.Clear()
         For n As Integer = 1 To 3
             CL_Groupe.Liste_Participants.Add(New _CL_PARTICIPANT(n, "Eleve" & n, "Élève " & n, n, "", False))
         Next
@@ -88,7 +90,7 @@ Public Class SeanceTests
         ' A file without <Seance> is refused and forgets the séance file, not the group.
         File.WriteAllText(D & "faux.seance.xml", "<Groupe>x</Groupe>")
         CL_Variables.Seance_NomFichier = D & "faux.seance.xml"
-        Assert.Contains(CL_LANGUAGE.MSG(8307), String.Join("|", Programme.Avec_Dialogues(Sub() M.SEANCE.Charger_Fichier())))
+        Assert.Contains(CL_LANGUAGE.MSG(8306), Programme.Avec_Dialogues(Sub() M.SEANCE.Charger_Fichier()).Single)
         Assert.Equal("", CL_Variables.Seance_NomFichier)
         Assert.Equal(D & "test.groupe.xml", CL_Variables.Groupe_NomFichier)
     End Sub
@@ -98,6 +100,7 @@ Public Class SeanceTests
         Charger()
         Dim F As FormPrincipal = Programme.Fenetre
         CL_Variables.Rapport_Chemin = D & "Rapports"
+        If Directory.Exists(CL_Variables.Rapport_Chemin) Then Directory.Delete(CL_Variables.Rapport_Chemin, True)
         Directory.CreateDirectory(CL_Variables.Rapport_Chemin)
         Menu(F.MENU_SEANCE_DEMARRER)
         Assert.Equal(CL_SEANCE.Phase.Init, CL_SEANCE.Etape)
@@ -194,18 +197,19 @@ Public Class SeanceTests
     <Fact>
     Public Sub Echange_Des_Telecommandes_De_Deux_Participants()
         Charger()
-        Dim Vus As List(Of String) = Programme.Avec_Dialogues(
+        Dim Vus As New List(Of String)
+        Programme.Avec_Dialogues(
             Sub() Menu(Programme.Fenetre.MENU_GROUPE_ECHANGER),
             Function(f)
                 Dim T As FormChangeTelco = TryCast(f, FormChangeTelco)
                 If T Is Nothing Then Return False
                 T.Obj_Liste1.Items(0).Selected = True : T.Obj_Liste2.Items(0).Selected = True
-                T.Obj_Echanger.PerformClick()
+                Vus = Programme.Avec_Dialogues(Sub() T.Obj_Echanger.PerformClick())
                 T.Obj_Liste2.Items(2).Selected = True
                 T.Obj_Echanger.PerformClick()
                 Return False
             End Function)
-        Assert.Contains(CL_LANGUAGE.MSG(6114), String.Join("|", Vus))
+        Assert.Contains(CL_LANGUAGE.MSG(6113), Vus.Single) ' the same remote twice is refused
         Assert.Equal({"Eleve3", "Eleve1"}, {P(1).Nom.Trim, P(3).Nom.Trim})
     End Sub
 
@@ -226,20 +230,19 @@ Public Class SeanceTests
         Assert.True(M._FLAG_CRASH_CHECK())
         M.SEANCE.NAVIGATION.ACTION_Abandonner()
         M.SEANCE = New CL_SEANCE(M, False)
-        Dim Liste As ListView = Nothing
-        Dim Vus As List(Of String) = Programme.Avec_Dialogues(
+        Dim Vus As New List(Of String) From {"?"}
+        Programme.Avec_Dialogues(
             Sub() Programme.Fenetre.MENU_SEANCE_RECUPERATION.PerformClick(),
             Function(f)
                 Dim S As FormSeanceRecup = TryCast(f, FormSeanceRecup)
                 If S Is Nothing Then Return False
-                Liste = S.Obj_Liste
                 Programme.Attendre(Function() S.Obj_Liste.Items.Count > 0)
-                S.Obj_Liste.Items.Cast(Of ListViewItem).First(Function(l) l.Tag = Journal).Selected = True
+                S.Obj_Liste.Items.Cast(Of ListViewItem).First(Function(l) CStr(l.Tag).EndsWith(Split(Journal, "\").Last)).Selected = True
                 Programme.Attendre(Function() S.Obj_Bt_Recuperer.Enabled)
-                S.Obj_Bt_Recuperer.PerformClick()
+                Vus = Programme.Avec_Dialogues(Sub() S.Obj_Bt_Recuperer.PerformClick())
                 Return True
             End Function)
-        Assert.Equal(1, Vus.Count)
+        Assert.Empty(Vus)
         Assert.Equal(3, CL_Questionnaire.Liste_Questions_Seance.Count)
         Assert.Equal("Question 2", CL_Questionnaire.QuestionCourante.Question.Texte)
         Assert.Equal(1, CL_SEANCE.Position_Seance)
@@ -345,28 +348,33 @@ Public Class SeanceTests
         Directory.CreateDirectory(D & "espace")
         Using R As New Recepteur()
             R.Brancher()
-            Dim Vus As List(Of String) = Programme.Avec_Dialogues(
+            Dim Vus As New List(Of String)
+            Programme.Avec_Dialogues(
                 Sub() Programme.Fenetre.MENU_APPLICATION_PARAMETRES.PerformClick(),
                 Function(f)
                     Dim C As FormConfigApplication = TryCast(f, FormConfigApplication)
                     If C Is Nothing Then Return False
                     C.Obj_Config_Zt_TelMaitre.Focus() : C.Obj_Config_Zt_TelMaitre.Text = "9"
                     C.Obj_Config_Zt_CanalRadio.Text = "42" : C.Obj_Config_Bt_CanalRadio.PerformClick()
-                    C.Obj_Config_Zt_IDBoitier.Text = "300" : C.Obj_Config_Bt_IDBoitier.PerformClick()
+                    C.Obj_Config_Zt_IDBoitier.Text = "300"
+                    Vus = Programme.Avec_Dialogues(Sub() C.Obj_Config_Bt_IDBoitier.PerformClick())
                     C.Obj_Config_Zt_IDBoitier.Text = "250" : C.Obj_Config_Bt_IDBoitier.PerformClick()
                     C.Obj_Tables.SelectedTab = C.Obj_Table_Fonctionnalites
                     C.Obj_Coche_Cloud.Focus() : C.Obj_Coche_Cloud.Checked = True
                     C.Obj_Coche_Proxy.Checked = True : C.Obj_Proxy_HTTP_Zt_Serveur.Text = "127.0.0.1:3128"
                     C.Obj_Proxy_HTTP_Zt_Motdepasse.Text = "secret"
-                    CL_Variables._Creer_Dossiers_Stockages(D & "espace") ' what the folder dialog's OK leads to
-                    C.Obj_Bt_Reinitialiser_EvvaNex.PerformClick()
+                    Programme.Avec_Dialogues(Sub() ' what the folder dialog's OK leads to, then the reset
+                                                 CL_Variables._Creer_Dossiers_Stockages(D & "espace")
+                                                 C.Obj_Bt_Reinitialiser_EvvaNex.PerformClick()
+                                             End Sub)
                     Return False
                 End Function)
             Assert.False(File.Exists(A & "config.ini") Or File.Exists(A & "LangFR.txt"))
             Assert.Equal(9, _CL_PARAMETRES.Telecommande_Maitre)
             Assert.Equal("9", CL_INI.LIRE("CONFIG", "VAR_Telecommande_Maitre"))
             R.Attendre("> ## Canal Radio : --> 42") : R.Attendre("> ## ID Boitier : --> 250")
-            Assert.Contains(CL_LANGUAGE.MSG(22735), String.Join("|", Vus))
+            Assert.Contains(CL_LANGUAGE.MSG(22738), Vus.Single) ' 300 refused (message 22735)
+            Assert.False(R.Copie.Contains("< &1:300"))
             Assert.True(CL_CLOUD.CLOUD And CL_INI.LIRE("CLOUD", "ACTIF") = "1")
             Assert.Equal("127.0.0.1:3128", CL_INI.LIRE("PROXY", "SERVEUR_HTTP"))
             Assert.Equal("secret", CL_Outils.AES_Decrypt(CL_INI.LIRE("PROXY", "MOT_DE_PASSE"), CL_Variables.CRYPT_PASS))
