@@ -10,7 +10,7 @@ Public Class CloudWindowTests
 
     ' Values a row needs for the program to read it (account DEMO, author 1: the login of Nuage).
     Private Shared ReadOnly Base As New Dictionary(Of String, String) From {
-        {"participants", "id_compte=DEMO|niveau_acces=3|actif=1|mot_de_passe=x"},
+        {"participants", "id_compte=DEMO|niveau_acces=3|actif=1"},
         {"groupes", "id_compte=DEMO|id_auteur=1|actif=1|publique=0|highscore=0|date_creation=2024-01-01 00:00:00"},
         {"questionnaires", "id_compte=DEMO|id_auteur=1|difficulte=2|actif=1|publique=0|une=0|stockage=1|date_creation=2024-01-01 00:00:00"},
         {"ressources", "id_compte=DEMO|id_auteur=1|taille=0|actif=1|type_media=internet|date_creation=2024-01-01 00:00:00|date_expiration=-1"},
