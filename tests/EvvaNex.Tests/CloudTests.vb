@@ -27,19 +27,14 @@ Public Class CloudTests
         Return vus
     End Function
 
-    ' Opens the window of a menu item, drives it with agir (failures come back here) and closes it.
+    ' Opens the window of a menu item, drives it with agir (failures come back here) and closes it. Mono raises
+    ' Shown (which fills the window) after the window shows: agir waits for it.
     Private Shared Sub Fenetre(Of T As Form)(menu As ToolStripMenuItem, agir As Action(Of T))
-        Dim erreur As Exception = Nothing
         Messages(Sub() menu.PerformClick(), repondre:=Function(f)
-                                                          Try
-                                                              agir(CType(f, T))
-                                                          Catch ex As Exception
-                                                              erreur = ex
-                                                          End Try
-                                                          If f.Visible Then f.Close()
-                                                          Return True
+                                                          Assert.True(Programme.Attendre(Function() CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))))
+                                                          agir(CType(f, T))
+                                                          Return False
                                                       End Function)
-        If erreur IsNot Nothing Then Throw New Exception(erreur.Message, erreur)
     End Sub
 
     ' Cloud › se connecter (or se déconnecter when connected): FormConnect filled and confirmed; the messages shown.
@@ -115,35 +110,36 @@ Public Class CloudTests
     Public Sub Licences_Liste_Filtre_Creation_Limite_Modification_Code_Suppression()
         Assert.True(Nuage.Connecter())
         Compte("nb_licences", CStr(Nuage.Lignes("participants").Where(Function(p) p.Element("id_compte")?.Value = "DEMO").Count + 1))
-        For Each k In {"RECHERCHER", "CACHER_NOUVEAU", "CACHER_SANS_GROUPE", "CACHER_CODE1234", "CACHER_INACTIFS"}
+        For Each k In {"RECHERCHER", "OPTION_MASQUER", "CACHER_NOUVEAU", "CACHER_SANS_GROUPE", "CACHER_CODE1234", "CACHER_INACTIFS"}
             CL_INI.ECRIRE("FILTRES", "LICENCES_" & k, "")
         Next
         Dim md5 = Function(c As String) CL_Outils.CSTRMD5(c & CL_CLOUD.MD5_CODE)
+        Dim nom As String = "licence" & Now.Ticks Mod 1000000    ' its own users only, whatever other tests left
         Try
             Fenetre(Of FormCloud_Licences)(F.MENU_CLOUD_GERER_LICENCES,
                 Sub(l)
                     Dim n = l.Obj_Liste.Items.Count
                     Dim vus As New List(Of String)
-                    For Each u In {"licence1", "licence2"}
+                    For Each u In {nom & "a", nom & "b"}
                         l.Obj_Zt_Identifiant.Text = u : l.Obj_Zt_Email.Text = u & "@demo.example" : l.Obj_Zt_Nom.Text = "Licence"
                         vus.AddRange(Messages(Sub() l.Obj_Bt_Nouveau.PerformClick()))
                     Next
                     Assert.Equal({"L'utilisateur a été créé.", "Vous avez atteint la limite autorisée."}, vus)
                     Assert.Equal(n + 1, l.Obj_Liste.Items.Count)
-                    Assert.Null(Participant("licence2"))
-                    l.Obj_Liste.Parent.Controls.OfType(Of TextBox).Last().Text = "licence"     ' the filter bar's search box
-                    Assert.Equal({"licence1"}, l.Obj_Liste.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+                    Assert.Null(Participant(nom & "b"))
+                    l.Obj_Liste.Parent.Controls.OfType(Of TextBox).Last().Text = nom     ' the filter bar's search box
+                    Assert.Equal({nom & "a"}, l.Obj_Liste.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
                     l.Obj_Liste.Items(0).Selected = True
                     l.Obj_Zt_Nom.Text = "Licence Un" : l.Obj_Zt_Code.Text = "secret"
                     Messages(Sub() l.Obj_Bt_Modifier.PerformClick())
-                    Assert.Equal("Licence Un", Participant("licence1").Element("nom").Value)
-                    Assert.Equal(md5("secret"), Participant("licence1").Element("mot_de_passe").Value)
+                    Assert.Equal("Licence Un", Participant(nom & "a").Element("nom").Value)
+                    Assert.Equal(md5("secret"), Participant(nom & "a").Element("mot_de_passe").Value)
                     l.Obj_Liste.Items(0).Selected = True
                     Messages(Sub() l.Obj_Bt_Reinitialiser.PerformClick(), True)
-                    Assert.Equal(md5("1234"), Participant("licence1").Element("mot_de_passe").Value)
+                    Assert.Equal(md5("1234"), Participant(nom & "a").Element("mot_de_passe").Value)
                     l.Obj_Liste.Items(0).Selected = True
                     Messages(Sub() l.Obj_Bt_Supprimer.PerformClick(), True)
-                    Assert.Null(Participant("licence1"))
+                    Assert.Null(Participant(nom & "a"))
                     Assert.Empty(l.Obj_Liste.Items)
                 End Sub)
         Finally

@@ -52,8 +52,9 @@ Public Module Programme
 
     ' Runs an action that opens modal windows (MsgBox, dialogs): each one that opens is handed to repondre
     ' (which may fill it and click a button) or else closed; returns the titles and texts seen, in order.
+    ' A failure in repondre, or a window that will not close, closes it and fails here once action returns.
     Public Function Avec_Dialogues(action As Action, Optional repondre As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        Dim vus As New List(Of String)
+        Dim vus As New List(Of String), erreur As Exception = Nothing
         Dim ouverts As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim t As New Timer With {.Interval = 150}
         AddHandler t.Tick, Sub()
@@ -61,7 +62,18 @@ Public Module Programme
                                    If ouverts.Contains(f) OrElse Not f.Visible Then Continue For
                                    ouverts.Add(f)
                                    vus.Add(f.Text & " | " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
-                                   If repondre Is Nothing OrElse Not repondre(f) Then f.Close()
+                                   Dim fermer As Boolean = True
+                                   Try
+                                       fermer = repondre Is Nothing OrElse Not repondre(f)
+                                   Catch ex As Exception
+                                       If erreur Is Nothing Then erreur = ex
+                                   End Try
+                                   If Not fermer OrElse Not f.Visible Then Continue For
+                                   f.Close()
+                                   If Not f.Visible Then Continue For
+                                   ' Mono swallows an exception of FormClosing/FormClosed and leaves the window open.
+                                   If erreur Is Nothing Then erreur = New Exception("La fenêtre « " & f.Text & " » ne se ferme pas.")
+                                   f.Dispose()
                                Next
                            End Sub
         t.Start()
@@ -70,6 +82,7 @@ Public Module Programme
         Finally
             t.Stop() : t.Dispose()
         End Try
+        If erreur IsNot Nothing Then Throw New Exception(erreur.Message, erreur)
         Return vus
     End Function
 End Module
