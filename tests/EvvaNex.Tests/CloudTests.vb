@@ -27,11 +27,9 @@ Public Class CloudTests
         Return vus
     End Function
 
-    ' Opens the window of a menu item, drives it with agir (failures come back here) and closes it. Mono raises
-    ' Shown (which fills the window) after the window shows: agir waits for it.
+    ' Opens the window of a menu item, drives it with agir (failures come back here) and closes it.
     Private Shared Sub Fenetre(Of T As Form)(menu As ToolStripMenuItem, agir As Action(Of T))
         Messages(Sub() menu.PerformClick(), repondre:=Function(f)
-                                                          Assert.True(Programme.Attendre(Function() CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))))
                                                           agir(CType(f, T))
                                                           Return False
                                                       End Function)

@@ -50,6 +50,8 @@ Public Module Programme
         Return condition()
     End Function
 
+    Private ReadOnly Montree As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
+
     ' Runs an action that opens modal windows (MsgBox, dialogs): each one that opens is handed to repondre
     ' (which may fill it and click a button) or else closed; returns the titles and texts seen, in order.
     ' A failure in repondre, or a window that will not close, closes it and fails here once action returns.
@@ -59,7 +61,8 @@ Public Module Programme
         Dim t As New Timer With {.Interval = 150}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If ouverts.Contains(f) OrElse Not f.Visible Then Continue For
+                                   ' Mono makes a window visible (pumping the messages) before its Shown has run: wait for it.
+                                   If ouverts.Contains(f) OrElse Not f.Visible OrElse Not CBool(If(Montree?.GetValue(f), True)) Then Continue For
                                    ouverts.Add(f)
                                    vus.Add(f.Text & " | " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
                                    Dim fermer As Boolean = True
@@ -79,6 +82,7 @@ Public Module Programme
         t.Start()
         Try
             action()
+        Catch When erreur IsNot Nothing
         Finally
             t.Stop() : t.Dispose()
         End Try
