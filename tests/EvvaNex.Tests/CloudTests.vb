@@ -107,6 +107,8 @@ Public Class CloudTests
     <Fact>
     Public Sub Licences_Liste_Filtre_Creation_Limite_Modification_Code_Suppression()
         Assert.True(Nuage.Connecter())
+        ' Rows posed by other tests without the server's default "nouveau" (0) would break the list it reads.
+        Nuage.Modifier(Sub(x) x.Root.Elements("participants").Where(Function(p) p.Element("nouveau") Is Nothing).ToList().ForEach(Sub(p) p.SetElementValue("nouveau", "0")))
         Compte("nb_licences", CStr(Nuage.Lignes("participants").Where(Function(p) p.Element("id_compte")?.Value = "DEMO").Count + 1))
         For Each k In {"RECHERCHER", "OPTION_MASQUER", "CACHER_NOUVEAU", "CACHER_SANS_GROUPE", "CACHER_CODE1234", "CACHER_INACTIFS"}
             CL_INI.ECRIRE("FILTRES", "LICENCES_" & k, "")
