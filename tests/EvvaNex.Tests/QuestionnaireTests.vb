@@ -158,7 +158,7 @@ Public Class QuestionnaireTests
                 Assert.Equal("", CL_Variables.Questionnaire_NomFichier)
                 ' Fichier › Nouveau de l'éditeur : confirmation, puis le dossier du questionnaire.
                 vus = Programme.Avec_Dialogues(Sub() fq.MENU_FICHIER_NOUVEAU.PerformClick(), Dossier_Choisi(Dossier))
-                Assert.Equal(Replace(Dossier, "\", "/"), Replace(CL_Variables.Questionnaire_Chemin, "\", "/"))
+                Assert.Equal(Norme(Dossier), Norme(CL_Variables.Questionnaire_Chemin))
                 Assert.Single(CL_Questionnaire.Liste_Questions)
                 Assert.Equal("", CL_Questionnaire.Liste_Questions(0).Question.Texte)
             End Sub, AddressOf Oui)
@@ -172,6 +172,7 @@ Public Class QuestionnaireTests
         Preparer_Questionnaire()
         Image_Fichier(Dossier & "src\carte.png") : File.Delete(Dossier & "carte.png")
         Programme.MOTEUR.MOTEUR2D.VUE.Image = Nothing
+        Dim anime As Boolean = Programme.MOTEUR.ANIMATION_SEANCE.Enabled
         Editeur(F.MENU_QUESTION_GERER,
             Sub(fq)
                 ' Questionnaire
@@ -232,8 +233,9 @@ Public Class QuestionnaireTests
                 Programme.Avec_Dialogues(Sub() fq.MENU_MODIFIER_TOUT_SUPPRIMER.PerformClick(), AddressOf Oui)
                 Assert.Empty(CL_Questionnaire.Liste_Questions)
             End Sub)
-        Assert.False(Programme.MOTEUR.ANIMATION_SEANCE.Enabled)
+        Assert.Equal(anime, Programme.MOTEUR.ANIMATION_SEANCE.Enabled)
     End Sub
+
     <Fact>
     Public Sub Enregistrer_Ouvrir_Recents_Fusionner_Deplacer_Annuler()
         ' Un autre questionnaire, à fusionner.

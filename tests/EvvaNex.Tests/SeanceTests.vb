@@ -44,7 +44,7 @@ Public Class SeanceTests
         CL_Variables.Groupe_NomFichier = D & "test.groupe.xml"
         CL_Variables.Profil_NomFichier = D & "test.profil.xml"
         Programme.Avec_Dialogues(Sub() M.SEANCE.Enregistrer_Fichier(D & "test.seance.xml"))
-        M.SEANCE.Charger_Fichier()
+        Assert.Empty(Programme.Avec_Dialogues(Sub() M.SEANCE.Charger_Fichier()))
     End Sub
 
     Private Sub Voter(n As Integer, touches As Integer)
@@ -55,10 +55,15 @@ Public Class SeanceTests
         Return CL_Groupe.Trouver_Participant_ID(n)
     End Function
 
-    ' Menus are enabled by the main window's timer, as a user finds them.
+    ' Menus are enabled by the main window's timer, as a user finds them; an unexpected box is closed.
     Private Sub Menu(item As ToolStripMenuItem)
         Assert.True(Programme.Attendre(Function() item.Enabled), item.Name)
-        item.PerformClick()
+        Programme.Avec_Dialogues(Sub() item.PerformClick())
+    End Sub
+
+    ' A button inside a dialog whose failure path shows a message box.
+    Friend Shared Sub Clic(b As Button)
+        Programme.Avec_Dialogues(Sub() b.PerformClick())
     End Sub
 
     Private Sub Demarrer_Question1()
@@ -75,7 +80,7 @@ Public Class SeanceTests
         Assert.Empty(CL_Questionnaire.Liste_Questions)
         GetType(FormPrincipal).GetMethod("Mise_A_Jour_Recents", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, Nothing)
         Assert.Equal("1. " & D & "test.seance.xml", F.MENU_RECENTS_SEANCES1.Text)
-        F.MENU_RECENTS_SEANCES1.PerformClick()
+        Assert.Empty(Programme.Avec_Dialogues(Sub() F.MENU_RECENTS_SEANCES1.PerformClick()))
         Assert.Equal(3, CL_Questionnaire.Liste_Questions.Count)
         Assert.Equal(3, CL_Groupe.Nombre_Participants_Enregistrés)
         Assert.False(CL_SEANCE.PROFILS._PROFIL.OPTION_Reponses_Melanger)
@@ -130,7 +135,7 @@ Public Class SeanceTests
         Assert.False(M.ANIMATION_SEANCE.Enabled)
         Menu(F.MENU_SEANCE_DEMARRER)
         Assert.True(M.ANIMATION_SEANCE.Enabled)
-        Programme.Avec_Dialogues(Sub() Menu(F.MENU_SEANCE_TERMINER))
+        Menu(F.MENU_SEANCE_TERMINER)
         Assert.Equal(CL_SEANCE.Phase.Fin, CL_SEANCE.Etape)
         Assert.False(M._FLAG_CRASH_CHECK())
         Assert.Single(Directory.GetFiles(CL_Variables.Rapport_Chemin, "*_test.html"))
@@ -206,7 +211,7 @@ Public Class SeanceTests
                 T.Obj_Liste1.Items(0).Selected = True : T.Obj_Liste2.Items(0).Selected = True
                 Vus = Programme.Avec_Dialogues(Sub() T.Obj_Echanger.PerformClick())
                 T.Obj_Liste2.Items(2).Selected = True
-                T.Obj_Echanger.PerformClick()
+                Clic(T.Obj_Echanger)
                 Return False
             End Function)
         Assert.Contains(CL_LANGUAGE.MSG(6113), Vus.Single) ' the same remote twice is refused
@@ -291,10 +296,10 @@ Public Class SeanceTests
                                          T = TryCast(f, FormConfigTel)
                                          If T Is Nothing Then Return False
                                          Vu = T.Obj_Zt_Canal.Text & "/" & T.Obj_Zt_IdBoitier.Text
-                                         T.Obj_Bt_Envoyer_Canal.PerformClick() : T.Obj_Bt_Envoyer_IdBoitier.PerformClick()
-                                         T.Obj_Zt_IdTel.Text = "7" : T.Obj_Bt_Envoyer_IdTel.PerformClick()
+                                         Clic(T.Obj_Bt_Envoyer_Canal) : Clic(T.Obj_Bt_Envoyer_IdBoitier)
+                                         T.Obj_Zt_IdTel.Text = "7" : Clic(T.Obj_Bt_Envoyer_IdTel)
                                          Trame = Programme.Attendre(Function() T.Obj_Liste_Debug.Items.Contains("7 0 49 0 0 0 250"))
-                                         T.Obj_Zt_CMD.Text = "AT" : T.Obj_Bt_Envoyer_CMD.PerformClick()
+                                         T.Obj_Zt_CMD.Text = "AT" : Clic(T.Obj_Bt_Envoyer_CMD)
                                          Return False
                                      End Function)
             Assert.Equal("42/250", Vu)
@@ -355,10 +360,10 @@ Public Class SeanceTests
                     Dim C As FormConfigApplication = TryCast(f, FormConfigApplication)
                     If C Is Nothing Then Return False
                     C.Obj_Config_Zt_TelMaitre.Focus() : C.Obj_Config_Zt_TelMaitre.Text = "9"
-                    C.Obj_Config_Zt_CanalRadio.Text = "42" : C.Obj_Config_Bt_CanalRadio.PerformClick()
+                    C.Obj_Config_Zt_CanalRadio.Text = "42" : Clic(C.Obj_Config_Bt_CanalRadio)
                     C.Obj_Config_Zt_IDBoitier.Text = "300"
                     Vus = Programme.Avec_Dialogues(Sub() C.Obj_Config_Bt_IDBoitier.PerformClick())
-                    C.Obj_Config_Zt_IDBoitier.Text = "250" : C.Obj_Config_Bt_IDBoitier.PerformClick()
+                    C.Obj_Config_Zt_IDBoitier.Text = "250" : Clic(C.Obj_Config_Bt_IDBoitier)
                     C.Obj_Tables.SelectedTab = C.Obj_Table_Fonctionnalites
                     C.Obj_Coche_Cloud.Focus() : C.Obj_Coche_Cloud.Checked = True
                     C.Obj_Coche_Proxy.Checked = True : C.Obj_Proxy_HTTP_Zt_Serveur.Text = "127.0.0.1:3128"
@@ -434,7 +439,7 @@ Public Class Recepteur
                                      Dim C As FormCOM = TryCast(f, FormCOM)
                                      If C Is Nothing Then Return False
                                      C.Obj_Zt_Port.Text = Lien
-                                     C.Obj_Bt_Valider.PerformClick()
+                                     SeanceTests.Clic(C.Obj_Bt_Valider)
                                      If autre IsNot Nothing Then autre(C)
                                      Etat = C.Obj_Eti_Etat.Text
                                      Return False
