@@ -34,8 +34,6 @@ Public Module Programme
         Preparer()
         CL_LANGUAGE._Charger()
         File.Delete(CL_Variables.Chemin_Temporaire & "Crash.tmp")
-        File.Delete(CL_Variables.Chemin_Application & "config.ini")   ' a fresh application folder at each run
-        CL_INI.CHARGER()
         CL_INI.ECRIRE("PROGRAMME", "PORTCOM_Notification", "1")
         CL_INI.ECRIRE("CLOUD", "ACTIF", "0")
         _Fenetre = New FormPrincipal()
