@@ -56,10 +56,10 @@ Public Class SeanceTests
     End Function
 
     ' Menus are enabled by the main window's timer, as a user finds them; an unexpected box is closed.
-    Private Sub Menu(item As ToolStripMenuItem)
+    Private Function Menu(item As ToolStripMenuItem, Optional repondre As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Assert.True(Programme.Attendre(Function() item.Enabled), item.Name)
-        Programme.Avec_Dialogues(Sub() item.PerformClick())
-    End Sub
+        Return Programme.Avec_Dialogues(Sub() item.PerformClick(), repondre)
+    End Function
 
     ' A button inside a dialog whose failure path shows a message box.
     Friend Shared Sub Clic(b As Button)
@@ -203,8 +203,7 @@ Public Class SeanceTests
     Public Sub Echange_Des_Telecommandes_De_Deux_Participants()
         Charger()
         Dim Vus As New List(Of String)
-        Programme.Avec_Dialogues(
-            Sub() Menu(Programme.Fenetre.MENU_GROUPE_ECHANGER),
+        Menu(Programme.Fenetre.MENU_GROUPE_ECHANGER,
             Function(f)
                 Dim T As FormChangeTelco = TryCast(f, FormChangeTelco)
                 If T Is Nothing Then Return False
