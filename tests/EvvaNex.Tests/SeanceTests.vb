@@ -235,8 +235,7 @@ Public Class SeanceTests
         M.SEANCE.NAVIGATION.ACTION_Abandonner()
         M.SEANCE = New CL_SEANCE(M, False)
         Dim Vus As New List(Of String) From {"?"}
-        Programme.Avec_Dialogues(
-            Sub() Programme.Fenetre.MENU_SEANCE_RECUPERATION.PerformClick(),
+        Menu(Programme.Fenetre.MENU_SEANCE_RECUPERATION,
             Function(f)
                 Dim S As FormSeanceRecup = TryCast(f, FormSeanceRecup)
                 If S Is Nothing Then Return False
@@ -290,17 +289,17 @@ Public Class SeanceTests
             R.Brancher()
             Assert.True(Programme.Attendre(Function() _CL_PARAMETRES.IdBoitier = 250))
             Dim T As FormConfigTel = Nothing, Vu As String = "", Trame As Boolean
-            Programme.Avec_Dialogues(Sub() Programme.Fenetre.MENU_APPLICATION_MATERIELS_CONFIGURER_TELECOMMANDE.PerformClick(),
-                                     Function(f)
-                                         T = TryCast(f, FormConfigTel)
-                                         If T Is Nothing Then Return False
-                                         Vu = T.Obj_Zt_Canal.Text & "/" & T.Obj_Zt_IdBoitier.Text
-                                         Clic(T.Obj_Bt_Envoyer_Canal) : Clic(T.Obj_Bt_Envoyer_IdBoitier)
-                                         T.Obj_Zt_IdTel.Text = "7" : Clic(T.Obj_Bt_Envoyer_IdTel)
-                                         Trame = Programme.Attendre(Function() T.Obj_Liste_Debug.Items.Contains("7 0 49 0 0 0 250"))
-                                         T.Obj_Zt_CMD.Text = "AT" : Clic(T.Obj_Bt_Envoyer_CMD)
-                                         Return False
-                                     End Function)
+            Menu(Programme.Fenetre.MENU_APPLICATION_MATERIELS_CONFIGURER_TELECOMMANDE,
+                Function(f)
+                    T = TryCast(f, FormConfigTel)
+                    If T Is Nothing Then Return False
+                    Vu = T.Obj_Zt_Canal.Text & "/" & T.Obj_Zt_IdBoitier.Text
+                    Clic(T.Obj_Bt_Envoyer_Canal) : Clic(T.Obj_Bt_Envoyer_IdBoitier)
+                    T.Obj_Zt_IdTel.Text = "7" : Clic(T.Obj_Bt_Envoyer_IdTel)
+                    Trame = Programme.Attendre(Function() T.Obj_Liste_Debug.Items.Contains("7 0 49 0 0 0 250"))
+                    T.Obj_Zt_CMD.Text = "AT" : Clic(T.Obj_Bt_Envoyer_CMD)
+                    Return False
+                End Function)
             Assert.Equal("42/250", Vu)
             Assert.True(Trame)
             For Each c As String In {"< &2:1", "< &3:1", "< &4:7", "< AT"}
@@ -317,27 +316,27 @@ Public Class SeanceTests
         Using R As New Recepteur()
             R.Brancher()
             Dim Res As New List(Of String)
-            Programme.Avec_Dialogues(Sub() Programme.Fenetre.MENU_APPLICATION_MATERIELS_CONFIGURER_CALIBRATION.PerformClick(),
-                                     Function(f)
-                                         Dim C As FormRemoteCalibrage = TryCast(f, FormRemoteCalibrage)
-                                         If C Is Nothing Then Return False
-                                         C.Obj_Bt_Demarrer.PerformClick()
-                                         R.Envoyer("c 6")
-                                         Programme.Attendre(Function() C.Obj_Resultats.Text.Contains("Note"))
-                                         Res.Add(C.Obj_Resultats.Text)
-                                         C.Obj_Bt_Demarrer.PerformClick()
-                                         Dim i As Integer = 0
-                                         For Each l As String In R.Copie.Where(Function(x) x.StartsWith("> 6 "))
-                                             Dim t As String() = Split(l.Substring(2), " ")
-                                             t(4) = CStr(i + If(i > 0, 1, 0)) : i += 1
-                                             R.Envoyer(String.Join(" ", t))
-                                             Dim Fin As Date = Now.AddMilliseconds(120)
-                                             Programme.Attendre(Function() Now > Fin)
-                                         Next
-                                         Programme.Attendre(Function() C.Obj_Resultats.Text.Contains("Note"))
-                                         Res.Add(C.Obj_Resultats.Text)
-                                         Return False
-                                     End Function)
+            Menu(Programme.Fenetre.MENU_APPLICATION_MATERIELS_CONFIGURER_CALIBRATION,
+                Function(f)
+                    Dim C As FormRemoteCalibrage = TryCast(f, FormRemoteCalibrage)
+                    If C Is Nothing Then Return False
+                    C.Obj_Bt_Demarrer.PerformClick()
+                    R.Envoyer("c 6")
+                    Programme.Attendre(Function() C.Obj_Resultats.Text.Contains("Note"))
+                    Res.Add(C.Obj_Resultats.Text)
+                    C.Obj_Bt_Demarrer.PerformClick()
+                    Dim i As Integer = 0
+                    For Each l As String In R.Copie.Where(Function(x) x.StartsWith("> 6 "))
+                        Dim t As String() = Split(l.Substring(2), " ")
+                        t(4) = CStr(i + If(i > 0, 1, 0)) : i += 1
+                        R.Envoyer(String.Join(" ", t))
+                        Dim Fin As Date = Now.AddMilliseconds(120)
+                        Programme.Attendre(Function() Now > Fin)
+                    Next
+                    Programme.Attendre(Function() C.Obj_Resultats.Text.Contains("Note"))
+                    Res.Add(C.Obj_Resultats.Text)
+                    Return False
+                End Function)
             Assert.Contains("Note : 0%", Res(0))
             Assert.Contains("Anomalie D : 1" & vbLf, Res(1))
             Assert.Matches("Note : 1[.,]56%", Res(1))
@@ -350,47 +349,47 @@ Public Class SeanceTests
         Dim Sauve As Dictionary(Of String, Byte()) = {"config.ini", "config.ini.old", "LangFR.txt"}.Where(Function(n) File.Exists(A & n)).ToDictionary(Function(n) n, Function(n) File.ReadAllBytes(A & n))
         If Directory.Exists(D & "espace") Then Directory.Delete(D & "espace", True)
         Directory.CreateDirectory(D & "espace")
-        Using R As New Recepteur()
-            R.Brancher()
-            Dim Vus As New List(Of String)
-            Programme.Avec_Dialogues(
-                Sub() Programme.Fenetre.MENU_APPLICATION_PARAMETRES.PerformClick(),
-                Function(f)
-                    Dim C As FormConfigApplication = TryCast(f, FormConfigApplication)
-                    If C Is Nothing Then Return False
-                    C.Obj_Config_Zt_TelMaitre.Focus() : C.Obj_Config_Zt_TelMaitre.Text = "9"
-                    C.Obj_Config_Zt_CanalRadio.Text = "42" : Clic(C.Obj_Config_Bt_CanalRadio)
-                    C.Obj_Config_Zt_IDBoitier.Text = "300"
-                    Vus = Programme.Avec_Dialogues(Sub() C.Obj_Config_Bt_IDBoitier.PerformClick())
-                    C.Obj_Config_Zt_IDBoitier.Text = "250" : Clic(C.Obj_Config_Bt_IDBoitier)
-                    C.Obj_Tables.SelectedTab = C.Obj_Table_Fonctionnalites
-                    C.Obj_Coche_Cloud.Focus() : C.Obj_Coche_Cloud.Checked = True
-                    C.Obj_Coche_Proxy.Checked = True : C.Obj_Proxy_HTTP_Zt_Serveur.Text = "127.0.0.1:3128"
-                    C.Obj_Proxy_HTTP_Zt_Motdepasse.Text = "secret"
-                    Programme.Avec_Dialogues(Sub() ' what the folder dialog's OK leads to, then the reset
-                                                 CL_Variables._Creer_Dossiers_Stockages(D & "espace")
-                                                 C.Obj_Bt_Reinitialiser_EvvaNex.PerformClick()
-                                             End Sub)
-                    Return False
-                End Function)
-            Assert.False(File.Exists(A & "config.ini") Or File.Exists(A & "LangFR.txt"))
-            Assert.Equal(9, _CL_PARAMETRES.Telecommande_Maitre)
-            Assert.Equal("9", CL_INI.LIRE("CONFIG", "VAR_Telecommande_Maitre"))
-            R.Attendre("> ## Canal Radio : --> 42") : R.Attendre("> ## ID Boitier : --> 250")
-            Assert.Contains(CL_LANGUAGE.MSG(22738), Vus.Single) ' 300 refused (message 22735)
-            Assert.False(R.Copie.Contains("< &1:300"))
-            Assert.True(CL_CLOUD.CLOUD And CL_INI.LIRE("CLOUD", "ACTIF") = "1")
-            Assert.Equal("127.0.0.1:3128", CL_INI.LIRE("PROXY", "SERVEUR_HTTP"))
-            Assert.Equal("secret", CL_Outils.AES_Decrypt(CL_INI.LIRE("PROXY", "MOT_DE_PASSE"), CL_Variables.CRYPT_PASS))
-            Assert.True(Directory.Exists(D & "espace/EvvaNex/Rapports"))
-            Assert.Equal(D & "espace\EvvaNex" & CL_LANGUAGE.MSG(5102), CL_Variables.Rapport_Chemin)
-        End Using
-        For Each s As KeyValuePair(Of String, Byte()) In Sauve
-            File.WriteAllBytes(A & s.Key, s.Value)
-        Next
-        CL_INI.CHARGER()
-        CL_CLOUD.CLOUD = False : CL_CLOUD.PROXY = False : CL_Variables.Rapport_Chemin = ""
-        _CL_PARAMETRES.Telecommande_Maitre = 0
+        Try
+            Using R As New Recepteur()
+                R.Brancher()
+                Dim Vus As New List(Of String)
+                Menu(Programme.Fenetre.MENU_APPLICATION_PARAMETRES,
+                    Function(f)
+                        Dim C As FormConfigApplication = TryCast(f, FormConfigApplication)
+                        If C Is Nothing Then Return False
+                        C.Obj_Config_Zt_TelMaitre.Focus() : C.Obj_Config_Zt_TelMaitre.Text = "9"
+                        C.Obj_Config_Zt_CanalRadio.Text = "42" : Clic(C.Obj_Config_Bt_CanalRadio)
+                        C.Obj_Config_Zt_IDBoitier.Text = "300"
+                        Vus = Programme.Avec_Dialogues(Sub() C.Obj_Config_Bt_IDBoitier.PerformClick())
+                        C.Obj_Config_Zt_IDBoitier.Text = "250" : Clic(C.Obj_Config_Bt_IDBoitier)
+                        C.Obj_Tables.SelectedTab = C.Obj_Table_Fonctionnalites
+                        C.Obj_Coche_Cloud.Focus() : C.Obj_Coche_Cloud.Checked = True
+                        C.Obj_Coche_Proxy.Checked = True : C.Obj_Proxy_HTTP_Zt_Serveur.Text = "127.0.0.1:3128"
+                        C.Obj_Proxy_HTTP_Zt_Motdepasse.Text = "secret"
+                        Programme.Avec_Dialogues(Sub() ' what the folder dialog's OK leads to, then the reset
+                                                     CL_Variables._Creer_Dossiers_Stockages(D & "espace")
+                                                     C.Obj_Bt_Reinitialiser_EvvaNex.PerformClick()
+                                                 End Sub)
+                        Return False
+                    End Function)
+                Assert.False(File.Exists(A & "config.ini") Or File.Exists(A & "LangFR.txt"))
+                Assert.Equal({"9", "9"}, {CStr(_CL_PARAMETRES.Telecommande_Maitre), CL_INI.LIRE("CONFIG", "VAR_Telecommande_Maitre")})
+                R.Attendre("> ## Canal Radio : --> 42") : R.Attendre("> ## ID Boitier : --> 250")
+                Assert.Contains(CL_LANGUAGE.MSG(22738), Vus.Single) ' 300 refused (message 22735)
+                Assert.DoesNotContain("< &1:300", R.Copie)
+                Assert.True(CL_CLOUD.CLOUD And CL_INI.LIRE("CLOUD", "ACTIF") = "1")
+                Assert.Equal("127.0.0.1:3128", CL_INI.LIRE("PROXY", "SERVEUR_HTTP"))
+                Assert.Equal("secret", CL_Outils.AES_Decrypt(CL_INI.LIRE("PROXY", "MOT_DE_PASSE"), CL_Variables.CRYPT_PASS))
+                Assert.True(Directory.Exists(D & "espace/EvvaNex/Rapports"))
+                Assert.Equal(D & "espace\EvvaNex" & CL_LANGUAGE.MSG(5102), CL_Variables.Rapport_Chemin)
+            End Using
+        Finally
+            For Each s As KeyValuePair(Of String, Byte()) In Sauve
+                File.WriteAllBytes(A & s.Key, s.Value)
+            Next
+            CL_INI.CHARGER()
+            CL_CLOUD.CLOUD = False : CL_CLOUD.PROXY = False : CL_Variables.Rapport_Chemin = "" : _CL_PARAMETRES.Telecommande_Maitre = 0
+        End Try
     End Sub
 End Class
 
