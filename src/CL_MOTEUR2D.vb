@@ -2025,12 +2025,13 @@ Public Class CL_MOTEUR2D
 
                         ' RECADRER SUR LE SLIDE
                         Dim x As Integer = VAR_IMG_SLIDE.X, y As Integer = VAR_IMG_SLIDE.Y, _w As Integer = VAR_IMG_SLIDE.Width, _h As Integer = VAR_IMG_SLIDE.Height
-                        Dim rect As Rectangle = New Rectangle(x, y, _w, _h)
+                        Dim rect As Rectangle = New Rectangle(x, y, _w, _h), src As New Rectangle(0, 0, slide.Width, slide.Height)
                         If Not _idQuiz Is Nothing Then
-                            ' An empty ZoneSelectionnee (Nothing for a Rectangle) keeps the
-                            ' default slide window VAR_IMG_SLIDE.
+                            ' A set ZoneSelectionnee is the part of the slide, in its pixels, fitted
+                            ' into the slide window VAR_IMG_SLIDE; an empty one (Nothing for a
+                            ' Rectangle) keeps the whole slide.
                             If _idQuiz.Slide_Fichier.ZoneSelectionnee <> Nothing Then
-                                rect = _idQuiz.Slide_Fichier.ZoneSelectionnee
+                                src = _idQuiz.Slide_Fichier.ZoneSelectionnee
                             End If
                         End If
 
@@ -2042,8 +2043,8 @@ Public Class CL_MOTEUR2D
                         Dim wWidth As Integer = slide.Width, wHeight As Integer = slide.Height,
                             Long_Hyp_Image As Double = Math.Sqrt(rect.Width ^ 2 + rect.Height ^ 2),
                             angle_Sinus As Double = rect.Height / Long_Hyp_Image,
-                            long_hyp_Sinus As Double = Math.Sqrt((slide.Width ^ 2) + (slide.Height ^ 2)),
-                            angle_Sinus_image As Double = slide.Width / long_hyp_Sinus,
+                            long_hyp_Sinus As Double = Math.Sqrt((src.Width ^ 2) + (src.Height ^ 2)),
+                            angle_Sinus_image As Double = src.Width / long_hyp_Sinus,
                             angle_Sinus_R As Double = 0
 
 
@@ -2054,7 +2055,7 @@ Public Class CL_MOTEUR2D
 
                         If wHeight > rect.Height Then
                             wHeight = rect.Height
-                            Dim angle_Cosinus_image As Double = slide.Height / long_hyp_Sinus
+                            Dim angle_Cosinus_image As Double = src.Height / long_hyp_Sinus
                             angle_Sinus_R = rect.Height / angle_Cosinus_image
                             wWidth = Math.Sqrt((angle_Sinus_R ^ 2) - (rect.Height ^ 2))
                         End If
@@ -2062,7 +2063,7 @@ Public Class CL_MOTEUR2D
 
                         ' The dark grey fill shows in the unused bands.
                         GR.FillRectangle(Brushes.DarkGray, rect.X, rect.Y, rect.Width, rect.Height)
-                        GR.DrawImage(slide, New Rectangle(_x, _y, wWidth, wHeight), New Rectangle(0, 0, slide.Width, slide.Height), GraphicsUnit.Pixel)
+                        GR.DrawImage(slide, New Rectangle(_x, _y, wWidth, wHeight), src, GraphicsUnit.Pixel)
 
                         img = _IMG_fond_slide
                     Else

@@ -43,7 +43,7 @@ Public Class CL_Questionnaire
         Set(value As String)
             _vTheme = value
             Dim _f As String = Chemin_Application & "Images\" & Trim(value)
-            CL_MOTEUR2D._IMG_theme = If(Trim(value) <> "" AndAlso File.Exists(_f), New Bitmap(_f), My.Resources.theme)
+            CL_MOTEUR2D._IMG_theme = If(Trim(value) <> "" AndAlso File.Exists(_f), New Bitmap(New MemoryStream(File.ReadAllBytes(_f))), My.Resources.theme)
             CL_MOTEUR2D.BACKBUFFER_OK = False
         End Set
     End Property

@@ -1045,9 +1045,9 @@ Public Class _CL_FormQuiz
     Public Sub Modifier_Style(ByRef _p As CL_STYLE.CL_TEXTE, Optional _CacherParDefaut As Boolean = False)
         Dim _pt = FORM.Location
         Dim _sz = FORM.Size
-        ' The editor is shrunk to 32x32 while the style dialog is open. Location and size are put
-        ' back after it closes.
-        FORM.Size = New Size(32, 32)
+        ' The editor is moved off the screen, at its size, while the style dialog is open (shrunk,
+        ' its anchored controls lose their layout). Location and size are put back after it closes.
+        FORM.Location = New Point(-32000, -32000)
         Dim _frm As New FormProprietesTexte(MOTEUR, _p)
         'si default cacher le checkbox
         _frm.Obj_Opt_ParDefaut.Visible = Not _CacherParDefaut

@@ -8,6 +8,13 @@ Public Class QuestionnaireTests
 
     Public Sub New()
         Programme.Preparer()
+        If Not File.Exists(CL_Variables.Chemin_Application & "Images\theme_vert.png") Then
+            Directory.CreateDirectory(CL_Variables.Chemin_Application & "Images")
+            Using b As New Bitmap(640, 420), g As Graphics = Graphics.FromImage(b), f As Stream = File.Create(CL_Variables.Chemin_Application & "Images\theme_vert.png")
+                g.Clear(Color.FromArgb(0, 128, 0))
+                b.Save(f, Imaging.ImageFormat.Png)
+            End Using
+        End If
         Dossier = CL_Variables.Chemin_Application & "QuizTests\"
         Directory.CreateDirectory(Dossier)
     End Sub
@@ -303,6 +310,8 @@ Public Class QuestionnaireTests
             Editeur(F.MENU_QUESTION_GERER,
                 Sub(fq)
                     Selectionner(fq, 0)
+                    Dim Disposition = Function() {fq.Bounds, fq.Obj_Menu.Bounds, fq.Obj_Onglet.Bounds}
+                    Dim avant() As Rectangle = Disposition()
                     Dim boutons() As Button = {fq.Obj_Bt_Question_Mise_En_Forme, fq.Obj_Bt_MiseEnFormeA, fq.Obj_Bt_MiseEnFormeB, fq.Obj_Bt_MiseEnFormeC, fq.Obj_Bt_MiseEnFormeD,
                                                fq.Obj_Bt_MiseEnFormeA2, fq.Obj_Bt_MiseEnFormeB2, fq.Obj_Bt_MiseEnFormeC2, fq.Obj_Bt_MiseEnFormeD2}
                     Dim textes() As CL_STYLE.CL_TEXTE = {q1.Question}.Concat(q1.Reponses.Select(Function(r) r.Titre)).Concat(q1.Reponses.Select(Function(r) r.Description)).ToArray
@@ -315,6 +324,7 @@ Public Class QuestionnaireTests
                     Styler(Sub() fq.MENU_STYLE_REPONSES_TITRE_PERSONNALISER.PerformClick(), 32)
                     Styler(Sub() fq.MENU_STYLE_REPONSES_DESCRIPTION_PERSONNALISER.PerformClick(), 33)
                     Assert.Equal({31, 32, 33}, themes.Select(Function(t) t._Marges.Gauche).ToArray)
+                    Assert.Equal(avant, Disposition()) ' the editor is whole again after the dialogs
                     fq.MENU_STYLE_QUESTION_RESET.PerformClick()
                     Assert.True(q1.Question._Par_Defaut) : Assert.Equal(31, q1.Question._Marges.Gauche)
                     Assert.Equal("Capitale de la France ?", q1.Question.Texte)
@@ -422,15 +432,60 @@ Public Class QuestionnaireTests
         File.Delete(html)
         Editeur(F.MENU_QUESTION_GERER, Sub(fq) Programme.Avec_Dialogues(Sub() fq.Obj_Barre_Icones.Items("ICONE_Export").PerformClick()))
         Assert.Contains("Plus grand oc", File.ReadAllText(html))
+        Dim jpg() As Bitmap = Exporter_Jpeg()
+        Assert.Equal(New Size(1024, 768), jpg(0).Size)
+        ' Each page starts on its own background: much of question 1's text is dark again on page 2.
+        Dim Effaces As Integer = (From x In Enumerable.Range(0, 512) From y In Enumerable.Range(0, 384)
+                                  Where jpg(0).GetPixel(2 * x, 2 * y).R > 160 AndAlso jpg(1).GetPixel(2 * x, 2 * y).R < 60).Count
+        Assert.True(Effaces > 100, Effaces & " pixels")
+    End Sub
+
+    ' QUESTION › Exporter › Images JPEG into a new folder: the pages, in order.
+    Private Function Exporter_Jpeg() As Bitmap()
         Dim d As String = Dossier & "jpg\"
         If Directory.Exists(d) Then Directory.Delete(d, True)
         Directory.CreateDirectory(d)
         Programme.Avec_Dialogues(Sub() F.MENU_QUESTION_EXPORTER_JPG.PerformClick(), Dossier_Choisi(d))
-        Dim jpg As Byte()() = {File.ReadAllBytes(d & "1.jpg"), File.ReadAllBytes(d & "2.jpg")}
-        Assert.NotEqual(jpg(0), jpg(1))
-        Using i As Image = Image.FromStream(New MemoryStream(jpg(0)))
-            Assert.Equal(New Size(1024, 768), i.Size)
+        Return CL_Questionnaire.Liste_Questions.Select(Function(q) New Bitmap(New MemoryStream(File.ReadAllBytes(d & q.Id & ".jpg")))).ToArray
+    End Function
+
+    ' The part of the slide kept by Réglage (in the picture's pixels) fills the slide window: here the
+    ' blue right half of a red and blue picture, and nothing of it past the window.
+    <Fact>
+    Public Sub Diapositive_Recadree_Dans_Sa_Fenetre()
+        Preparer_Questionnaire()
+        Using b As New Bitmap(1600, 900), g As Graphics = Graphics.FromImage(b), f As Stream = File.Create(Dossier & "diapo.png")
+            g.Clear(Color.Red) : g.FillRectangle(Brushes.Blue, 800, 0, 800, 900)
+            b.Save(f, Imaging.ImageFormat.Png)
         End Using
+        With CL_Questionnaire.Liste_Questions(0)
+            .Modele = 2 : .Slide_Fichier.NomFichier = "diapo.png" : .Slide_Fichier.ZoneSelectionnee = New Rectangle(800, 0, 800, 900)
+        End With
+        Dim page As Bitmap = Exporter_Jpeg()(0), w As Rectangle = CL_MOTEUR2D.VAR_IMG_SLIDE
+        Dim c As Color = page.GetPixel(w.X + w.Width \ 2, w.Y + w.Height \ 2)
+        Assert.True(c.B > 200 And c.R < 60, c.ToString)
+        Assert.Equal(0, (From x In Enumerable.Range(0, 1024) From y In Enumerable.Range(w.Y, w.Height) Where y Mod 4 = 0 Select p = page.GetPixel(x, y) Where p.R > 200 And p.B < 60).Count)
+        Assert.True(page.GetPixel(w.X + w.Width \ 2, w.Bottom + 10).B < 60)
+    End Sub
+
+    ' A sprite sheet Images\theme_*.png (the constructor puts one beside the program before it starts)
+    ' chosen in the editor's list is drawn and kept in the saved questionnaire.
+    <Fact>
+    Public Sub Theme_Choisi_Dans_L_Editeur_Puis_Enregistre()
+        Preparer_Questionnaire()
+        Try
+            Editeur(F.MENU_QUESTION_GERER,
+                Sub(fq)
+                    Dim l As ComboBox = Montrer(fq.Obj_Liste_Theme)
+                    l.Focus() : l.SelectedIndex = l.Items.IndexOf(l.Items.Cast(Of String).Single(Function(t) t.Contains("theme_vert")))
+                    Assert.Equal(New Size(640, 420), CL_MOTEUR2D._IMG_theme.Size)
+                    Assert.Equal(Color.FromArgb(0, 128, 0).ToArgb, CL_MOTEUR2D._IMG_theme.GetPixel(5, 5).ToArgb)
+                End Sub)
+            Programme.Avec_Dialogues(Sub() Q.Enregistrer_Fichier(Dossier & "theme.quiz.xml", False, Dossier))
+            Assert.Contains("<Theme>" & Q.Theme & "</Theme>", File.ReadAllText(Dossier & "theme.quiz.xml"))
+        Finally
+            Q.Theme = ""
+        End Try
     End Sub
 
     ' Le fichier CSV passe les quatre étapes de l'assistant ; champs : catégorie, question, A à D, bonne réponse.
