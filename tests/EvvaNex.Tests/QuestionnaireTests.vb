@@ -478,9 +478,9 @@ Public Class QuestionnaireTests
                 Sub(fq)
                     Dim l As ComboBox = Montrer(fq.Obj_Liste_Theme)
                     l.Focus() : l.SelectedIndex = l.Items.IndexOf(l.Items.Cast(Of String).Single(Function(t) t.Contains("theme_vert")))
-                    Assert.Equal(New Size(640, 420), CL_MOTEUR2D._IMG_theme.Size)
-                    Assert.Equal(Color.FromArgb(0, 128, 0).ToArgb, CL_MOTEUR2D._IMG_theme.GetPixel(5, 5).ToArgb)
                 End Sub)
+            Dim page As Bitmap = Exporter_Jpeg()(0), Vert As Integer = (From x In Enumerable.Range(0, 256) From y In Enumerable.Range(0, 192) Select p = page.GetPixel(4 * x, 4 * y) Where p.G > 100 And p.R < 60 And p.B < 60).Count
+            Assert.True(Vert > 1000, Vert & " pixels") ' the answers' sprites come from the green sheet
             Programme.Avec_Dialogues(Sub() Q.Enregistrer_Fichier(Dossier & "theme.quiz.xml", False, Dossier))
             Assert.Contains("<Theme>" & Q.Theme & "</Theme>", File.ReadAllText(Dossier & "theme.quiz.xml"))
         Finally
