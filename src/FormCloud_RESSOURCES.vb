@@ -326,7 +326,7 @@ Public Class FormCloud_RESSOURCES : Implements IMASQUER
                 .Obj_Ressources_Coche_Toujours.Checked = True
                 ' The date is set to now while Coche_Toujours stays ticked, so it matters only if
                 ' the box is unticked.
-                .Obj_Ressources_Zt_Date.Text = Now.ToString
+                .Obj_Ressources_Zt_Date.Value = Now
                 .Obj_Ressources_Coche_Toujours.Checked = True
                 .Obj_Ressources_Bt_Envoyer.Text = "&Envoyer"
                 .Obj_Ressources_Bt_Parcourir.Enabled = True
@@ -383,7 +383,7 @@ Public Class FormCloud_RESSOURCES : Implements IMASQUER
                             FORM.Obj_Ressources_Coche_Toujours.Checked = True
                         Else
                             FORM.Obj_Ressources_Coche_Toujours.Checked = False
-                            FORM.Obj_Ressources_Zt_Date.Text = CL_Outils.SQL_vers_DATE(.SubItems(7).Text)
+                            FORM.Obj_Ressources_Zt_Date.Value = CL_Outils.SQL_vers_DATE(.SubItems(7).Text)
                         End If
                         FORM.Obj_Ressources_Liste_Categories.Text = .SubItems(4).Text
 

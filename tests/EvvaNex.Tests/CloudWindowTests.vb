@@ -272,6 +272,7 @@ Public Class CloudWindowTests
     <Fact>
     Public Sub Ressources_Envoi_FTP_Modifier_Associer_Supprimer()
         Dim q = Poser("questionnaires", "titre=R4 Quiz"), g = Poser("groupes", "nom=R4 Classe")
+        Dim d = Poser("ressources", "titre=R4 Carte|date_expiration=2030-06-25 00:00:00")
         Dim dossier As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CloudWindowTests")
         Directory.CreateDirectory(dossier)
         Dim doc As String = Path.Combine(dossier, "r4_plan.pdf"), gros As String = Path.Combine(dossier, "r4_gros.zip")
@@ -279,7 +280,8 @@ Public Class CloudWindowTests
         Using s = File.Create(gros) : s.SetLength(CL_CLOUD.LIMIT_UPLOAD) : End Using
         Fenetre(Sub(f)
                     f.Obj_Onglets.SelectedIndex = 2
-                    Cliquer(f.Obj_Ressources_Bt_Nouvelle)
+                    Assert.Empty(Cliquer(f.Obj_Ressources_Bt_Nouvelle))
+                    Assert.Equal(Date.Today, f.Obj_Ressources_Zt_Date.Value.Date)
                     Assert.Equal(2, Cliquer(f.Obj_Ressources_Bt_Parcourir, Fichier(gros)).Count) ' the dialog, then the size limit
                     Assert.Equal("", f.Obj_Ressources_Zt_Url.Text)
                     Cliquer(f.Obj_Ressources_Bt_Parcourir, Fichier(doc))
@@ -291,6 +293,13 @@ Public Class CloudWindowTests
                     Assert.Equal(1000, New FileInfo(Directory.GetFiles(Path.Combine(Nuage.Dossier, "ftp"), x.Element("url").Value, SearchOption.AllDirectories).Single()).Length)
                     Dim r = CInt(x.Element("id").Value)
 
+                    ' A dated resource is shown with its date and modified in place.
+                    Dim n = Nuage.Lignes("ressources").Count
+                    Choisir(f.Obj_Ressources_Liste, d)
+                    Assert.Equal({New Date(2030, 6, 25), False}, {CObj(f.Obj_Ressources_Zt_Date.Value), f.Obj_Ressources_Coche_Toujours.Checked})
+                    f.Obj_Ressources_Zt_Titre.Text = "R4 Carte du monde"
+                    Assert.Empty(Cliquer(f.Obj_Ressources_Bt_Envoyer))
+                    Assert.Equal({"R4 Carte du monde", CStr(n)}, {Ligne("ressources", "id", CStr(d)).Element("titre").Value, CStr(Nuage.Lignes("ressources").Count)})
                     Choisir(f.Obj_Ressources_Liste, r)
                     f.Obj_Ressources_Zt_Titre.Text = "R4 Plan du cours"
                     Cliquer(f.Obj_Ressources_Bt_Envoyer)
@@ -363,6 +372,8 @@ Public Class CloudWindowTests
                     Cliquer(f.Obj_Examens_Bt_Modifier, Dialogue(Of FormCloud_ModifierExamen)(Sub(d)
                                                                                                 d.Obj_Zt_Titre_Examen.Focus() : d.Obj_Zt_Titre_Examen.Text = "X6 Examen final"
                                                                                                 d.Obj_Coche_Duree.Focus() : d.Obj_Coche_Duree.Checked = True ' its 60 minutes alone
+                                                                                                d.Obj_Liste_Date_Fin.Focus() : d.Obj_Liste_Date_Fin.Value = New Date(2024, 5, 20)
+                                                                                                d.Obj_Liste_Heure_Fin.Focus() : d.Obj_Liste_Heure_Fin.SelectedItem = "12:30"
                                                                                                 Montrer(d.Obj_Bt_Parcourir_Questionnaire)
                                                                                                 Programme.Avec_Dialogues(Sub() d.Obj_Bt_Parcourir_Questionnaire.PerformClick(), Associer(q2))
                                                                                                 Programme.Avec_Dialogues(Sub() d.Obj_Bt_Parcourir_Groupe.PerformClick(), Associer(g2))
@@ -370,7 +381,7 @@ Public Class CloudWindowTests
                                                                                             End Sub))
                     f.Obj_Bt_Raffraichir.PerformClick()
                     Assert.Equal({"X6 Autre quiz", "60", "X6 Autre classe"}, {3, 5, 6}.Select(Function(i) f.Obj_Examens_Liste.Items(0).SubItems(i).Text))
-                    Assert.Equal("X6 Examen final", Ligne("examens", "id", CStr(x)).Element("titre").Value)
+                    Assert.Equal({"X6 Examen final", "2024-05-20 12:30:00"}, {"titre", "date_fin"}.Select(Function(c) Ligne("examens", "id", CStr(x)).Element(c).Value))
                     Choisir(f.Obj_Examens_Liste, x)
                     Cliquer(f.Obj_Examens_Bt_Supprimer, AddressOf Oui)
                     Assert.Empty(Ids(f.Obj_Examens_Liste))
