@@ -187,9 +187,9 @@ Public Class CL_Groupe
             .SupportMultiDottedExtensions = True
             .InitialDirectory = Groupe_Chemin
             If .ShowDialog() <> DialogResult.OK Then Exit Sub
-            Groupe_NomFichier = Split(.FileName, "\").Last
-            ' The path keeps its trailing "\" because path and name are always concatenated.
-            Groupe_Chemin = Replace(.FileName, Groupe_NomFichier, "")
+            Groupe_NomFichier = Path.GetFileName(.FileName)
+            ' The path keeps its trailing separator because path and name are always concatenated.
+            Groupe_Chemin = Path.GetDirectoryName(.FileName) & Path.DirectorySeparatorChar
             LOGS_ADD("Chargement Groupe : " & Groupe_Chemin & Groupe_NomFichier)
             Charger_Fichier()
         End With
@@ -372,8 +372,8 @@ Public Class CL_Groupe
             .Title = CL_LANGUAGE.MSG(6001)
             .Filter = CL_LANGUAGE.MSG(6002) & "|*" & CL_LANGUAGE.MSG(6003)
             If .ShowDialog() <> DialogResult.OK Then Exit Sub
-            Groupe_NomFichier = Split(.FileName, "\").Last
-            Groupe_Chemin = Replace(.FileName, Groupe_NomFichier, "")
+            Groupe_NomFichier = Path.GetFileName(.FileName)
+            Groupe_Chemin = Path.GetDirectoryName(.FileName) & Path.DirectorySeparatorChar
             ECRIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe", Groupe_Chemin & Groupe_NomFichier)
 
             If Trim(Groupe_Chemin & Groupe_NomFichier) <> "" Then

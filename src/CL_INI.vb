@@ -4,12 +4,14 @@ Imports System.Text
 ''' <summary>
 ''' Fichier de configuration (Chemin_Application) au format "[SECTION]" / "CLE=VALEUR", ";" pour
 ''' un commentaire. LIRE charge le fichier à la première lecture ; ECRIRE enregistre aussitôt.
+''' Un fichier supprimé depuis (Réinitialiser) n'est pas réécrit de mémoire : l'écriture suivante
+''' repart du disque.
 ''' </summary>
 Public Module CL_INI
     Public Nom_Fichier_Configuration As String = "config.ini"
     Public Nom_Fichier_Configuration_Old As String = "config.ini.old"
     Private ReadOnly SECTIONS As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
-    Private _Charge As Boolean = False
+    Private _Charge As Boolean = False, _Sur_Disque As Boolean = False
 
     Private ReadOnly Property Fichier As String
         Get
@@ -30,7 +32,8 @@ Public Module CL_INI
         SyncLock SECTIONS
             SECTIONS.Clear()
             _Charge = True
-            If Not File.Exists(Fichier) Then Return
+            _Sur_Disque = File.Exists(Fichier)
+            If Not _Sur_Disque Then Return
             Dim Section As Dictionary(Of String, String) = _Section("")
             For Each Ligne As String In File.ReadAllLines(Fichier, Encoding.UTF8)
                 Dim L As String = Ligne.Trim, p As Integer = L.IndexOf("=")
@@ -46,7 +49,7 @@ Public Module CL_INI
     ''' <summary>Réécrit tout le fichier ; la version précédente est gardée dans Nom_Fichier_Configuration_Old.</summary>
     Public Sub ENREGISTRER()
         SyncLock SECTIONS
-            If Not _Charge Then CHARGER()
+            _A_Jour()
             Dim T As New StringBuilder
             For Each S As KeyValuePair(Of String, Dictionary(Of String, String)) In SECTIONS
                 If S.Value.Count = 0 Then Continue For
@@ -59,6 +62,7 @@ Public Module CL_INI
             Try
                 If File.Exists(Fichier) Then File.Copy(Fichier, CL_Variables.Chemin_Application & Nom_Fichier_Configuration_Old, True)
                 File.WriteAllText(Fichier, T.ToString, Encoding.UTF8)
+                _Sur_Disque = True
             Catch ex As Exception
                 CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & ex.Message)
             End Try
@@ -77,10 +81,15 @@ Public Module CL_INI
 
     Public Sub ECRIRE(ByVal section As String, ByVal cle As String, ByVal valeur As Object)
         SyncLock SECTIONS
-            If Not _Charge Then CHARGER()
+            _A_Jour()
             _Section(section)(cle) = CStr(valeur) & ""
             ENREGISTRER()
         End SyncLock
+    End Sub
+
+    ''' <summary>Charge le fichier s'il ne l'est pas, ou à nouveau s'il a été supprimé depuis.</summary>
+    Private Sub _A_Jour()
+        If Not _Charge OrElse (_Sur_Disque AndAlso Not File.Exists(Fichier)) Then CHARGER()
     End Sub
 
     Private Function _Section(ByVal nom As String) As Dictionary(Of String, String)

@@ -247,8 +247,8 @@ Public Class CL_SEANCE
     End Sub
 
     Public Sub Enregistrer_Fichier(fichier As String)
-        CL_Variables.Seance_NomFichier = Split(fichier, "\").Last
-        CL_Variables.Seance_Chemin = Replace(fichier, CL_Variables.Seance_NomFichier, "")
+        CL_Variables.Seance_NomFichier = IO.Path.GetFileName(fichier)
+        CL_Variables.Seance_Chemin = IO.Path.GetDirectoryName(fichier) & IO.Path.DirectorySeparatorChar
         CL_INI.ECRIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Seance", CL_Variables.Seance_Chemin & CL_Variables.Seance_NomFichier)
         If Trim(CL_Variables.Seance_Chemin & CL_Variables.Seance_NomFichier) <> "" Then
             CL_Variables.Liste_Seances_Recentes.Add(CL_Variables.Seance_Chemin & CL_Variables.Seance_NomFichier)

@@ -31,8 +31,8 @@ Public Class FormCOM
             If _CL_PortSerie.IsOpen Then _CL_PortSerie.serialPort.Close()
             MOTEUR.COM.serialPortComName = nom
             _CL_PortSerie.serialPort.PortName = nom
-            If Not MOTEUR.COM.Open() Then MsgBox("EvvaNex n'arrive pas à ouvrir le port " & nom & ".", vbExclamation, CL_Variables.Evvanex)
-            CL_INI.ECRIRE("USB", "VAR_PortUSB", nom)
+            ' Only a port that opened is kept for the next start.
+            If Not MOTEUR.COM.Open() Then MsgBox("EvvaNex n'arrive pas à ouvrir le port " & nom & ".", vbExclamation, CL_Variables.Evvanex) Else CL_INI.ECRIRE("USB", "VAR_PortUSB", nom)
             CL_Outils.LOGS_ADD("   [ PORTSERIE ] [ Port choisi ] => " & nom)
         Catch ex As Exception
             MsgBox("EvvaNex n'arrive pas à communiquer avec le récepteur USB." & vbLf & "Erreur : " & ex.Message, vbCritical, CL_Variables.Evvanex)

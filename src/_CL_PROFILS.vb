@@ -34,10 +34,10 @@ Public Class _CL_PROFILS
         If _DialogProfil.ShowDialog <> Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
-        ' File name is the text after the last "\", and the folder keeps its trailing "\". For
-        ' example, "C:\P\a.profil.xml" gives "a.profil.xml" and "C:\P\".
-        Profil_NomFichier = Split(_DialogProfil.FileName, "\").Last
-        Profil_Chemin = Replace(_DialogProfil.FileName, Profil_NomFichier, "")
+        ' File name and folder, the folder with its trailing separator. For example,
+        ' "C:\P\a.profil.xml" gives "a.profil.xml" and "C:\P\".
+        Profil_NomFichier = Path.GetFileName(_DialogProfil.FileName)
+        Profil_Chemin = Path.GetDirectoryName(_DialogProfil.FileName) & Path.DirectorySeparatorChar
         ' With no argument, the file counts as chosen by the user, so it is added to the recent
         ' list, logged and written to the INI file.
         _Charger_Fichier()
@@ -119,8 +119,8 @@ Public Class _CL_PROFILS
         If _DialogProfil.ShowDialog <> Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
-        Profil_NomFichier = Split(_DialogProfil.FileName, "\").Last
-        Profil_Chemin = Replace(_DialogProfil.FileName, Profil_NomFichier, "")
+        Profil_NomFichier = Path.GetFileName(_DialogProfil.FileName)
+        Profil_Chemin = Path.GetDirectoryName(_DialogProfil.FileName) & Path.DirectorySeparatorChar
         '
         CL_INI.ECRIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Profil", Profil_Chemin + Profil_NomFichier)
         If Trim(Profil_Chemin + Profil_NomFichier) <> "" Then
@@ -255,7 +255,7 @@ Public Class _CL_PROFILS
             ' or empty, without a message.
             If Directory.Exists(Chemin_Application + "Modeles\") Then
                 For Each _Profil_ As String In Directory.GetFileSystemEntries(Chemin_Application + "Modeles\", "*.profil.xml")
-                    Dim _Titre As String = Replace(_Profil_, Chemin_Application + "Modeles\", "")
+                    Dim _Titre As String = Path.GetFileName(_Profil_)
                     _Titre = Replace(_Titre, ".profil.xml", "")
                     '
                     _FORM.Obj_Modele_Liste.Items.Add(_Titre)

@@ -134,7 +134,7 @@ Public Class _CL_PortSerie
 
     ''' <summary>
     ''' _FDT(0) builds the file name and _FDT(1) is the date text for the header. ORDRE lists the
-    ''' session's question tags in order, for example "Q3, Q1, Q2".
+    ''' session's question tags in order, for example "Q3, Q1, Q2"; MELANGE the shuffle of their answers.
     ''' </summary>
     Public Sub _Init_Backup()
         Dim Instance_methode_En_Cours As String = (New StackFrame).GetMethod.Name
@@ -156,6 +156,8 @@ Public Class _CL_PortSerie
                 _ordre &= _ref.Tag
             Next
             _SAVE.WriteLine("## ORDRE = " & _ordre)
+            ' The answers' shuffle of each question, "tag:OrdreReponses:OrdreBonneReponse", e.g. "Q7:2013:C".
+            _SAVE.WriteLine("## MELANGE = " & String.Join(", ", CL_Questionnaire.Liste_Questions_Seance.Select(Function(_q) _q.Tag & ":" & String.Join("", _q.OrdreReponses) & ":" & _q.OrdreBonneReponse)))
 
             _SAVE.WriteLine("")
             _SAVE.WriteLine("")

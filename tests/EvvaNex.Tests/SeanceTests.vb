@@ -18,7 +18,7 @@ Public Class SeanceTests
     ' A 3-question questionnaire (question 2 shows only A and B, right answer A), a group on remotes 1
     ' to 3 and a profile without shuffling, written by the program's writers; the séance file names
     ' them with "/" paths as Mono's file dialogs give them; then Séance › Charger's load.
-    Private Sub Charger()
+    Private Sub Charger(Optional melanger As Boolean = False)
         M.SEANCE.NAVIGATION.ACTION_Abandonner()
         CL_Variables.Utilisateur_Unique = False : _CL_PARAMETRES.Telecommande_Maitre = 0
         Directory.CreateDirectory(D)
@@ -37,7 +37,7 @@ Public Class SeanceTests
             CL_Groupe.Liste_Participants.Add(New _CL_PARTICIPANT(n, "Eleve" & n, "Élève " & n, n, "", False))
         Next
         M.SEANCE.GROUPE._Enregistrer_Fichier(D & "test.groupe.xml", False)
-        CL_SEANCE.PROFILS._PROFIL = New _CL_PROFIL(M) With {.OPTION_Reponses_Melanger = False, .Temps_Minimum_Si_Tout_Le_Monde_A_Voté = 0}
+        CL_SEANCE.PROFILS._PROFIL = New _CL_PROFIL(M) With {.OPTION_Reponses_Melanger = melanger, .Temps_Minimum_Si_Tout_Le_Monde_A_Voté = 0}
         CL_SEANCE.PROFILS._Enregistrer_Fichier(D & "test.profil.xml", False)
         CL_Variables.Questionnaire_Chemin = "" : CL_Variables.Groupe_Chemin = "" : CL_Variables.Profil_Chemin = ""
         CL_Variables.Questionnaire_NomFichier = D & "test.quiz.xml"
@@ -217,13 +217,19 @@ Public Class SeanceTests
         Assert.Equal({"Eleve3", "Eleve1"}, {P(1).Nom.Trim, P(3).Nom.Trim})
     End Sub
 
-    ' A séance stopped mid-way (the crash flag stays), then at the next start nothing is loaded:
-    ' the recovery lists its vote log, replays it and leaves the séance paused on question 2.
+    ' A séance with shuffled answers stopped mid-way (the crash flag stays), then at the next start nothing
+    ' is loaded: the recovery lists its vote log, replays it with the same shuffle (the same marks as live)
+    ' and leaves the séance paused on question 2.
     <Fact>
     Public Sub Recuperation_D_Une_Seance_Interrompue()
-        Charger()
-        Demarrer_Question1()
-        Voter(1, 16) : Voter(1, 1)
+        Charger(True)
+        For Essai As Integer = 1 To 20 ' until the shuffle moves question 1's right answer off A
+            M.SEANCE.NAVIGATION.ACTION_Abandonner()
+            Demarrer_Question1()
+            If CL_Questionnaire.QuestionCourante.Select_BonneReponse() <> "A" Then Exit For
+        Next
+        Dim Juste As String = CL_Questionnaire.QuestionCourante.Select_BonneReponse()
+        Voter(1, 16) : Voter(1, 1 << (Asc(Juste) - 65)) : Voter(3, 16) : Voter(3, 1)
         M.SEANCE.NAVIGATION.Passer_A_La_Suite() : M.SEANCE.NAVIGATION.Passer_A_La_Suite()
         M.Vars_Temps_Timer -= 100
         Voter(2, 16)
@@ -250,7 +256,9 @@ Public Class SeanceTests
         Assert.Equal("Question 2", CL_Questionnaire.QuestionCourante.Question.Texte)
         Assert.Equal(1, CL_SEANCE.Position_Seance)
         Assert.Equal(CL_SEANCE.ENUM_PAUSE.Seance_En_Pause, CL_SEANCE.Etat_Seance)
-        Assert.Equal("A", P(1).Liste_Reponses(CL_Questionnaire.Liste_Questions(0).Tag).aVoté)
+        Dim Tag As String = CL_Questionnaire.Liste_Questions(0).Tag
+        Assert.Equal({Juste, "A"}, {P(1).Liste_Reponses(Tag).aVoté, P(3).Liste_Reponses(Tag).aVoté})
+        Assert.Equal({_RESULTAT_VOTE.Vrai, _RESULTAT_VOTE.Faux}, {P(1).Liste_Reponses(Tag).Résultat, P(3).Liste_Reponses(Tag).Résultat})
         Assert.InRange(CL_Outils.TIMER() - M.Vars_Temps_Timer, 100, 110)
         M.SEANCE.NAVIGATION.ACTION_Abandonner()
     End Sub
@@ -268,6 +276,10 @@ Public Class SeanceTests
             Assert.True(_CL_PortSerie.IsOpen)
             Assert.Equal(R.Lien, CL_INI.LIRE("USB", "VAR_PortUSB"))
             Assert.Equal("1", CL_INI.LIRE("PROGRAMME", "PORTCOM_Notification"))
+            R.Brancher(Sub(C) ' a port that does not open is not kept
+                           C.Obj_Zt_Port.Text = "COM99" : Clic(C.Obj_Bt_Valider)
+                       End Sub)
+            Assert.Equal(R.Lien, CL_INI.LIRE("USB", "VAR_PortUSB"))
         End Using
     End Sub
 
@@ -382,6 +394,8 @@ Public Class SeanceTests
                 Assert.Equal("secret", CL_Outils.AES_Decrypt(CL_INI.LIRE("PROXY", "MOT_DE_PASSE"), CL_Variables.CRYPT_PASS))
                 Assert.True(Directory.Exists(D & "espace/EvvaNex/Rapports"))
                 Assert.Equal(D & "espace\EvvaNex" & CL_LANGUAGE.MSG(5102), CL_Variables.Rapport_Chemin)
+                CL_INI.ENREGISTRER() ' as Quitter does: the deleted file is not written back from memory
+                Assert.Equal("", File.ReadAllText(A & "config.ini"))
             End Using
         Finally
             For Each s As KeyValuePair(Of String, Byte()) In Sauve
