@@ -477,7 +477,7 @@ Public Class QuestionnaireTests
             Editeur(F.MENU_QUESTION_GERER,
                 Sub(fq)
                     Dim l As ComboBox = Montrer(fq.Obj_Liste_Theme)
-                    l.Focus() : l.SelectedIndex = l.Items.IndexOf(l.Items.Cast(Of String).Single(Function(t) t.Contains("theme_vert")))
+                    l.Focus() : l.SelectedItem = l.Items.Cast(Of String).Single(Function(t) t.Contains("theme_vert"))
                 End Sub)
             Dim page As Bitmap = Exporter_Jpeg()(0), Vert As Integer = (From x In Enumerable.Range(0, 256) From y In Enumerable.Range(0, 192) Select p = page.GetPixel(4 * x, 4 * y) Where p.G > 100 And p.R < 60 And p.B < 60).Count
             Assert.True(Vert > 1000, Vert & " pixels") ' the answers' sprites come from the green sheet
