@@ -114,6 +114,15 @@ Public Class CloudWindowTests
                                                End Sub)
     End Function
 
+    ' Ajouter associates id through its picker, then Retirer (answered Yes) takes it away again.
+    Private Shared Sub Associer_Puis_Retirer(ajouter As Button, retirer As Button, liste As ListView, id As Integer)
+        Cliquer(ajouter, Associer(id))
+        Assert.Equal({id}, Ids(liste))
+        Choisir(liste, id)
+        Cliquer(retirer, AddressOf Oui)
+        Assert.Empty(Ids(liste))
+    End Sub
+
     ' Answers Yes to a Yes/No/Cancel message box (Mono's: its accept button reads "Yes").
     Private Shared Function Oui(f As Form) As Boolean
         Dim b = TryCast(f.AcceptButton, Button)
@@ -256,11 +265,7 @@ Public Class CloudWindowTests
                     Assert.Empty(Ids(f.Obj_Groupes_Liste_Participants))
                     For Each t In {(f.Obj_Groupes_Ajouter_Questionnaire, f.Obj_Groupes_Retirer_Questionnaire, f.Obj_Groupes_Liste_Questionnaires, q),
                                    (f.Obj_Groupes_Bt_Ajouter_Ressources, f.Obj_Groupes_Bt_Retirer_Ressources, f.Obj_Groupes_Liste_Ressources, r)}
-                        Cliquer(t.Item1, Associer(t.Item4))
-                        Assert.Equal({t.Item4}, Ids(t.Item3))
-                        Choisir(t.Item3, t.Item4)
-                        Cliquer(t.Item2, AddressOf Oui)
-                        Assert.Empty(Ids(t.Item3))
+                        Associer_Puis_Retirer(t.Item1, t.Item2, t.Item3, t.Item4)
                     Next
                     Choisir(f.Obj_Groupes_Liste, g)
                     Cliquer(f.Obj_Groupes_Bt_Supprimer, AddressOf Oui)
@@ -307,11 +312,7 @@ Public Class CloudWindowTests
                     Choisir(f.Obj_Ressources_Liste, r)
                     For Each t In {(f.Obj_Ressources_Bt_Ajouter_Questionnaire, f.Obj_Ressources_Bt_Retirer_Questionnaire, f.Obj_Ressources_Liste_Questionnaires, q),
                                    (f.Obj_Ressources_Bt_Ajouter_Groupe, f.Obj_Ressources_Bt_Retirer_Groupe, f.Obj_Ressources_Liste_Groupes, g)}
-                        Cliquer(t.Item1, Associer(t.Item4))
-                        Assert.Equal({t.Item4}, Ids(t.Item3))
-                        Choisir(t.Item3, t.Item4)
-                        Cliquer(t.Item2, AddressOf Oui)
-                        Assert.Empty(Ids(t.Item3))
+                        Associer_Puis_Retirer(t.Item1, t.Item2, t.Item3, t.Item4)
                     Next
                     Choisir(f.Obj_Ressources_Liste, r)
                     Cliquer(f.Obj_Ressources_Bt_Supprimer)
@@ -411,11 +412,7 @@ Public Class CloudWindowTests
                                    (f.Obj_Equipes_Groupes_Bt_Ajouter, f.Obj_Equipes_Groupes_Bt_Retirer, f.Obj_Equipes_Groupes_Liste, g),
                                    (f.Obj_Equipes_Questionnaires_Bt_Ajouter, f.Obj_Equipes_Questionnaires_Bt_Retirer, f.Obj_Equipes_Questionnaires_Liste, q),
                                    (f.Obj_Equipes_Ressources_Bt_Ajouter, f.Obj_Equipes_Ressources_Bt_Retirer, f.Obj_Equipes_Ressources_Liste, r)}
-                        Cliquer(t.Item1, Associer(t.Item4))
-                        Assert.Equal({t.Item4}, Ids(t.Item3))
-                        Choisir(t.Item3, t.Item4)
-                        Cliquer(t.Item2, AddressOf Oui)
-                        Assert.Empty(Ids(t.Item3))
+                        Associer_Puis_Retirer(t.Item1, t.Item2, t.Item3, t.Item4)
                     Next
                     Choisir(f.Obj_Equipes_Liste, e)
                     Cliquer(f.Obj_Equipes_Bt_Supprimer, AddressOf Oui)
