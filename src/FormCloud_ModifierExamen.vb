@@ -343,6 +343,8 @@ Public Class FormCloud_ModifierExamen
     Private Sub Modification_Examen()
         ' Efface les erreurs.
         Me.Obj_Erreur.Clear()
+        ' Nothing is sent while a field is marked.
+        If Me.Verification() Then Exit Sub
 
         ' This requires the form to have been opened with _modif True, because Obj_Zt_Index is
         ' filled only then. The conversion runs outside the Try.

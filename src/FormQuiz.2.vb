@@ -346,6 +346,9 @@ Partial Public Class FormQuiz
         Dim FRM As New FormImage(CL_Questionnaire.QuestionCourante.Slide_Fichier, New System.Drawing.Size(CL_MOTEUR2D.VAR_IMG_SLIDE.Width, CL_MOTEUR2D.VAR_IMG_SLIDE.Height))
         FRM.Text = CL_LANGUAGE.MSG(8416)
         FRM.ShowDialog()
+        ' The view and the question's thumbnail show the saved crop.
+        CL_MOTEUR2D.BACKBUFFER_OK = False
+        FCT.Générer_Miniatures(False)
     End Sub
 
     Private Sub Obj_Bt_Question_Slide_Parcourir_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Question_Slide_Parcourir.Click

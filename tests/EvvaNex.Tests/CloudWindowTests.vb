@@ -371,6 +371,10 @@ Public Class CloudWindowTests
                     Choisir(f.Obj_Examens_Liste, x)
                     Assert.Equal({u}, Ids(f.Obj_Examen_Resultats_Liste))
                     Cliquer(f.Obj_Examens_Bt_Modifier, Dialogue(Of FormCloud_ModifierExamen)(Sub(d)
+                                                                                                d.Obj_Zt_Titre_Examen.Focus() : d.Obj_Zt_Titre_Examen.Text = ""
+                                                                                                Dim avant As String = Ligne("examens", "id", CStr(x)).ToString
+                                                                                                d.Obj_Bt_Enregistrer.PerformClick() ' an empty title is marked and nothing is sent
+                                                                                                Assert.Equal({"Vous devez entrer un titre à votre examen.", avant}, {d.Obj_Erreur.GetError(d.Obj_Zt_Titre_Examen), Ligne("examens", "id", CStr(x)).ToString})
                                                                                                 d.Obj_Zt_Titre_Examen.Focus() : d.Obj_Zt_Titre_Examen.Text = "X6 Examen final"
                                                                                                 d.Obj_Coche_Duree.Focus() : d.Obj_Coche_Duree.Checked = True ' its 60 minutes alone
                                                                                                 d.Obj_Liste_Date_Fin.Focus() : d.Obj_Liste_Date_Fin.Value = New Date(2024, 5, 20)

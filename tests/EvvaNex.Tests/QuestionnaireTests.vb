@@ -449,8 +449,8 @@ Public Class QuestionnaireTests
         Return CL_Questionnaire.Liste_Questions.Select(Function(q) New Bitmap(New MemoryStream(File.ReadAllBytes(d & q.Id & ".jpg")))).ToArray
     End Function
 
-    ' The part of the slide kept by Réglage (in the picture's pixels) fills the slide window: here the
-    ' blue right half of a red and blue picture, and nothing of it past the window.
+    ' The part of the slide kept by Réglage (in the picture's pixels) fills the slide window: here a part
+    ' of the blue right half of a red and blue picture, and nothing of it past the window.
     <Fact>
     Public Sub Diapositive_Recadree_Dans_Sa_Fenetre()
         Preparer_Questionnaire()
@@ -459,9 +459,22 @@ Public Class QuestionnaireTests
             b.Save(f, Imaging.ImageFormat.Png)
         End Using
         With CL_Questionnaire.Liste_Questions(0)
-            .Modele = 2 : .Slide_Fichier.NomFichier = "diapo.png" : .Slide_Fichier.ZoneSelectionnee = New Rectangle(800, 0, 800, 900)
+            .Modele = 2 : .Slide_Fichier.NomFichier = "diapo.png"
         End With
-        Dim page As Bitmap = Exporter_Jpeg()(0), w As Rectangle = CL_MOTEUR2D.VAR_IMG_SLIDE
+        Dim w As Rectangle = CL_MOTEUR2D.VAR_IMG_SLIDE
+        Editeur(F.MENU_QUESTION_GERER,
+            Sub(fq)
+                Selectionner(fq, 0)
+                Dans(Of FormImage)(Sub() Montrer(fq.Obj_Bt_Question_Slide_Reglage).PerformClick(),
+                    Sub(fi)
+                        fi.Init = True : fi.zoom = 1 : fi.zoneSelection = New Rectangle(850, 200, w.Width, w.Height) ' shrunk and moved onto the blue half
+                        fi.Obj_Bt_Enregistrer.PerformClick()
+                    End Sub)
+                ' Right after Enregistrer, the view and the question's thumbnail are blue in the window's left quarter.
+                Dim Bleu = Function(b As Bitmap) b.GetPixel((w.X + w.Width \ 4) * b.Width \ Programme.MOTEUR.MOTEUR2D.BMP.Width, (w.Y + w.Height \ 2) * b.Height \ Programme.MOTEUR.MOTEUR2D.BMP.Height).B > 200
+                Assert.True(Programme.Attendre(Function() Bleu(Programme.MOTEUR.MOTEUR2D.BMP)) AndAlso Bleu(fq.Obj_ImageListe.Images(CL_Questionnaire.Liste_Questions(0).Tag)))
+            End Sub)
+        Dim page As Bitmap = Exporter_Jpeg()(0)
         Dim c As Color = page.GetPixel(w.X + w.Width \ 2, w.Y + w.Height \ 2)
         Assert.True(c.B > 200 And c.R < 60, c.ToString)
         Assert.Equal(0, (From x In Enumerable.Range(0, 1024) From y In Enumerable.Range(w.Y, w.Height) Where y Mod 4 = 0 Select p = page.GetPixel(x, y) Where p.R > 200 And p.B < 60).Count)
