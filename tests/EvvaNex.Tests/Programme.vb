@@ -28,6 +28,8 @@ Public Module Programme
     Public Sub Preparer()
         CL_Variables.Chemin_Application = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
         CL_Variables.Chemin_Temporaire = CL_Variables.Chemin_Application & "Tmp\"
+        ' Mono's file dialogs open on the Desktop and refuse any file typed in while that folder is missing.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
     End Sub
 
     Private Sub Demarrer()

@@ -225,6 +225,9 @@ Public Class SeanceTests
         Charger(True)
         For Essai As Integer = 1 To 20 ' until the shuffle moves question 1's right answer off A
             M.SEANCE.NAVIGATION.ACTION_Abandonner()
+            ' A séance's log is named after the second it starts in: a restart within that second reopens it.
+            Dim Debut As String = CL_Outils.Generer_DateFichier()(0)
+            Programme.Attendre(Function() CL_Outils.Generer_DateFichier()(0) <> Debut)
             Demarrer_Question1()
             If CL_Questionnaire.QuestionCourante.Select_BonneReponse() <> "A" Then Exit For
         Next
