@@ -132,7 +132,7 @@ Partial Public Class CL_CLOUD_SQL
             If DEV_DEBUG Then Debug.Print(Url_Show_Messages & ARG)
 
             'ENVOIE DE LA REQUETTE
-            Dim myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
+            Using myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
 
             'On récupere toutes les entrées depuis les POSTS (lecture depuis response)
             Dim sr As IO.StreamReader = New IO.StreamReader(myHttpWebResponse.GetResponseStream())
@@ -184,6 +184,7 @@ Partial Public Class CL_CLOUD_SQL
             'On ferme le canal de lecture
             sr.Close()
             myHttpWebResponse.Close()
+            End Using
 
         Catch failure As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & failure.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
@@ -220,7 +221,7 @@ Partial Public Class CL_CLOUD_SQL
             Debug.Print(Url_Show_Questionnaires & ARG)
 
             'ENVOIE DE LA REQUETTE
-            Dim myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
+            Using myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
 
             'On récupere toutes les entrées depuis les POSTS (lecture depuis response)
             Dim sr As IO.StreamReader = New IO.StreamReader(myHttpWebResponse.GetResponseStream())
@@ -281,6 +282,7 @@ Partial Public Class CL_CLOUD_SQL
             sr.Close()
 
             myHttpWebResponse.Close()
+            End Using
 
         Catch failure As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & failure.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
