@@ -249,8 +249,8 @@ Partial Public Class CL_CLOUD_SQL
 
             Dim Requete As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(Url_Show_Groupes & str_arg)
             If DEV_DEBUG = True Then Debug.Print(Url_Show_Groupes & str_arg)
-            Dim Reponse As WebResponse = Requete.GetResponse()
-            Dim sr As StreamReader = New StreamReader(Reponse.GetResponseStream())
+            Using Reponse As WebResponse = Requete.GetResponse()
+            Using sr As StreamReader = New StreamReader(Reponse.GetResponseStream())
             Dim line As String
             Do
                 line = sr.ReadLine
@@ -289,6 +289,8 @@ Partial Public Class CL_CLOUD_SQL
             Loop While Not line Is Nothing
             sr.Close()
             Reponse.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical, CL_Variables.Evvanex)
@@ -401,7 +403,7 @@ Partial Public Class CL_CLOUD_SQL
 
             Dim str_arg As String = "&c=" & COMPTE_ID & "&a=" & AUTEUR_ID _
                                     & "&t=" & CL_Outils.URLENCODE(_nom) & "&d=" & CL_Outils.URLENCODE(_description) & "&o1=" & _actif & "&o2=" & _publique & "&o3=" & _highscore _
-                                    & "&tag=" & _tag & STR_ARG_LOG
+                                    & "&tag=" & CL_Outils.URLENCODE(_tag) & STR_ARG_LOG
 
             Dim Requete As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(Url_Insert_Groupe & str_md5 & str_arg)
             If DEV_DEBUG = True Then Debug.Print(Url_Insert_Groupe & str_md5 & str_arg)
