@@ -354,7 +354,7 @@ Partial Public Class CL_CLOUD_SQL
                 Debug.Print(CL_CLOUD.Url_Show_Rubriques & str_variables)
             End If
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -402,6 +402,7 @@ Partial Public Class CL_CLOUD_SQL
 
             reader.Close()
             resp.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
@@ -448,7 +449,7 @@ Partial Public Class CL_CLOUD_SQL
                 Debug.Print(CL_CLOUD.Url_Show_Ressources & str_variables & str_arguments)
             End If
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -506,6 +507,7 @@ Partial Public Class CL_CLOUD_SQL
 
             reader.Close()
             resp.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
