@@ -18,8 +18,8 @@ Partial Public Class CL_CLOUD_SQL
                 System.Diagnostics.Debug.Print(CL_CLOUD.Url_Delete_Association_Ressource_Groupe & _MD5_STR & _ARG_STR)
             End If
             ' Get the response. 
-            Dim _response As WebResponse = _request.GetResponse()
-            Dim _reader As StreamReader = New StreamReader(_response.GetResponseStream())
+            Using _response As WebResponse = _request.GetResponse()
+            Using _reader As StreamReader = New StreamReader(_response.GetResponseStream())
             Dim s As String
             Do
                 s = _reader.ReadLine()
@@ -30,6 +30,8 @@ Partial Public Class CL_CLOUD_SQL
             ' Clean up the streams. 
             _reader.Close()
             _response.Close()
+            End Using
+            End Using
         Catch _error As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & _error.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & _error.Message, "")
@@ -150,8 +152,8 @@ Partial Public Class CL_CLOUD_SQL
             Dim _request As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(CL_CLOUD.Url_Show_Equipes & _ARG_STR)
             System.Diagnostics.Debug.Print(CL_CLOUD.Url_Show_Equipes & _ARG_STR)
             ' Get the response. 
-            Dim _response As WebResponse = _request.GetResponse()
-            Dim _reader As StreamReader = New StreamReader(_response.GetResponseStream())
+            Using _response As WebResponse = _request.GetResponse()
+            Using _reader As StreamReader = New StreamReader(_response.GetResponseStream())
             Dim s As String
             Do
                 s = _reader.ReadLine()
@@ -189,6 +191,8 @@ Partial Public Class CL_CLOUD_SQL
             ' Clean up the streams. 
             _reader.Close()
             _response.Close()
+            End Using
+            End Using
         Catch _error As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & _error.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & _error.Message, "")
