@@ -33,9 +33,9 @@ Partial Public Class CL_CLOUD_SQL
 
             If CL_CLOUD.DEV_DEBUG Then Debug.Print(CL_CLOUD.Url_Connect & m_fctConnect)
 
-            Dim m_hwrp As WebResponse = m_hwrq.GetResponse
+            Using m_hwrp As WebResponse = m_hwrq.GetResponse
 
-            Dim m_strrd As New StreamReader(m_hwrp.GetResponseStream)
+            Using m_strrd As New StreamReader(m_hwrp.GetResponseStream)
 
             Dim m_result As String = Nothing
 
@@ -101,9 +101,11 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until m_result Is Nothing
             m_strrd.Close()
             m_hwrp.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
-            If ex.Message.Contains("Le nom distant n'a pas pu être résolu") Then _ERR_CONNEXION = "NO INTERNET"
+            If ex.Message.Contains("Le nom distant n'a pas pu être résolu") OrElse (TypeOf ex Is WebException AndAlso DirectCast(ex, WebException).Status = WebExceptionStatus.NameResolutionFailure) Then _ERR_CONNEXION = "NO INTERNET"
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
         End Try
@@ -217,9 +219,9 @@ Partial Public Class CL_CLOUD_SQL
 
             If CL_CLOUD.DEV_DEBUG Then Debug.Print(CL_CLOUD.Url_Statistiques_Connectés & str_md5 & str_args)
 
-            Dim m_hwrp As WebResponse = m_hwrq.GetResponse
+            Using m_hwrp As WebResponse = m_hwrq.GetResponse
 
-            Dim m_strrd As New StreamReader(m_hwrp.GetResponseStream)
+            Using m_strrd As New StreamReader(m_hwrp.GetResponseStream)
 
             Dim m_result As String = Nothing
 
@@ -284,12 +286,14 @@ Partial Public Class CL_CLOUD_SQL
 
                         End If
                     Next
-                    If add_user Then utilisateurs_list.Add(m_utilisateur)
 
                 End If
             Loop Until m_result Is Nothing
+            If add_user Then utilisateurs_list.Add(m_utilisateur)
             m_strrd.Close()
             m_hwrp.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
@@ -317,9 +321,9 @@ Partial Public Class CL_CLOUD_SQL
 
             If CL_CLOUD.DEV_DEBUG Then Debug.Print(CL_CLOUD.Url_Show_Participant & m_fct_Select)
 
-            Dim m_hwrp As WebResponse = m_hwrq.GetResponse
+            Using m_hwrp As WebResponse = m_hwrq.GetResponse
 
-            Dim m_strrd As New StreamReader(m_hwrp.GetResponseStream)
+            Using m_strrd As New StreamReader(m_hwrp.GetResponseStream)
 
             Dim m_result As String = Nothing
             Do
@@ -363,6 +367,8 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until m_result Is Nothing
             m_strrd.Close()
             m_hwrp.Close()
+            End Using
+            End Using
 
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
@@ -390,9 +396,9 @@ Partial Public Class CL_CLOUD_SQL
 
             If CL_CLOUD.DEV_DEBUG Then Debug.Print(CL_CLOUD.Url_Show_Participants & m_fct_Select)
 
-            Dim m_hwrp As WebResponse = m_hwrq.GetResponse
+            Using m_hwrp As WebResponse = m_hwrq.GetResponse
 
-            Dim m_strrd As New StreamReader(m_hwrp.GetResponseStream)
+            Using m_strrd As New StreamReader(m_hwrp.GetResponseStream)
 
             Dim m_result As String = Nothing
             Do
@@ -429,6 +435,8 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until m_result Is Nothing
             m_strrd.Close()
             m_hwrp.Close()
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
