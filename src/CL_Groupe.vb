@@ -213,6 +213,7 @@ Public Class CL_Groupe
         _Fichier_Correct = False
 
         ' The list is emptied before the file is known to be valid.
+        Dim _ancienne_liste As New List(Of _CL_PARTICIPANT)(Liste_Participants)
         Liste_Participants.Clear()
         Try
             Dim _f As StreamReader = New StreamReader(Groupe_Chemin & Groupe_NomFichier)
@@ -232,12 +233,15 @@ Public Class CL_Groupe
             Loop Until _txt Is Nothing
 
             _f.Close()
-            ' This runs before the validity check, so an invalid file still leaves the list filled
-            ' with placeholder remotes. The early exit then skips the vote reset below.
+            ' This runs before the validity check. An invalid file restores the previous list
+            ' below, and the early exit then skips the vote reset below.
             _Completer_Telecommandes_Manquantes()
 
             If _Fichier_Correct = False Then
                 MsgBox(CL_LANGUAGE.MSG(6009), MsgBoxStyle.Critical, CL_LANGUAGE.MSG(6008))
+                Liste_Participants.Clear()
+                Liste_Participants.AddRange(_ancienne_liste)
+                Groupe_Chemin = ""
                 Groupe_NomFichier = ""
                 Exit Sub
             Else
@@ -245,6 +249,12 @@ Public Class CL_Groupe
             End If
         Catch ex As Exception
             LOGS_ADD("Erreur lors de la lecture. " & ex.Message)
+            MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
+            Liste_Participants.Clear()
+            Liste_Participants.AddRange(_ancienne_liste)
+            Groupe_Chemin = ""
+            Groupe_NomFichier = ""
+            Exit Sub
         End Try
 
         Mouvement_Participants = True
@@ -291,14 +301,14 @@ Public Class CL_Groupe
                         'Nom du participant
                     ElseIf LCase(_txt).Contains("<nom>") Then
                         ' The value is the text between the first ">" and the next "<". "<Nom>Ana
-                        ' </Nom>" gives "Ana ", keeping the space the save writes before each
+                        ' </Nom>" gives "Ana", dropping the space the save writes before each
                         ' closing tag.
                         Dim _tx As String = Split(Split(_txt, ">")(1), "<").First
-                        tmp_nom = _tx
+                        tmp_nom = Trim(_tx)
                         'Nom complet
                     ElseIf LCase(_txt).Contains("<nomcomplet>") Then
                         Dim _tx As String = Split(Split(_txt, ">")(1), "<").First
-                        tmp_nomComplet = _tx
+                        tmp_nomComplet = Trim(_tx)
                         'Numero utilisateur
                     ElseIf LCase(_txt).Contains("<numeroutilisateur>") Then
                         Dim _chiffres As String = Split(Split(_txt, ">")(1), "<").First
@@ -308,7 +318,7 @@ Public Class CL_Groupe
                         'Adresse electronique
                     ElseIf LCase(_txt).Contains("<adresseelectronique>") Then
                         Dim _tx As String = Split(Split(_txt, ">")(1), "<").First
-                        tmp_adresseElectronique = LCase(_tx)
+                        tmp_adresseElectronique = LCase(Trim(_tx))
                         'Autorise
                     ElseIf LCase(_txt).Contains("<autorise>") Then
                         Dim _tx As String = Split(Split(_txt, ">")(1), "<").First
@@ -321,6 +331,12 @@ Public Class CL_Groupe
                         ' whatever values have been read so far.
                         Liste_Participants.Add(New _CL_PARTICIPANT(tmp_telecommande_id, tmp_nom, tmp_nomComplet, tmp_numUtilisateur, tmp_adresseElectronique, tmp_autorise))
                         LOGS_ADD("   + PARTICIPANT CHARGE : " & tmp_telecommande_id & " => " & tmp_nom & " => " & tmp_nomComplet)
+                        tmp_telecommande_id = 0
+                        tmp_nom = ""
+                        tmp_nomComplet = ""
+                        tmp_numUtilisateur = 0
+                        tmp_adresseElectronique = ""
+                        tmp_autorise = False
 
                     End If
 
@@ -403,16 +419,17 @@ Public Class CL_Groupe
     ''' <param name="_msgbox">Indique si msgbox ok</param>
     Public Sub _Enregistrer_Fichier(ByVal _fichier As String, ByVal _msgbox As Boolean)
         'traitement
+        Dim _f As StreamWriter = Nothing
         Try
-            Dim _f As StreamWriter = New StreamWriter(_fichier)
             ' The group name comes from the engine's session group, while participants come from
             ' the shared list.
             Dim _G As CL_Groupe = _MOTEUR.SEANCE.GROUPE
+            _f = New StreamWriter(_fichier)
 
             _f.WriteLine("<Groupe>")
             _f.WriteLine("    <Nom>" & _G.Nom & "</Nom>")
-            ' The date written is the save time, not the loaded DateCreation.
-            _f.WriteLine("    <DateCreation>" & Date.Now & "</DateCreation>")
+            ' The date written is the group's DateCreation, loaded or set when the group was created.
+            _f.WriteLine("    <DateCreation>" & _G.DateCreation & "</DateCreation>")
             _f.WriteLine("")
             _f.WriteLine("    <ListeParticipants>")
 
@@ -444,6 +461,8 @@ Public Class CL_Groupe
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message)
+        Finally
+            If _f IsNot Nothing Then _f.Close()
         End Try
     End Sub
 

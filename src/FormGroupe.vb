@@ -466,6 +466,7 @@ Public Class FormGroupe
 
         Obj_Zt_NomGroupe.Text = ""
         MOTEUR.SEANCE.GROUPE.Nom = ""
+        MOTEUR.SEANCE.GROUPE.DateCreation = Date.Now
 
         ' A new list is assigned rather than cleared, so any holder of the old list reference
         ' keeps its contents.
