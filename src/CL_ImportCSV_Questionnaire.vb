@@ -199,7 +199,8 @@ Public Class CL_ImportCSV_Questionnaire
                                     ' IsNumeric also accepts decimals, which CInt rounds to even,
                                     ' so "2.5" gives 2. A value too large for Integer throws and
                                     ' aborts the pass.
-                                    Case "M" : If IsNumeric(valeur) Then nouvelElement.Modele = CInt(valeur)
+                                    ' A value outside the range of the theme arrays leaves the default.
+                                    Case "M" : If IsNumeric(valeur) AndAlso CInt(valeur) >= 0 AndAlso CInt(valeur) < CL_MOTEUR2D._VAR2_THEME_REPONSES_TITRE.Count() AndAlso CInt(valeur) < CL_MOTEUR2D._VAR2_THEME_REPONSES_DESCRIPTION.Count() Then nouvelElement.Modele = CInt(valeur)
                                     Case "IAP" : nouvelElement.Slide_Fichier.NomFichier = valeur
                                     Case "TQ" : If IsNumeric(valeur) Then nouvelElement.Temps_Limite = CInt(valeur)
                                     Case "PTS" : If IsNumeric(valeur) Then nouvelElement.Point = CInt(valeur)
@@ -333,8 +334,8 @@ Public Class CL_ImportCSV_Questionnaire
                     ' Images are not replaced.
                     Dim temp1 As String = ques.Reponses(r).Titre.Texte
                     Dim temp2 As String = ques.Reponses(r).Description.Texte
-                    ' ques.Modele indexes the theme arrays, so an M column value outside their
-                    ' range raises here. Generer has no handler around this call.
+                    ' ques.Modele indexes the theme arrays. Traitement_Donnees keeps only M column
+                    ' values within their range. Generer has no handler around this call.
                     ques.Reponses(r).Titre = CL_MOTEUR2D._VAR2_THEME_REPONSES_TITRE(ques.Modele).Clone 'Graphique
                     ques.Reponses(r).Titre.Texte = temp1 'Texte
                     ques.Reponses(r).Description = CL_MOTEUR2D._VAR2_THEME_REPONSES_DESCRIPTION(ques.Modele).Clone 'Graphique
