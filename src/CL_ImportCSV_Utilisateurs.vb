@@ -89,7 +89,7 @@ Public Class CL_ImportCSV_Utilisateurs
                 .Add(NouvelleColonne("G", "Groupe", 50, "Groupe", "Index du groupe, ou 'Nom du groupe' à créer.",, Groupe_Identifiant))
                 .Add(NouvelleColonne("T", "Tag", 50, "Tag", "Mots clé pour la recherche (32 caractères)",, Groupe_Identifiant))
                 .Add(NouvelleColonne("A", "Accès", 30, "Accès", "Gestionnaire, Auteur, Participant",, Groupe_Identifiant))
-                .Add(NouvelleColonne("P", "Photo", 70, "Photo", "Code Avatar",, Groupe_Identifiant))
+                .Add(NouvelleColonne("PH", "Photo", 70, "Photo", "Code Avatar",, Groupe_Identifiant))
                 .Add(NouvelleColonne("I", "Identifiant", 100, "Identifiant", "Identifiant de connexion (64 caractères (a-z,0-9,-_.)). (ex: prenom.nom).",, Groupe_Identifiant, Color.Beige))
                 .Add(NouvelleColonne("CC", "Code", 40, "Mot de passe", "Par défaut : 1234",, Groupe_Identifiant))
                 .Add(NouvelleColonne("AC", "Activer", 40, "Activer", "Auto-active, consomme une licence ou abonnement.",, Groupe_Identifiant))
@@ -107,7 +107,7 @@ Public Class CL_ImportCSV_Utilisateurs
             .Obj_Bt_Terminer.Enabled = True
             .Refresh()
 
-            .Ajouter_Etape("CREATION PARTICIPANTS", FormCloud_Progression.ETAT_ICONE.Rien, "Création des comptes utilisateurs", FORM.Obj_Liste_Donnees_Triees.Items.Count & " utilisateurs.", "En Cours")
+            .Ajouter_Etape("CREATION PARTICIPANTS", FormCloud_Progression.ETAT_ICONE.Rien, "Création des comptes utilisateurs", FORM.Obj_Liste_Donnees_Triees.CheckedIndices.Count & " utilisateurs.", "En Cours")
             .Mettre_A_Jour_Barre(10)
 
             'fetch des selections
@@ -127,20 +127,20 @@ Public Class CL_ImportCSV_Utilisateurs
             Next
 
             ' This count is the number of rows that failed, not the number created. The number
-            ' created is the row count minus this value.
+            ' created is the checked row count minus this value.
             Dim Cpt_Creer As Integer = Generer_Creation_Participants()
             Dim etat As FormCloud_Progression.ETAT_ICONE = FormCloud_Progression.ETAT_ICONE.Ok
             Dim Raison_Etat As String = ""
             ' When every row failed, the step shows a problem. When only some failed, it shows a
             ' warning. With no failures it stays Ok.
-            If Cpt_Creer = FORM.Obj_Liste_Donnees_Triees.Items.Count Then
+            If Cpt_Creer = FORM.Obj_Liste_Donnees_Triees.CheckedIndices.Count Then
                 etat = FormCloud_Progression.ETAT_ICONE.Probleme
                 Raison_Etat = "Echec Total"
             ElseIf Cpt_Creer > 0 Then
                 etat = FormCloud_Progression.ETAT_ICONE.Attention
                 Raison_Etat = ""
             End If
-            .Mettre_A_Jour_Etape("CREATION PARTICIPANTS", etat, (FORM.Obj_Liste_Donnees_Triees.Items.Count - Cpt_Creer) & " utilisateur(s) créé(s).", Raison_Etat)
+            .Mettre_A_Jour_Etape("CREATION PARTICIPANTS", etat, (FORM.Obj_Liste_Donnees_Triees.CheckedIndices.Count - Cpt_Creer) & " utilisateur(s) créé(s).", Raison_Etat)
         End With
 
         Return False
@@ -154,13 +154,14 @@ Public Class CL_ImportCSV_Utilisateurs
         ' of the first 10.
         Dim pas As Double = CInt(50 / (Liste_Utilisateurs.Count))
         For Each element In Liste_Utilisateurs
+            If Not element.Checked Then Continue For
             FormCloud_Progression.Ajouter_Etape(element.IDENTITE.Nom, FormCloud_Progression.ETAT_ICONE.Rien, "Inscription de l'utilisateur : " & element.IDENTITE.Nom, "En attente d'enregistrement ...", "En Cours")
 
             Dim REPONSE As New CL_CLOUD_SQL.CL_REPONSE_SQL With {.resultat = 0}
             ' When both the email and the login are bad, the login check runs second, so -4 is the
             ' code kept.
-            If Not element.IDENTITE.Email.Contains("@") Then REPONSE.resultat = -3 'email
-            If Trim(element.SECURITE.Identifiant) = "" Then REPONSE.resultat = -4  ' identifiant vide
+            If Not element.IDENTITE.Email.Contains("@") Then REPONSE.resultat = -3 : REPONSE.erreur = "Adresse invalide" 'email
+            If Trim(element.SECURITE.Identifiant) = "" Then REPONSE.resultat = -4 : REPONSE.erreur = "Identifiant vide" ' identifiant vide
             ' The server is called only when the email has an @ and the login is not blank.
             ' Otherwise the local code -3 or -4 stands.
             If element.IDENTITE.Email.Contains("@") And Not Trim(element.SECURITE.Identifiant) = "" Then
@@ -188,7 +189,7 @@ Public Class CL_ImportCSV_Utilisateurs
             Cpt_Traite += 1
 
             FormCloud_Progression.Mettre_A_Jour_Etape(element.IDENTITE.Nom, Etat, raison, IIf(REPONSE.erreur = "", "Succès", "Echec"))
-            FormCloud_Progression.Mettre_A_Jour_Etape("CREATION PARTICIPANTS", FormCloud_Progression.ETAT_ICONE.Rien, Cpt_Traite & " / " & FORM.Obj_Liste_Donnees_Triees.Items.Count, "En Cours")
+            FormCloud_Progression.Mettre_A_Jour_Etape("CREATION PARTICIPANTS", FormCloud_Progression.ETAT_ICONE.Rien, Cpt_Traite & " / " & FORM.Obj_Liste_Donnees_Triees.CheckedIndices.Count, "En Cours")
             FormCloud_Progression.Mettre_A_Jour_Barre(pas)
         Next
         Return Cpt_Erreur
@@ -232,14 +233,15 @@ Public Class CL_ImportCSV_Utilisateurs
                             ' invalid.
                             Dim ch As String = Trim(Replace(z.Text, "#", ""))
                             If ch <> "" Then
-                                ' A source row that is too short for the mapped column is skipped
-                                ' and adds no cell for it.
+                                ' A source row that is too short for the mapped column gets an
+                                ' empty cell for it.
                                 If CInt(ch) < R.SubItems.Count() Then
                                     'champ
                                     Dim value As String = Trim(R.SubItems(CInt(ch)).Text) ' fetch valeur
                                     Select Case z.Name
                                         Case "PN" : U.IDENTITE.Nom = Mid(value, 1, 32)
                                         Case "P" : U.IDENTITE.Pseudo = Mid(value, 1, 16)
+                                        Case "PH" : U.IDENTITE.Photo = value
                                         Case "C"
                                             value = Replace(value.ToLower, " ", ".") 'pas d'espace et en miniscule
                                             value = Mid(value, 1, 64)
@@ -273,6 +275,8 @@ Public Class CL_ImportCSV_Utilisateurs
                                     ' The cell shows the cleaned value, so the operator checks
                                     ' what will actually be sent.
                                     .SubItems.Add(value)
+                                Else
+                                    .SubItems.Add("")
                                 End If
                             Else
                                 'format invalid
