@@ -123,16 +123,16 @@ Public Class CL_MOTEUR
 
         'Récupère les infos de la dernière séance
         CL_Variables.Seance_NomFichier = Split(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Seance"), "\").Last
-        CL_Variables.Seance_Chemin = Replace(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Seance"), CL_Variables.Seance_NomFichier, "")
+        CL_Variables.Seance_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Seance"), Len(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Seance")) - Len(CL_Variables.Seance_NomFichier))
 
         CL_Variables.Questionnaire_NomFichier = Split(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire"), "\").Last
-        CL_Variables.Questionnaire_Chemin = Replace(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire"), CL_Variables.Questionnaire_NomFichier, "")
+        CL_Variables.Questionnaire_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire"), Len(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire")) - Len(CL_Variables.Questionnaire_NomFichier))
 
         CL_Variables.Groupe_NomFichier = Split(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe"), "\").Last
-        CL_Variables.Groupe_Chemin = Replace(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe"), CL_Variables.Groupe_NomFichier, "")
+        CL_Variables.Groupe_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe"), Len(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe")) - Len(CL_Variables.Groupe_NomFichier))
 
         CL_Variables.Profil_NomFichier = Split(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Profil"), "\").Last
-        CL_Variables.Profil_Chemin = Replace(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Profil"), CL_Variables.Profil_NomFichier, "")
+        CL_Variables.Profil_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Profil"), Len(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Profil")) - Len(CL_Variables.Profil_NomFichier))
 
         '------------------------------------
 
@@ -291,7 +291,7 @@ Public Class CL_MOTEUR
     ''' </summary>
     Public Sub Execute_Taches_InterThreads()
         Dim Temp As String = CL_Variables.VAR_ACTION_Interthread
-        Select Case CL_Variables.VAR_ACTION_Interthread
+        Select Case Temp
             Case "LECTURE"
                 CL_Questionnaire.QuestionCourante.Lecture_Media()
             Case "PAUSE"
@@ -305,7 +305,7 @@ Public Class CL_MOTEUR
         End Select
         ' Clears the request only if it still holds the value read at entry. A new action posted
         ' while this one ran is kept for the next call instead of being lost.
-        If Temp = CL_Variables.VAR_ACTION_Interthread Then CL_Variables.VAR_ACTION_Interthread = ""
+        System.Threading.Interlocked.CompareExchange(CL_Variables.VAR_ACTION_Interthread, "", Temp)
     End Sub
 #End Region
 

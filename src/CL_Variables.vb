@@ -169,7 +169,7 @@ Public Class CL_Variables
     ''' </summary>
     Public Shared Property VAR_Menu_Visible_MAJ As Boolean = True
     'Affichage
-    Public Shared Property VAR_ACTION_Interthread As String = ""
+    Public Shared VAR_ACTION_Interthread As String = ""
     'Timer
     Public Property Vars_Temps_Timer As Double
     Public Property Vars_Temps_Timer_Media As Double
