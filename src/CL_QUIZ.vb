@@ -112,6 +112,7 @@ Public Class CL_QUIZ
 
         ' Starts from the identity order each call so shuffles don't stack.
         OrdreReponses = {0, 1, 2, 3}
+        OrdreBonneReponse = ""
         ' With exactly two visible answers, the order is not shuffled.
         If Combien_Reponses_Doit_Etre_Affichees() = 2 Then Exit Sub
         If Not CL_SEANCE.PROFILS._PROFIL.OPTION_Reponses_Melanger Then Exit Sub
