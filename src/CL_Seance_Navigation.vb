@@ -128,12 +128,13 @@ Public Class CL_Seance_Navigation
 
             Case CL_SEANCE.ENUM_PAUSE.Aucune_Seance
                 ACTION_Lecture()
+                If CL_Questionnaire.Liste_Questions_Seance.Count = 0 Then Exit Sub
             Case CL_SEANCE.ENUM_PAUSE.Seance_En_Pause
                 ACTION_Reprendre()
         End Select
 
-        ' The state becomes running after either path. A session already running takes no action
-        ' here.
+        ' The state becomes running after either path, unless no session question was found. A
+        ' session already running takes no action here.
         CL_SEANCE.Etat_Seance = CL_SEANCE.ENUM_PAUSE.Seance_En_Cours
 
     End Sub
