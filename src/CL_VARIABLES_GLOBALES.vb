@@ -31,7 +31,7 @@ Public Class CL_SOURCE
     Property Url As String = ""
     ReadOnly Property SourceStructure As String
         Get
-            If Trim("") = "" And Trim(ContenuBrut) = "" Then
+            If Trim(Titre) = "" And Trim(ContenuBrut) = "" Then
                 Return ""
             Else
                 ' Fields are joined by |*|, the same layout that Charger splits.
