@@ -96,7 +96,6 @@ Public Class CL_Variables
             If Not Directory.Exists(_dossiers & CL_LANGUAGE.MSG(5101)) Then
                 Directory.CreateDirectory(_dossiers & CL_LANGUAGE.MSG(5101))
                 CL_Variables.Groupe_Chemin = _dossiers & CL_LANGUAGE.MSG(5101)
-                CL_Variables.Questionnaire_Chemin = _dossiers & "\Questionnaires"
                 CL_Variables.Groupe_NomFichier = ""
             End If
             If Not Directory.Exists(_dossiers & CL_LANGUAGE.MSG(5102)) Then
@@ -106,13 +105,11 @@ Public Class CL_Variables
             If Not Directory.Exists(_dossiers & CL_LANGUAGE.MSG(5103)) Then
                 Directory.CreateDirectory(_dossiers & CL_LANGUAGE.MSG(5103))
                 CL_Variables.Profil_Chemin = _dossiers & CL_LANGUAGE.MSG(5103)
-                CL_Variables.Questionnaire_Chemin = _dossiers & "\Questionnaires"
                 CL_Variables.Profil_NomFichier = ""
             End If
             If Not Directory.Exists(_dossiers & CL_LANGUAGE.MSG(5104)) Then
                 Directory.CreateDirectory(_dossiers & CL_LANGUAGE.MSG(5104))
                 CL_Variables.Seance_Chemin = _dossiers & CL_LANGUAGE.MSG(5104)
-                CL_Variables.Questionnaire_Chemin = _dossiers & "\Questionnaires"
                 CL_Variables.Seance_NomFichier = ""
             End If
             If Not Directory.Exists(_dossiers & CL_LANGUAGE.MSG(5105)) Then
