@@ -304,18 +304,22 @@ Partial Public Class FormQuiz
     Private Sub Obj_Bt_MiseEnFormeA_Click(sender As Object, e As EventArgs) Handles Obj_Bt_MiseEnFormeA.Click
         ' Answer indexes 0 to 3 map to the A to D buttons. The same mapping holds for the
         ' description buttons below.
+        If CL_Questionnaire.QuestionCourante Is Nothing Then Exit Sub
         FCT._Modifier_Mise_En_Forme(MOTEUR, CL_Questionnaire.QuestionCourante.Select_Reponse(0).Titre)
     End Sub
 
     Private Sub Obj_Bt_MiseEnFormeB_Click(sender As Object, e As EventArgs) Handles Obj_Bt_MiseEnFormeB.Click
+        If CL_Questionnaire.QuestionCourante Is Nothing Then Exit Sub
         FCT._Modifier_Mise_En_Forme(MOTEUR, CL_Questionnaire.QuestionCourante.Select_Reponse(1).Titre)
     End Sub
 
     Private Sub Obj_Bt_MiseEnFormeC_Click(sender As Object, e As EventArgs) Handles Obj_Bt_MiseEnFormeC.Click
+        If CL_Questionnaire.QuestionCourante Is Nothing Then Exit Sub
         FCT._Modifier_Mise_En_Forme(MOTEUR, CL_Questionnaire.QuestionCourante.Select_Reponse(2).Titre)
     End Sub
 
     Private Sub Obj_Bt_MiseEnFormeD_Click(sender As Object, e As EventArgs) Handles Obj_Bt_MiseEnFormeD.Click
+        If CL_Questionnaire.QuestionCourante Is Nothing Then Exit Sub
         FCT._Modifier_Mise_En_Forme(MOTEUR, CL_Questionnaire.QuestionCourante.Select_Reponse(3).Titre)
     End Sub
 
