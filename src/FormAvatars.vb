@@ -27,9 +27,9 @@ Public Class FormAvatars
             Dim request As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(Url_Avatars & "list.txt")
             If DEV_DEBUG Then Debug.Print(Url_Avatars & "list.txt")
             Try
-                Dim response As WebResponse = request.GetResponse()
+                Using response As WebResponse = request.GetResponse()
                 Dim receiveStream As Stream = response.GetResponseStream()
-                Dim readStream As New StreamReader(receiveStream)
+                Using readStream As New StreamReader(receiveStream)
                 Dim line As String = ""
                 Do
                     line = readStream.ReadLine()
@@ -37,8 +37,8 @@ Public Class FormAvatars
                     ' Names that would resolve outside the Avatars folder are dropped.
                     If line IsNot Nothing AndAlso Dans_Dossier_Avatars(Trim(line)) Then LISTE_AVATARS.Add(LISTE_AVATARS.Count, Trim(line))
                 Loop While line IsNot Nothing
-                readStream.Close()
-                response.Close()
+                End Using
+                End Using
 
             Catch ex As Exception
                 ' On failure the list keeps whatever lines were read before the error.
@@ -74,7 +74,7 @@ Public Class FormAvatars
 
         ' An empty list stops the timer straight after the first tick, since both values are 0.
         If position = LISTE_AVATARS.Count Then
-            Obj_Eti_Message.Text = Obj_Liste_Images.Images.Count & " avatars chargés."
+            Obj_Eti_Message.Text = LISTE_AVATARS.Count & " avatars chargés."
             Obj_Chargement.Enabled = False
         End If
 
@@ -150,6 +150,8 @@ Public Class FormAvatars
                     Dim img As System.Drawing.Image
                     img = System.Drawing.Image.FromFile(fichier)
                     Obj_Liste_Images.Images.Add(LISTE_AVATARS(i), img)
+                    ' Once its handle exists the image list keeps its own copy of the picture.
+                    If Obj_Liste_Images.HandleCreated Then img.Dispose()
                     ' The key is the full file name, while the text drops everything from ".png"
                     ' onward.
                     Obj_Liste_Avatars.Items.Add(Split(LISTE_AVATARS(i), ".png").First).ImageKey = LISTE_AVATARS(i)
