@@ -10,10 +10,10 @@ Public Class FormCategories
     Private _Moteur As CL_MOTEUR
     Private _Mode As _ModeCat = _ModeCat.Normal
     ''' <summary>
-    ''' Read by the caller after ShowDialog: True when the window was left through Quitter, False
-    ''' when Valider closed it with a category selected.
+    ''' Read by the caller after ShowDialog: True unless Valider closed the window with a category
+    ''' selected, in which case it is False.
     ''' </summary>
-    Public _Annuler As Boolean = False
+    Public _Annuler As Boolean = True
 
     Public Enum _ModeCat As Integer
         Normal = 0
@@ -88,8 +88,13 @@ Public Class FormCategories
             ' Selecting the first row raises SelectedIndexChanged, which fills the state list and
             ' the edit boxes.
             .SelectedIndices.Clear()
-            .SelectedIndices.Add(0)
-            .EnsureVisible(0)
+            If .Items.Count > 0 Then
+                .SelectedIndices.Add(0)
+                .EnsureVisible(0)
+            Else
+                Obj_Liste_Etats.Items.Clear()
+                Obj_Bt_Defaut.Enabled = False
+            End If
         End With
         ' Deleting a state stays disabled until a state row is chosen.
         Obj_Bt_Etat_Supprimer.Enabled = False
@@ -152,7 +157,7 @@ Public Class FormCategories
     End Sub
 
     Private Sub Obj_Zt_Categorie_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Obj_Zt_Categorie.TextChanged
-        If DirectCast(sender, TextBox).Focus = False Then Exit Sub
+        If DirectCast(sender, TextBox).Focused = False Then Exit Sub
         Try
             Dim _Existe As Boolean = False
             For _Index As Integer = 0 To Obj_Liste_Categories.Items.Count - 1
@@ -171,7 +176,7 @@ Public Class FormCategories
     End Sub
 
     Private Sub Obj_Zt_Etat_Score_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Obj_Zt_Etat_Score.TextChanged
-        If Obj_Zt_Etat_Score.Focus = False Then Exit Sub
+        If Obj_Zt_Etat_Score.Focused = False Then Exit Sub
         If Obj_Liste_Categories.SelectedItems.Count = 0 Then Exit Sub
         ' Setting Text here raises TextChanged again; the second pass sees "0", which is numeric,
         ' so it stops.
@@ -256,7 +261,7 @@ Public Class FormCategories
             Exit Sub
         End If
         ' Ouvrir le gestionnaire de catégories en mode sélection
-        Dim _SelectCategorie As New FormCategories(_Moteur, _ModeCat.SelectionCategorie)
+        Using _SelectCategorie As New FormCategories(_Moteur, _ModeCat.SelectionCategorie)
         _SelectCategorie.Obj_Info.Text = CL_LANGUAGE.MSG(7208) & " " & Obj_Liste_Categories.SelectedItems(0).Text
         _SelectCategorie.Obj_Info.Visible = True
         _SelectCategorie.ShowDialog()
@@ -268,6 +273,7 @@ Public Class FormCategories
             MsgBox(Replace(CL_LANGUAGE.MSG(7210), "%%1", _CL_CATEGORIES._Reaffecter_Questions(Obj_Liste_Categories.SelectedItems(0).Text, _SelectCategorie.Obj_Liste_Categories.SelectedItems(0).Text), , -1), MsgBoxStyle.Information, CL_LANGUAGE.MSG(7205))
             _Initialiser()
         End If
+        End Using
     End Sub
 
     Private Sub Obj_Bt_Ajouter_Categorie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Bt_Ajouter_Categorie.Click
@@ -304,7 +310,7 @@ Public Class FormCategories
 
     Private Sub Obj_Bt_Defaut_Appliquer_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Reinitialiser_Par_Defaut.Click
         ' Ajouter les états par défaut à la catégorie en cours d'utilisation
-        If Obj_Liste_Etats.Items.Count = 0 Then Exit Sub
+        If Obj_Liste_Categories.SelectedItems.Count = 0 Then Exit Sub
         Dim _Categorie As String = Trim(UCase(Obj_Liste_Categories.SelectedItems(0).Text))
         ' Effacer tous les états
         _CL_CATEGORIES._CLEAR(_Moteur, _Categorie)
