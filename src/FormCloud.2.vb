@@ -414,10 +414,13 @@ Partial Public Class FormCloud
 
         ' ShowDialog blocks this window until the exam editor closes.
         FMODELE.ShowDialog()
+        FMODELE.Dispose()
 
     End Sub
 
     Private Sub Obj_Examens_Bt_Modifier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Examens_Bt_Modifier.Click
+
+        If Obj_Examens_Liste.SelectedIndices.Count < 1 Then MsgBox("Vous devez sélectionner un examen.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, CL_Variables.Evvanex) : Exit Sub
 
         ' Column 1 of the exam list holds the numeric identifier, and CInt fails if that text is
         ' not a number.
@@ -426,6 +429,7 @@ Partial Public Class FormCloud
         Dim FMODELE As FormCloud_ModifierExamen = New FormCloud_ModifierExamen(True, ID)
 
         FMODELE.ShowDialog()
+        FMODELE.Dispose()
 
     End Sub
 
