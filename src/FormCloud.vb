@@ -265,10 +265,9 @@ Partial Public Class FormCloud
     ''' Bouton Quitter du coin en HAUT A GAUCHE
     ''' </summary>
     Private Sub Obj_Bt_Quitter_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Quitter.Click
-        ' Me.Close inside Quitter_Et_Enregistrer raises FormClosed, which calls
-        ' Quitter_Et_Enregistrer again. Leaving through this button therefore runs every helper's
-        ' Quitter twice.
-        Quitter_Et_Enregistrer()
+        ' Closing raises FormClosed, which calls Quitter_Et_Enregistrer once, so every helper's
+        ' Quitter runs a single time, as with the window's own close box.
+        Me.Close()
     End Sub
 
 
