@@ -74,8 +74,8 @@ Public Class FormCloud_EQUIPES
                     If Contrainte_Selection Then
                         ' Index 0 is the active flag and index 1 the current-author flag,
                         ' following the Tag built in Afficher_Liste_Ressources.
-                        Contrainte_Propriétaire_Associations_Ressources = (Split(.SelectedItems(0).Tag.ToString, ",")(0) = "1")
-                        Contrainte_Propriétaire_Ressources = (Split(.SelectedItems(0).Tag.ToString, ",")(1) = "1")
+                        Contrainte_Propriétaire_Associations_Ressources = (Split(.SelectedItems(0).Tag.ToString, ",")(1) = "1")
+                        Contrainte_Propriétaire_Ressources = (Split(.SelectedItems(0).Tag.ToString, ",")(0) = "1")
                     End If
                 End If
             End With
@@ -116,6 +116,12 @@ Public Class FormCloud_EQUIPES
                 Next
             End With
             CL_CLOUD.FCT_RESELECTIONNE(FORM.Obj_Equipes_Liste)
+            If _idSelect > 0 Then
+                For Each Item_Select As ListViewItem In FORM.Obj_Equipes_Liste.Items
+                    Item_Select.Selected = (Item_Select.SubItems(1).Text = _idSelect.ToString)
+                    If Item_Select.Selected Then Item_Select.EnsureVisible()
+                Next
+            End If
         Catch ex As Exception
             ' Every handler in this class shows the same localized prefix plus the exception text.
             ' It then logs the name of the method that created the StackFrame.
@@ -231,6 +237,7 @@ Public Class FormCloud_EQUIPES
     End Sub
     Public Sub Bouton_Retirer_Membre()
         Try
+            If FORM.Obj_Equipes_Auteurs_Liste.SelectedItems.Count = 0 Then Exit Sub
             If MsgBox(CL_LANGUAGE.MSG(22147), MsgBoxStyle.YesNoCancel, CL_Variables.Evvanex) = MsgBoxResult.Yes Then
                 Dim idEquipe As Integer = FORM.Obj_Equipes_Liste.SelectedItems(0).SubItems(1).Text
                 ' SubItems(1) of a member row holds IDENTITE.Id, as filled in
