@@ -201,9 +201,9 @@ Public Class FormCloud_RESSOURCES : Implements IMASQUER
                             _FilePath = .Obj_Ressources_Zt_Url.Text
                             Dim _MD5 As String = CL_Outils.CSTRMD5(_FilePath)
                             ' The server file name is AUTEUR_ID, an underscore, the MD5 value
-                            ' returned for the path, a dot and the text after the last dot. For
+                            ' returned for the path and the file's extension with its dot, if any. For
                             ' author 42 and "C:\docs\plan.pdf" it becomes "42_<md5>.pdf".
-                            _FileToUpload = AUTEUR_ID & "_" & _MD5 & "." & Split(_FilePath, ".").Last
+                            _FileToUpload = AUTEUR_ID & "_" & _MD5 & System.IO.Path.GetExtension(_FilePath)
                             ' The source name is the text after the last backslash of the path.
                             _FileNameSrc = Split(_FilePath, "\").Last
                             ' Files go to "/" & FTP_CLOUD_AUTEUR & "/.RESSOURCES/" & the server
@@ -481,6 +481,7 @@ Public Class FormCloud_RESSOURCES : Implements IMASQUER
             If _formSelect.Resultat > 0 Then
                 Me.Afficher_Liste_Questionnaires_Associés()
             End If
+            _formSelect.Dispose()
 
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
@@ -490,6 +491,7 @@ Public Class FormCloud_RESSOURCES : Implements IMASQUER
 
     Public Sub _Bouton_Retirer_Questionnaire_Associé()
         Try
+            If FORM.Obj_Ressources_Liste_Questionnaires.SelectedItems.Count = 0 Then Exit Sub
             ' Only Yes removes the link; No and Cancel do nothing.
             If MsgBox(CL_LANGUAGE.MSG(22770), MsgBoxStyle.YesNoCancel, CL_Variables.Evvanex) = MsgBoxResult.Yes Then
                 Dim _id_Ressource As Integer = CInt(FORM.Obj_Ressources_Liste.SelectedItems(0).SubItems(1).Text)
@@ -511,6 +513,7 @@ Public Class FormCloud_RESSOURCES : Implements IMASQUER
     Public Sub _Bouton_Retirer_Groupe()
         Try
             If FORM.Obj_Ressources_Liste.SelectedItems.Count = 0 Then Exit Sub
+            If FORM.Obj_Ressources_Liste_Groupes.SelectedItems.Count = 0 Then Exit Sub
             If MsgBox(CL_LANGUAGE.MSG(22723), MsgBoxStyle.YesNoCancel, CL_Variables.Evvanex) = MsgBoxResult.Yes Then
 
                 Dim _id_Ressource As Integer = CInt(FORM.Obj_Ressources_Liste.SelectedItems(0).SubItems(1).Text)
@@ -543,6 +546,7 @@ Public Class FormCloud_RESSOURCES : Implements IMASQUER
             If _formSelect.Resultat > 0 Then
                 Me.Afficher_Liste_Des_Groupes_Associés()
             End If
+            _formSelect.Dispose()
 
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
