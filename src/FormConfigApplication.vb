@@ -34,6 +34,7 @@ Public Class FormConfigApplication
         Me.Obj_Proxy_HTTP_Zt_Utilisateur.Text = CL_CLOUD.PROXY_USER
         Me.Obj_Proxy_HTTP_Zt_Motdepasse.Text = CL_CLOUD.PROXY_PASSWORD
         Me.Obj_Proxy_FTP_ZT_Serveur.Text = CL_CLOUD.PROXY_FTP_SERVEUR
+        Modification = False
     End Sub
 
     Private Sub Obj_Bt_Quitter_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Quitter.Click
