@@ -50,14 +50,14 @@ Public Class FormConfigTel
     Private Sub Obj_Bt_Envoyer_IdTel_Click(sender As System.Object, e As System.EventArgs) Handles Obj_Bt_Envoyer_IdTel.Click
         Dim _Id As String = Obj_Zt_IdTel.Text
 
-        ' IsNumeric accepts surrounding spaces and Trim removes them, so " 12 " sends "&4:12".
+        ' IsNumeric accepts surrounding spaces and the value is sent as a whole number, so " 12 " sends "&4:12".
         If Not IsNumeric(_Id) Then
             MsgBox("La valeur doit être numérique. L'Id de la télécommande doit être compris entre 1 et 60.", vbExclamation, "EvvaNex - Id Télécommande")
-        ElseIf CInt(_Id) < 1 Or CInt(_Id) > 60 Then
+        ElseIf CDbl(_Id) < 1 Or CDbl(_Id) > 60 Or CDbl(_Id) <> Int(CDbl(_Id)) Then
             MsgBox("La valeur est en dehors de la plage autorisée. L'Id de la télécommande doit être compris entre 1 et 60.", vbExclamation, "EvvaNex - Id Télécommande")
         Else
             Try
-                _CL_PortSerie.serialPort.Write("&4:" & Trim(_Id))
+                _CL_PortSerie.serialPort.Write("&4:" & CInt(_Id).ToString())
             Catch ex As Exception
                 MsgBox("EvvaNex n'arrive pas à communiquer avec le récepteur USB." & vbLf & "Erreur : " & ex.Message, vbCritical, CL_Variables.Evvanex)
             End Try
