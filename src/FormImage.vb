@@ -45,6 +45,8 @@ Partial Public Class FormImage
         ' This keeps a 16-pixel margin on each side; the offsets below add the 16 back.
         dimensionObjetImageSource = New Size(Obj_Image.Size.Width - 32, Obj_Image.Height - 32)
 
+        If GR IsNot Nothing Then GR.Dispose()
+        If BMP IsNot Nothing Then BMP.Dispose()
         BMP = New Bitmap(Obj_Image.Width, Obj_Image.Height)
         GR = Graphics.FromImage(BMP)
 
@@ -72,7 +74,9 @@ Partial Public Class FormImage
 
         GR.DrawRectangle(Pens.Red, rect)
 
+        Dim ancienneImage As Image = Obj_Image.Image
         Obj_Image.Image = BMP.Clone
+        If ancienneImage IsNot Nothing Then ancienneImage.Dispose()
 
         Dim BMP2 As Bitmap = New Bitmap(dimensionImageVoulue.Width, dimensionImageVoulue.Height)
         Dim gr2 As Graphics = Graphics.FromImage(BMP2)
@@ -82,7 +86,11 @@ Partial Public Class FormImage
         ' stays black from the Clear.
         gr2.DrawImage(BMP_SRC, New Rectangle(0, 0, BMP2.Width, BMP2.Height), New Rectangle(zoneSelection.X, zoneSelection.Y, zoneSelection.Width * zoom, zoneSelection.Height * zoom), GraphicsUnit.Pixel)
 
+        Dim anciennePreview As Image = test.Image
         test.Image = BMP2.Clone
+        If anciennePreview IsNot Nothing Then anciennePreview.Dispose()
+        gr2.Dispose()
+        BMP2.Dispose()
 
         GC.Collect()
 
@@ -191,11 +199,11 @@ Partial Public Class FormImage
             deltaX = clicMove.X - e.X
             deltaY = clicMove.Y - e.Y
             ' The anchor moves on each event, so each delta covers one move only. It is in display
-            ' pixels and is applied unchanged to source coordinates.
+            ' pixels and is divided by Coeff to give source coordinates.
             clicMove = New Point(e.X, e.Y)
 
-            zoneSelection.Y -= deltaY
-            zoneSelection.X -= deltaX
+            zoneSelection.Y -= CInt(deltaY / Coeff)
+            zoneSelection.X -= CInt(deltaX / Coeff)
 
             _Dessiner()
 
