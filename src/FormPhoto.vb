@@ -28,4 +28,12 @@ Public Class FormPhoto
     Private Sub Obj_Photo_Click(sender As Object, e As EventArgs) Handles Obj_Photo.Click
 
     End Sub
+
+    Private Sub FormPhoto_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If Obj_Photo.Image IsNot Nothing Then
+            Dim img As Image = Obj_Photo.Image
+            Obj_Photo.Image = Nothing
+            img.Dispose()
+        End If
+    End Sub
 End Class
