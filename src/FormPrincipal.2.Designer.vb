@@ -545,7 +545,7 @@ Partial Class FormPrincipal
         'MENU_GROUPE_ECHANGER
         '
         Me.MENU_GROUPE_ECHANGER.Name = "MENU_GROUPE_ECHANGER"
-        Me.MENU_GROUPE_ECHANGER.ShortcutKeys = System.Windows.Forms.Keys.F4
+        Me.MENU_GROUPE_ECHANGER.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
         Me.MENU_GROUPE_ECHANGER.Size = New System.Drawing.Size(235, 22)
         Me.MENU_GROUPE_ECHANGER.Text = "&Echanger Télécommande..."
         '
