@@ -251,6 +251,7 @@ Partial Public Class FormPrincipal
         Var_Modification = True
         Dim _FormGroupe As New FormGroupe(MOTEUR)
         _FormGroupe.ShowDialog()
+        _FormGroupe.Dispose()
 
         Var_Modification = False
 
@@ -259,6 +260,7 @@ Partial Public Class FormPrincipal
     Private Sub ConfigurerUSBCOMToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles MENU_APPLICATION_MATERIELS_CONFIGURER_USB.Click
         Dim formCOM As New FormCOM(MOTEUR)
         formCOM.ShowDialog()
+        formCOM.Dispose()
     End Sub
 
 
@@ -273,6 +275,7 @@ Partial Public Class FormPrincipal
         Var_Modification = True
         Dim formquiz As New FormQuiz(MOTEUR)
         formquiz.ShowDialog()
+        formquiz.Dispose()
 
         Var_Modification = False
 
@@ -285,6 +288,7 @@ Partial Public Class FormPrincipal
     Private Sub ChargerToolStripMenuItem2_Click(sender As System.Object, e As System.EventArgs) Handles MENU_PROFIL_GERER.Click
         Dim FormProfil As New FormProfil(MOTEUR)
         FormProfil.ShowDialog()
+        FormProfil.Dispose()
     End Sub
 
     Private Sub JournalToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MENU_AIDE_JOURNAL.Click
@@ -302,6 +306,7 @@ Partial Public Class FormPrincipal
 
         Dim formTelco As New FormChangeTelco(MOTEUR)
         formTelco.ShowDialog()
+        formTelco.Dispose()
 
     End Sub
 
@@ -612,9 +617,11 @@ Partial Public Class FormPrincipal
 
     Private Sub ModifierLeNomDuFormateurToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MENU_SEANCE_MODIFIER_FORMATEUR.Click
 
-        CL_SEANCE.Animateur = InputBox(MSG(8000),
+        Dim _nom As String = InputBox(MSG(8000),
                                        MSG(8001),
                                        CL_SEANCE.Animateur)
+        If _nom = "" Then Exit Sub
+        CL_SEANCE.Animateur = _nom
 
         ' The name entered is stored under ANIMATEUR_RECENT / NOM.
         CL_INI.ECRIRE("ANIMATEUR_RECENT", "NOM", CL_SEANCE.Animateur)
@@ -625,6 +632,7 @@ Partial Public Class FormPrincipal
     Private Sub ParamètresToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MENU_APPLICATION_PARAMETRES.Click
         Dim Form_Configuration_Application As New FormConfigApplication(MOTEUR)
         Form_Configuration_Application.ShowDialog()
+        Form_Configuration_Application.Dispose()
     End Sub
 
 
@@ -646,6 +654,7 @@ Partial Public Class FormPrincipal
     Private Sub FusionnerQuestionnairesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
         Dim FormProfil As New FormProfil(MOTEUR)
         FormProfil.ShowDialog()
+        FormProfil.Dispose()
     End Sub
 
     Private Sub ChargerProfilToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MENU_PROFIL_CHARGER.Click
@@ -696,6 +705,7 @@ Partial Public Class FormPrincipal
     Private Sub ImporterCSVToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MENU_QUESTION_IMPORTER.Click
         Dim importCSV As New FormImportCSV(FormImportCSV.ENUM_IMPORTCSV.Questionnaires, MOTEUR)
         importCSV.ShowDialog()
+        importCSV.Dispose()
     End Sub
 
     Private Sub InformationsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
