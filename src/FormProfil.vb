@@ -78,7 +78,7 @@ Public Class FormProfil
         ' Copies the form into the profile variables before asking for a name, so the template
         ' holds the current on-screen settings.
         CL_SEANCE.PROFILS._Mise_A_Jour_Variables(Me)
-        Dim n As String = InputBox(CL_LANGUAGE.MSG(22767), t, "Mon Modele")
+        Dim n As String = InputBox(CL_LANGUAGE.MSG(22767), t, "Mon_Modele")
         ' Underscores are swapped for a digit so that names such as "Mon_Modele" pass the
         ' alphanumeric check. The name then becomes part of a file path, so other characters are
         ' refused.
