@@ -69,12 +69,12 @@ Public Class FormProprietesTexte
                     End If
                     .Add(_F.Name)
                 Next
+                _FontInstalled.Dispose()
 
             End With
 
-            ' Setting SelectedIndex raises Obj_Liste_Font_SelectedIndexChanged, which has no _Init
-            ' guard. It rebuilds _Font and unticks the default box, so that box must be restored
-            ' afterwards. If the current font is not installed, index 0 is selected.
+            ' Setting SelectedIndex raises Obj_Liste_Font_SelectedIndexChanged, which ignores it
+            ' while _Init is True. If the current font is not installed, index 0 is selected.
             .SelectedIndex = _Index
 
         End With
@@ -138,7 +138,7 @@ Public Class FormProprietesTexte
         Me.Obj_Zt_Marges_Droite.Text = CStr(Me.Var_Proprietes._Marges.Droite)
         Me.Obj_Zt_Marges_Bas.Text = CStr(Me.Var_Proprietes._Marges.Bas)
         Me.Obj_Opt_Ajuster.Checked = Me.Var_Proprietes._Ajuster
-        ' Must come after the font selection above, which has already unticked this box.
+        ' Restores the stored default-style setting.
         Me.Obj_Opt_ParDefaut.Checked = Me.Var_Proprietes._Par_Defaut
         ' From here on, user edits are written into Var_Proprietes and trigger a redraw.
         Me._Init = False
@@ -149,7 +149,7 @@ Public Class FormProprietesTexte
 
         ' Focused limits this to typing by the user. CInt rounds half to even, so 12.5 gives 12
         ' and 13.5 gives 14. MaxLength 3 limits typed sizes to 999.
-        If IsNumeric(DirectCast(sender, TextBox).Text) And DirectCast(sender, TextBox).Focused And Not Me._Init Then
+        If IsNumeric(DirectCast(sender, TextBox).Text) AndAlso CInt(DirectCast(sender, TextBox).Text) > 0 And DirectCast(sender, TextBox).Focused And Not Me._Init Then
 
             Me.Var_Proprietes._FontOld = Nothing
             Me.Var_Proprietes._Font = New Font(Me.Var_Proprietes._Font.Name, CInt(DirectCast(sender, TextBox).Text), Me.Var_Proprietes._Font.Style)
@@ -362,6 +362,8 @@ Public Class FormProprietesTexte
     End Sub
 
     Private Sub Obj_Liste_Font_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Obj_Liste_Font.SelectedIndexChanged
+
+        If Me._Init Then Exit Sub
 
         Me.Var_Proprietes._FontOld = Nothing
         ' Only the family changes; size and style are kept from the current font.
