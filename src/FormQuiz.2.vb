@@ -284,7 +284,7 @@ Partial Public Class FormQuiz
     Private Sub NouveauToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MENU_FICHIER_NOUVEAU.Click
 
         ' Demander confirmation à l'utilisateur
-        If CL_Questionnaire.Liste_Questions.Count > 0 AndAlso _
+        If CL_Questionnaire.Liste_Questions.Count = 0 OrElse _
            MsgBox(CL_LANGUAGE.MSG(8414), MsgBoxStyle.YesNoCancel, CL_LANGUAGE.MSG(8415)) = MsgBoxResult.Yes Then   'Confirmez-vous la création d'un nouveau questionnaire
             ' The reset happens before the folder dialog. Cancelling that dialog keeps the new
             ' empty questionnaire and the previous folder.
@@ -295,11 +295,12 @@ Partial Public Class FormQuiz
 
             ' PAS D'AUTRES SOLUTIONS SINON COMPATIBLE DEPUIS LA VERSION 3.5 que d'utiliser le dossier fenetre de windows ou de créer notre propre dossier temporaire
             Try
-                Dim _DossierBrowser As New FolderBrowserDialog With {.Description = CL_LANGUAGE.MSG(8420) _
+                Using _DossierBrowser As New FolderBrowserDialog With {.Description = CL_LANGUAGE.MSG(8420) _
                                                                                , .ShowNewFolderButton = True}
                 If _DossierBrowser.ShowDialog <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
                 CL_Variables.Questionnaire_Chemin = _DossierBrowser.SelectedPath
+                End Using
                 ' An empty name keeps Enregistrer disabled in the timer and sends the next save
                 ' through Save As.
                 CL_Variables.Questionnaire_NomFichier = ""  ' <--- pour que la fonction d'enregistrement normale sache que il n'existe pas et soit soumise au traitement du save_as
@@ -346,6 +347,7 @@ Partial Public Class FormQuiz
         Dim FRM As New FormImage(CL_Questionnaire.QuestionCourante.Slide_Fichier, New System.Drawing.Size(CL_MOTEUR2D.VAR_IMG_SLIDE.Width, CL_MOTEUR2D.VAR_IMG_SLIDE.Height))
         FRM.Text = CL_LANGUAGE.MSG(8416)
         FRM.ShowDialog()
+        FRM.Dispose()
         ' The view and the question's thumbnail show the saved crop.
         CL_MOTEUR2D.BACKBUFFER_OK = False
         FCT.Générer_Miniatures(False)
@@ -393,6 +395,7 @@ Partial Public Class FormQuiz
     Private Sub Obj_Bt_Gerer_Categories_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Gerer_Categories.Click
         Dim FRM As New FormCategories(MOTEUR, FormCategories._ModeCat.Normal)
         FRM.ShowDialog()
+        FRM.Dispose()
         FCT.Afficher_Categories_Questionnaire() ' J'initialise ces combos car ce processus conditionne le traitement par la suite
     End Sub
 
