@@ -124,16 +124,23 @@ Partial Public Class FormQuiz
         If CL_Questionnaire.QuestionCourante.Media_Correction Is Nothing Then Exit Sub
         With Obj_Zt_Question_MediaCorrection_Url
 
-            ' Correction media is classified by the name text, not by the media flags.
+            ' Correction media is classified by the name text; only photos use the media flag.
             If .Text.Contains(".") Then
                 If IO.File.Exists(Questionnaire_Chemin + .Text) Then
-                    ' Contains matches the extension anywhere in the name, and any existing file
-                    ' that does not match goes to the audio player. This branch has no photo case.
+                    ' Contains matches the extension anywhere in the name. Photos go to the photo
+                    ' viewer, and any other existing file goes to the audio player.
                     If .Text.ToLower.Contains(".mp4") Or .Text.ToLower.Contains(".avi") Or .Text.ToLower.Contains(".webm") Or .Text.ToLower.Contains(".mkv") Then 'VIDEO
                         Dim _f As New FormVideo(_Media, False)
                         Call _f.ShowDialog()
+                    ElseIf _Media.isPhoto Then 'Photo
+                        Dim _f As New FormPhoto(_Media, False)
+                        Call _f.ShowDialog()
                     Else 'AUDIO
-                        My.Computer.Audio.Play(Questionnaire_Chemin + .Text)
+                        Try
+                            My.Computer.Audio.Play(Questionnaire_Chemin + .Text)
+                        Catch ex As InvalidOperationException
+                            MsgBox("Format audio non pris en charge : " + Questionnaire_Chemin + .Text, MsgBoxStyle.Exclamation, CL_Variables.Evvanex)
+                        End Try
                     End If
                 Else
                     MsgBox("Fichier média introuvable : " + Questionnaire_Chemin + .Text, MsgBoxStyle.Exclamation, CL_Variables.Evvanex)
