@@ -27,6 +27,11 @@ Public Class FormRemoteCalibrage
 
 
     Private Sub Obj_Bt_Demarrer_Click(sender As System.Object, e As System.EventArgs) Handles Obj_Bt_Demarrer.Click
+        If GR IsNot Nothing Then GR.Dispose()
+        If BMP IsNot Nothing Then
+            Obj_Image.Image = Nothing
+            BMP.Dispose()
+        End If
         BMP = New Bitmap(Obj_Image.ClientSize.Width, Obj_Image.ClientSize.Height)
         GR = Graphics.FromImage(BMP)
         ' Centres the 8 × 40 px grid in the picture box.
@@ -88,13 +93,11 @@ Public Class FormRemoteCalibrage
                 ' # Lecture du port série (une donnée par ligne chaque 247 ; 8 ; 0 ; 32 ; 1 ; E9)
                 Dim Data() As String = Split(Trame, " ")
                 ' At least seven fields are required, though only fields 0, 1 and 4 are used.
-                If Data.Count > 6 Then
-
-
-                    Dim Cmd_Sens As Integer = Data(0)
-                    Dim Cmd_Direction As Integer = Data(1)
-
-                    Dim CRC As Integer = Data(4)
+                Dim Cmd_Sens As Integer
+                Dim Cmd_Direction As Integer
+                Dim CRC As Integer
+                If Data.Count > 6 AndAlso Integer.TryParse(Data(0), Cmd_Sens) AndAlso Integer.TryParse(Data(1), Cmd_Direction) AndAlso Integer.TryParse(Data(4), CRC) Then
+                    direction = LISTE(y * MaxX + x)
 
                     ' Codes above 16 also accept key 16, so a diagonal cell takes either its own
                     ' code or 16.
@@ -128,8 +131,9 @@ Public Class FormRemoteCalibrage
                     If ((((CRC - 1) <> crc_ref) Or ((CRC - crc_ref) < 0)) And (crc_ref <> -1)) And (CRC = 0 And crc_ref = 254) = False Then
                         ' Lost frames, for example 10 after 7 gives 2.
                         Dim Err As Integer = CRC - crc_ref - 1
-                        ' Losses go to the key expected at the start of the tick, even if a frame
-                        ' in this batch already moved the marker.
+                        If CRC < crc_ref Then Err += 255
+                        ' Losses go to the key expected for the current cell, after any move made
+                        ' by an earlier frame in this batch.
                         Select Case direction
                             Case 1
                                 anomalieA += Err
@@ -171,9 +175,11 @@ Public Class FormRemoteCalibrage
                     GR.DrawRectangle(Pens.Gray, New Rectangle(OffSet.X + (i * T), OffSet.Y + (j * T), T - 2, T - 2))
 
                     If LISTE_GRILLE(i, j) > 1 Then
-                        Dim SZ = GR.MeasureString("X", New Font("ARIAL", 12, FontStyle.Bold))
-                        GR.DrawString("X", New Font("ARIAL", 12, FontStyle.Bold), Brushes.White, 1 + OffSet.X + (i * T) + ((T - Int(SZ.Width)) >> 1), 1 + OffSet.Y + (j * T) + ((T - Int(SZ.Height)) >> 1))
-                        GR.DrawString(LISTE_GRILLE(i, j) - 1, New Font("ARIAL", 8, FontStyle.Bold), Brushes.Red, 8 + OffSet.X + (i * T) + ((T - Int(SZ.Width)) >> 1), 8 + OffSet.Y + (j * T) + ((T - Int(SZ.Height)) >> 1))
+                        Using F12 As New Font("ARIAL", 12, FontStyle.Bold), F8 As New Font("ARIAL", 8, FontStyle.Bold)
+                            Dim SZ = GR.MeasureString("X", F12)
+                            GR.DrawString("X", F12, Brushes.White, 1 + OffSet.X + (i * T) + ((T - Int(SZ.Width)) >> 1), 1 + OffSet.Y + (j * T) + ((T - Int(SZ.Height)) >> 1))
+                            GR.DrawString(LISTE_GRILLE(i, j) - 1, F8, Brushes.Red, 8 + OffSet.X + (i * T) + ((T - Int(SZ.Width)) >> 1), 8 + OffSet.Y + (j * T) + ((T - Int(SZ.Height)) >> 1))
+                        End Using
                     End If
 
 
@@ -227,8 +233,10 @@ Public Class FormRemoteCalibrage
         ' DESSIN DU BOT
         GR.FillRectangle(Brushes.Red, New Rectangle(OffSet.X + (x * T) - Xm + 1, OffSet.Y + (y * T) - Ym + 1, T - 2 + Xt, T - 2 + Yt))
 
-        Dim SZT = GR.MeasureString(Phase, New Font("ARIAL", 12, FontStyle.Bold))
-        GR.DrawString(Phase, New Font("ARIAL", 12, FontStyle.Bold), Brushes.Black, 1 + OffSet.X + (x * T) + ((T - Int(SZT.Width)) >> 1), 1 + OffSet.Y + (y * T) + ((T - Int(SZT.Height)) >> 1))
+        Using FP As New Font("ARIAL", 12, FontStyle.Bold)
+            Dim SZT = GR.MeasureString(Phase, FP)
+            GR.DrawString(Phase, FP, Brushes.Black, 1 + OffSet.X + (x * T) + ((T - Int(SZT.Width)) >> 1), 1 + OffSet.Y + (y * T) + ((T - Int(SZT.Height)) >> 1))
+        End Using
 
         ' ON RAFRAICHIE L'ECRAN ;)
         Obj_Image.Image = BMP
