@@ -457,7 +457,7 @@ Public Class FormSeanceRecup
             Catch ex As Exception
 
             Finally
-                Txt_Fichier.Close()
+                If IsNothing(Txt_Fichier) = False Then Txt_Fichier.Close()
 
                 ' The dialog closes in every case, including after an exception during the replay.
                 Close()
