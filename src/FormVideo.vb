@@ -30,6 +30,7 @@ Public Class FormVideo
             If Not System.IO.File.Exists(CL_Variables.Questionnaire_Chemin & media.Fichier) Then
                 MsgBox("Le fichier vidéo est introuvable : " & CL_Variables.Questionnaire_Chemin & media.Fichier)
                 Me.Close()
+                Exit Sub
             End If
 
             Obj_Video.URL = CL_Variables.Questionnaire_Chemin & media.Fichier
@@ -41,7 +42,7 @@ Public Class FormVideo
 
 
         Catch ex As Exception
-
+            MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
         End Try
 
     End Sub
