@@ -554,25 +554,34 @@ Public Class _CL_HTML
 					Dim s2 As String = Mid(txt, i + 1, 1) 'récupère le 2ème caractère de la chaine
 					' Every 3-character key starts with a digit. Example: in "x%2By", "%" is at i
 					' = 2, Mid(txt, 2, 3) is "%2B", and i moves to 5, which is "y". Only codes
-					' that Encode produces are keys. Lowercase hex such as "%2b", a truncated code
-					' such as "%4" at the end, or a code Encode never writes such as "%20" or
-					' "%41" makes Item throw KeyNotFoundException.
+					' that Encode produces are keys. Lowercase hex is read as uppercase, and any
+					' other hex code such as "%20" or "%41" is read as its character. A truncated
+					' code such as "%4" at the end, or one that is not hex, makes Item throw
+					' KeyNotFoundException.
 					If IsNumeric(s2) = True Then
 						'si le caractère est un numérique, c'est un code sur 3 caractères
-						ret = ret & DECODAGE3.Item(Mid(txt, i, 3))
+						Dim code As String = UCase(Mid(txt, i, 3))
+						Dim car As String = Nothing
+						Dim n As Integer = 0
+						If DECODAGE3.TryGetValue(code, car) Then
+							ret = ret & car
+						ElseIf code.Length = 3 AndAlso Integer.TryParse(code.Substring(1), System.Globalization.NumberStyles.AllowHexSpecifier, System.Globalization.CultureInfo.InvariantCulture, n) Then
+							ret = ret & Chr(n)
+						Else
+							ret = ret & DECODAGE3.Item(code)
+						End If
 						' Item is read before i moves, so a failed lookup throws without skipping
 						' any input.
 						i = i + 3
 
 					Else
-						Select Case s2
-							' Keys are compared ordinally, so a lowercase "c" or "e" is not
-							' matched and falls to Case Else. A "C" code missing from DECODAGE6,
+						Select Case UCase(s2)
+							' Lowercase hex is read as uppercase, as above. A "C" code missing from DECODAGE6,
 							' or a string too short, throws KeyNotFoundException.
-							Case "C" : ret = ret & DECODAGE6.Item(Mid(txt, i, 6)) : i = i + 6
+							Case "C" : ret = ret & DECODAGE6.Item(UCase(Mid(txt, i, 6))) : i = i + 6
 							' Three %XX groups: "%E2%80%93" spans 9 characters, so i moves from
 							' the "%" to just past the last hex digit.
-							Case "E" : ret = ret & DECODAGE9.Item(Mid(txt, i, 9)) : i = i + 9
+							Case "E" : ret = ret & DECODAGE9.Item(UCase(Mid(txt, i, 9))) : i = i + 9
 							' Only the "%" is skipped, and the next characters are then copied as
 							' plain text. "%AB" decodes to "AB", and a trailing "%" is dropped.
 							Case Else : i = i + 1 'en cas d'erreur de syntaxe on avance
