@@ -69,7 +69,9 @@ Public Class _CL_MOTEUR2D_SOURIS
                     MOTEUR.COM._Action_Pression("1 " & CStr(VALEUR) & " 49 17 90 1 210")
                     ' The highlight is drawn in bitmap coordinates and rendered before the 300 ms
                     ' pause, so it stays visible before the next question is requested.
-                    MOTEUR.MOTEUR2D.GR.FillRectangle(New SolidBrush(Color.FromArgb(60, Color.Red)), New Rectangle(Choix.Value.X, Choix.Value.Y, Choix.Value.Width, Choix.Value.Height))
+                    Using Pinceau As New SolidBrush(Color.FromArgb(60, Color.Red))
+                        MOTEUR.MOTEUR2D.GR.FillRectangle(Pinceau, New Rectangle(Choix.Value.X, Choix.Value.Y, Choix.Value.Width, Choix.Value.Height))
+                    End Using
                     MOTEUR.MOTEUR2D.Rendu()
                     MOTEUR.MOTEUR2D._Raffraichir()
                     Threading.Thread.Sleep(300)
@@ -85,6 +87,7 @@ Public Class _CL_MOTEUR2D_SOURIS
 
     Public Sub Dispose()
         RemoveHandler MOTEUR.MOTEUR2D.VUE.MouseDoubleClick, AddressOf _ANIMATION_GESTION_SOURIS_EVENT
+        RemoveHandler MOTEUR.MOTEUR2D.VUE.MouseMove, AddressOf _ANIMATION_GESTION_SOURIS_EVENT_PASSER_DESSUS
     End Sub
 
     Public Sub New(ByRef _m As cl_moteur)
