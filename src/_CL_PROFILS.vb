@@ -83,7 +83,7 @@ Public Class _CL_PROFILS
         '
         'on charge le fichier XML
         '
-        Dim monstream As Stream = File.OpenRead(_fichier)
+        Using monstream As Stream = File.OpenRead(_fichier)
         Dim ser_obj As New XmlSerializer(GetType(_CL_PROFIL))
         Dim _Parametres As New XmlReaderSettings
         ' DTDs are refused and no resolver is set, so a file with a DOCTYPE fails to load and no
@@ -95,7 +95,7 @@ Public Class _CL_PROFILS
         ' method and leaves the previous profile in place.
         _PROFIL = DirectCast(ser_obj.Deserialize(XmlReader.Create(monstream, _Parametres)), _CL_PROFIL)
 
-        monstream.Close()
+        End Using
 
         '
         If Ajout = False Then
@@ -156,12 +156,12 @@ Public Class _CL_PROFILS
         ' file is not saved.
         Try
             ' File.Create creates the file or truncates an existing one.
-            Dim fs As FileStream = File.Create(_Fichier)
+            Using fs As FileStream = File.Create(_Fichier)
 
             Dim serialiser As New XmlSerializer(GetType(_CL_PROFIL))
 
             serialiser.Serialize(fs, _PROFIL)
-            fs.Close()
+            End Using
 
             Debug.Print("[ XML ] Enregistrement PROFIL")
 
