@@ -109,7 +109,7 @@ Public Class _CL_STAT_INDIVIDUEL
                     If IsNothing(_Titre) = True Then _Titre = " "
                     ' Keeps the first and last 30 characters. Example: 100 characters give 30 + "
                     ' ... " + 30 = 65.
-                    If _Titre.Length > 60 Then _Titre = Mid(Q.Question.Texte, 1, 30) & " ... " & Mid(Q.Question.Texte, Q.Question.Texte.Length - 29, 30)
+                    If _Titre.Length > 60 Then _Titre = Replace(Mid(Q.Question.Texte, 1, 30) & " ... " & Mid(Q.Question.Texte, Q.Question.Texte.Length - 29, 30), "#SAUT#", "<br/>")
                     '-----------------------------------------------------------------------------------------------------------
                     QUIZ.Titre = CL_Outils._SP(_Titre)
                     QUIZ.Temps = RV.Temps
