@@ -26,8 +26,8 @@ Public Class _CL_STAT_QUESTIONNAIRE
             _Titre = Replace(_Titre, "#SAUT#", "<br/>")
             If IsNothing(_Titre) = True Then _Titre = " "
             ' Same 60-character limit as the individual results: first and last 30 characters of
-            ' the raw text.
-            If _Titre.Length > 60 Then _Titre = Mid(Q.Question.Texte, 1, 30) & " ... " & Mid(Q.Question.Texte, Q.Question.Texte.Length - 29, 30)
+            ' the raw text, its markers replaced after the cut.
+            If _Titre.Length > 60 Then _Titre = Replace(Mid(Q.Question.Texte, 1, 30) & " ... " & Mid(Q.Question.Texte, Q.Question.Texte.Length - 29, 30), "#SAUT#", "<br/>")
             '------------------------------------------------------------------------------------------------------------------------------------------
             STAT.Categorie = Q.Categorie
             STAT.Titre = CL_Outils._SP(_Titre)
@@ -46,10 +46,9 @@ Public Class _CL_STAT_QUESTIONNAIRE
             End If
             STAT.Rapide = ITEM.Value.Temps
             STAT.Nb_Réponses = ITEM.Value.Nb_Réponses
-            If STAT.Nb_Réponses > 0 Then
-                ' The divisor counts only correct and wrong answers, not Nb_Réponses. This is
-                ' Double division, so a zero divisor gives Infinity or NaN rather than an
-                ' exception.
+            If STAT.Nb_Réponses > 0 AndAlso (ITEM.Value.Succes + ITEM.Value.Echec) > 0 Then
+                ' The divisor counts only correct and wrong answers, not Nb_Réponses: with poll
+                ' answers alone the average stays 0.
                 STAT.Moyenne = ITEM.Value.Somme_Temps / (ITEM.Value.Succes + ITEM.Value.Echec)
             End If
             STAT.Tentative = ITEM.Value.Tentative
