@@ -5,9 +5,9 @@ Public Class _CL_UPDATE
     Public Shared Sub Rechercher(ByVal boot As Boolean)
         Try
             Dim Req = CL_CLOUD.HTTPWEBREQUEST("http://updates.example/download/version.txt")
-            Dim rep As WebResponse = Req.GetResponse()
+            Using rep As WebResponse = Req.GetResponse()
 
-            Dim sr As StreamReader = New StreamReader(rep.GetResponseStream())
+            Using sr As StreamReader = New StreamReader(rep.GetResponseStream())
             Dim newVernum As String = sr.ReadLine()
             If CompareVersion(newVernum, CL_Variables.Version) Then
                 ' Only Yes opens the download page. %%1 is the installed version, %%2 the
@@ -26,7 +26,9 @@ Public Class _CL_UPDATE
                 End If
             End If
             sr.Close()
+            End Using
             rep.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
