@@ -47,12 +47,13 @@ Module _MAILS
 
         smtp.Host = "smtp.gmail.com" ' serveur SMTP gmail
         smtp.Port = 25           ' Port
+        smtp.EnableSsl = True
         smtp.Credentials = New NetworkCredential(GL_MAIL_COMPTE, GL_MAIL_CODE)
 
         '1) Définition de l'expéditeur 
         mail.From = New System.Net.Mail.MailAddress(Config_FROM)
         mail.CC.Add(New System.Net.Mail.MailAddress(Config_CC))
-        mail.Subject = Config_Subject
+        mail.Subject = Sujet
         '3) Définition du contenu du mail
         mail.Body = Contenu
         ' Contenu is sent as HTML, so plain text must be escaped by the caller.
@@ -64,6 +65,9 @@ Module _MAILS
             smtp.Send(mail)
         Catch ex As Exception
             GL_DESACTIVE_EMAIL_CAR_ERREUR = True
+        Finally
+            mail.Dispose()
+            smtp.Dispose()
         End Try
 
     End Sub
