@@ -75,6 +75,11 @@ Public Class _CL_FormQuiz
             'd'abord un peu ici de prog graphique
 
             'image
+            ' Once its handle is made, the ImageList keeps a copy of each thumbnail added (before,
+            ' it keeps the Bitmap itself), so the buffers below can be freed and redrawn.
+            Dim _Handle As IntPtr = .Obj_ImageListe.Handle
+            If _GR IsNot Nothing Then _GR.Dispose()
+            If _BMP IsNot Nothing Then _BMP.Dispose()
             _BMP = New Bitmap(.Obj_ImageListe.ImageSize.Width, .Obj_ImageListe.ImageSize.Height)
             ' The thumbnail buffer takes the ImageList's size. It must exist before
             ' Générer_Miniatures draws into it just below.
@@ -470,6 +475,7 @@ Public Class _CL_FormQuiz
             _BMP2 = _BMP
         End If
         FORM.Obj_ImageListe.Images.Add(_q.Tag, _BMP2)
+        If _BMP2 IsNot _BMP Then _BMP2.Dispose()
 
     End Sub
 
@@ -613,7 +619,7 @@ Public Class _CL_FormQuiz
                     End If
 
 
-                    FORM.Obj_Liste_Miniatures.SelectedItems(0).Text = CL_LANGUAGE.MSG(8403) & " " & CStr(_q.Id) & " - " & .Question.Texte
+                    FORM.Obj_Liste_Miniatures.SelectedItems(0).Text = CStr(IIf(.Est_Une_Question = True, CL_LANGUAGE.MSG(8403) & " " & CStr(_q.Id), CL_LANGUAGE.MSG(8421))) & " - " & .Question.Texte
                     FORM.Obj_Liste_Miniatures.SelectedItems(0).ForeColor = CType(IIf(.Activée = True, Color.Black, Color.DarkRed), Color)
                     ' Non-numeric entries fall back to 1 point, 0 penalty, 20 s correction and 300
                     ' s limit. CInt rounds half to even, so "2.5" gives 2 and "3.5" gives 4.
