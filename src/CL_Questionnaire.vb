@@ -248,7 +248,7 @@ Public Class CL_Questionnaire
     ''' </summary>
     Public Sub Enregistrer_Fichier(ByVal _fichier As String, ByVal _msgbox As Boolean, ByVal _chemin_source As String)
         Try
-            Dim _dossier As String = Replace(_fichier, Split(_fichier, "\").Last, "")
+            Dim _dossier As String = Left(_fichier, InStrRev(_fichier, "\"))
             _Copier_Ressources(Liste_Questions, Media, _chemin_source, _dossier)
 
             Dim _d As New _FICHIER With {.Titre = Titre, .Auteur = Auteur, .Niveau = Niveau, .Theme = Theme, .Media = Media,

@@ -118,7 +118,7 @@ Public Class CL_SEANCE
         CL_Variables.Seance_NomFichier = Split(OfdSequence.FileName, "\").Last
         ' The folder keeps its trailing backslash so that Seance_Chemin & Seance_NomFichier
         ' rebuilds the full path.
-        CL_Variables.Seance_Chemin = Replace(OfdSequence.FileName, CL_Variables.Seance_NomFichier, "")
+        CL_Variables.Seance_Chemin = Left(OfdSequence.FileName, InStrRev(OfdSequence.FileName, "\"))
         CL_Outils.LOGS_ADD("Chargement Séance : " & CL_Variables.Seance_Chemin & CL_Variables.Seance_NomFichier, "")
 
         Charger_Fichier()
@@ -205,7 +205,7 @@ Public Class CL_SEANCE
                 Dim groupe_chemin As String = Split(_txt, "<groupe>", -1, CompareMethod.Text).Last
                 groupe_chemin = Split(groupe_chemin, "</groupe>", -1, CompareMethod.Text).First
                 CL_Variables.Groupe_NomFichier = Split(Trim(groupe_chemin), "\").Last
-                CL_Variables.Groupe_Chemin = Replace(groupe_chemin, CL_Variables.Groupe_NomFichier, "")
+                CL_Variables.Groupe_Chemin = Left(groupe_chemin, InStrRev(groupe_chemin, "\"))
                 Debug.Print("       + " & CL_Variables.Groupe_Chemin & CL_Variables.Groupe_NomFichier)
                 Exit Sub
             End If
@@ -214,7 +214,7 @@ Public Class CL_SEANCE
                 Dim questionnaire_chemin As String = Split(_txt, "<questionnaire>", -1, CompareMethod.Text).Last
                 questionnaire_chemin = Split(questionnaire_chemin, "</questionnaire>", -1, CompareMethod.Text).First
                 CL_Variables.Questionnaire_NomFichier = Split(Trim(questionnaire_chemin), "\").Last
-                CL_Variables.Questionnaire_Chemin = Replace(questionnaire_chemin, CL_Variables.Questionnaire_NomFichier, "")
+                CL_Variables.Questionnaire_Chemin = Left(questionnaire_chemin, InStrRev(questionnaire_chemin, "\"))
                 Debug.Print("       + " & CL_Variables.Questionnaire_Chemin & CL_Variables.Questionnaire_NomFichier)
                 Exit Sub
             End If
@@ -223,7 +223,7 @@ Public Class CL_SEANCE
                 Dim profil_chemin As String = Split(_txt, "<profil>", -1, CompareMethod.Text).Last
                 profil_chemin = Split(profil_chemin, "</profil>", -1, CompareMethod.Text).First
                 CL_Variables.Profil_NomFichier = Split(Trim(profil_chemin), "\").Last
-                CL_Variables.Profil_Chemin = Replace(profil_chemin, CL_Variables.Profil_NomFichier, "")
+                CL_Variables.Profil_Chemin = Left(profil_chemin, InStrRev(profil_chemin, "\"))
                 Debug.Print("       + " & CL_Variables.Profil_Chemin & CL_Variables.Profil_NomFichier)
                 Exit Sub
             End If

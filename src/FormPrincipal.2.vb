@@ -66,22 +66,22 @@ Partial Public Class FormPrincipal
                     ' gives "a.xml" and "C:\Data\". The loader takes no path argument, so both
                     ' values must be set before it is called.
                     CL_Variables.Seance_NomFichier = Split(_Chemin, "\").Last
-                    CL_Variables.Seance_Chemin = Replace(_Chemin, CL_Variables.Seance_NomFichier, "")
+                    CL_Variables.Seance_Chemin = Strings.Left(_Chemin, InStrRev(_Chemin, "\"))
                     MOTEUR.SEANCE.Charger_Fichier()
 
                 Case _REC.QUESTIONNAIRE
                     CL_Variables.Questionnaire_NomFichier = Split(_Chemin, "\").Last
-                    CL_Variables.Questionnaire_Chemin = Replace(_Chemin, CL_Variables.Questionnaire_NomFichier, "")
+                    CL_Variables.Questionnaire_Chemin = Strings.Left(_Chemin, InStrRev(_Chemin, "\"))
                     MOTEUR.SEANCE.QUESTIONNAIRE.Lecture_Fichier_Questionnaire(False)
 
                 Case _REC.GROUPE
                     CL_Variables.Groupe_NomFichier = Split(_Chemin, "\").Last
-                    CL_Variables.Groupe_Chemin = Replace(_Chemin, CL_Variables.Groupe_NomFichier, "")
+                    CL_Variables.Groupe_Chemin = Strings.Left(_Chemin, InStrRev(_Chemin, "\"))
                     MOTEUR.SEANCE.GROUPE.Charger_Fichier()
 
                 Case _REC.PROFIL
                     CL_Variables.Profil_NomFichier = Split(_Chemin, "\").Last
-                    CL_Variables.Profil_Chemin = Replace(_Chemin, CL_Variables.Profil_NomFichier, "")
+                    CL_Variables.Profil_Chemin = Strings.Left(_Chemin, InStrRev(_Chemin, "\"))
                     CL_SEANCE.PROFILS._Charger_Fichier("")
 
 

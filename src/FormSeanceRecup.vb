@@ -286,7 +286,7 @@ Public Class FormSeanceRecup
                                 CL_Variables.Questionnaire_NomFichier = Split(_Chemin, "\").Last
                                 ' The folder is the path with the file name removed, e.g.
                                 ' C:\Quiz\Test.ulti leaves C:\Quiz\ with its trailing backslash.
-                                CL_Variables.Questionnaire_Chemin = Replace(_Chemin, CL_Variables.Questionnaire_NomFichier, "")
+                                CL_Variables.Questionnaire_Chemin = Strings.Left(_Chemin, InStrRev(_Chemin, "\"))
 
                                 ' ... CHARGEMENT : DEFINITION DU QUIZ
                                 _MOTEUR.SEANCE.QUESTIONNAIRE.Lecture_Fichier_Questionnaire(False)
@@ -295,7 +295,7 @@ Public Class FormSeanceRecup
 
                                 Dim _Chemin = Trim(Split(Ligne, "=").Last)
                                 CL_Variables.Groupe_NomFichier = Split(_Chemin, "\").Last
-                                CL_Variables.Groupe_Chemin = Replace(_Chemin, CL_Variables.Groupe_NomFichier, "")
+                                CL_Variables.Groupe_Chemin = Strings.Left(_Chemin, InStrRev(_Chemin, "\"))
 
                                 ' ... CHARGEMENT : DEFINITION DU GROUPE
                                 _MOTEUR.SEANCE.GROUPE.Charger_Fichier()
@@ -304,7 +304,7 @@ Public Class FormSeanceRecup
 
                                 Dim _Chemin = Trim(Split(Ligne, "=").Last)
                                 CL_Variables.Profil_NomFichier = Split(_Chemin, "\").Last
-                                CL_Variables.Profil_Chemin = Replace(_Chemin, CL_Variables.Profil_NomFichier, "")
+                                CL_Variables.Profil_Chemin = Strings.Left(_Chemin, InStrRev(_Chemin, "\"))
 
                                 ' ... CHARGEMENT : DEFINITION DU PROFIL
                                 CL_SEANCE.PROFILS._Charger_Fichier("")

@@ -87,7 +87,7 @@ Public Class _CL_RAPPORT
 
             ' Removing the last path segment leaves the folder with its trailing "\". For example,
             ' "C:\R\s.html" gives "C:\R\".
-            Dim _CheminSimplifie As String = Replace(_FichierBrut, Split(_FichierBrut, "\").Last, "")
+            Dim _CheminSimplifie As String = Left(_FichierBrut, InStrRev(_FichierBrut, "\"))
             Dim Fichiers() As String = IO.Directory.GetFileSystemEntries(_CheminSimplifie, "*.html")
 
             For Each Fichier As String In Fichiers
@@ -1276,7 +1276,7 @@ Public Class _CL_RAPPORT
         Insertion_HTML.Add("				<tr><td>" & MSG(4229) & "</td><td>" & CL_Outils.get__SP(CL_Variables.Profil_Chemin) & "</td><td>" & CL_Outils.get__SP(CL_Variables.Profil_NomFichier) & "</td></tr>") 'Type de fichier
         ' The last report path is split into its folder, which keeps the trailing "\", and its
         ' file name.
-        Insertion_HTML.Add("				<tr><td>" & MSG(4230) & "</td><td>" & CL_Outils.get__SP(Replace(Dernier_Fichier_Rapport, Split(Dernier_Fichier_Rapport, "\").Last, "")) & "</td><td>" & CL_Outils.get__SP(Split(Dernier_Fichier_Rapport, "\").Last) & "</td></tr>") 'Type de fichier
+        Insertion_HTML.Add("				<tr><td>" & MSG(4230) & "</td><td>" & CL_Outils.get__SP(Left(Dernier_Fichier_Rapport, InStrRev(Dernier_Fichier_Rapport, "\"))) & "</td><td>" & CL_Outils.get__SP(Split(Dernier_Fichier_Rapport, "\").Last) & "</td></tr>") 'Type de fichier
         Insertion_HTML.Add("			</table>")
         Insertion_HTML.Add("</div>")
 
