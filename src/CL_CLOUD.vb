@@ -37,7 +37,7 @@ Partial Public Class CL_CLOUD
     Public Shared Sub DownloadImage(ByVal url As String, ByVal saveFilename As String)
         Try
             Dim request As System.Net.HttpWebRequest = System.Net.WebRequest.Create(url)
-            Dim response As System.Net.HttpWebResponse = request.GetResponse()
+            Using response As System.Net.HttpWebResponse = request.GetResponse()
 
             If (response.StatusCode <> System.Net.HttpStatusCode.OK AndAlso response.StatusCode <> System.Net.HttpStatusCode.MovedPermanently AndAlso response.StatusCode <> System.Net.HttpStatusCode.Found) OrElse Not response.ContentType.StartsWith("image", StringComparison.OrdinalIgnoreCase) Then
                 Return
@@ -54,6 +54,7 @@ Partial Public Class CL_CLOUD
                         End If
                     Loop While bytesRead <> 0
                 End Using
+            End Using
             End Using
         Catch any As Exception
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & any.Message, "")

@@ -26,7 +26,7 @@ Partial Public Class CL_CLOUD_SQL
             Debug.Print(Url_Update_Message & HEXA_MD5_VAL & ARG)
 
             '= ENVOIE DE LA REQUETTE
-            Dim myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
+            Using myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
 
             '= On récupere toutes les entrées depuis les POSTS (lecture depuis response)
             Dim sr As IO.StreamReader = New IO.StreamReader(myHttpWebResponse.GetResponseStream())
@@ -45,6 +45,7 @@ Partial Public Class CL_CLOUD_SQL
 
             myHttpWebResponse.Close()
 
+            End Using
         Catch failure As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & failure.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & failure.Message, "")
@@ -77,7 +78,7 @@ Partial Public Class CL_CLOUD_SQL
             If DEV_DEBUG Then Debug.Print(Url_Delete_Message & HEXA_MD5_VAL & ARG)
 
             '= ENVOIE DE LA REQUETTE
-            Dim myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
+            Using myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
 
             '= On récupere toutes les entrées depuis les POSTS (lecture depuis response)
             Dim sr As IO.StreamReader = New IO.StreamReader(myHttpWebResponse.GetResponseStream())
@@ -96,6 +97,7 @@ Partial Public Class CL_CLOUD_SQL
 
             myHttpWebResponse.Close()
 
+            End Using
         Catch failure As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & failure.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & failure.Message, "")
@@ -334,7 +336,7 @@ Partial Public Class CL_CLOUD_SQL
             If DEV_DEBUG Then Debug.Print(Url_Insert_Questionnaire & ARG)
 
             '= ENVOIE DE LA REQUETTE
-            Dim myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
+            Using myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
 
             '= On récupere toutes les entrées depuis les POSTS (lecture depuis response)
             Dim sr As IO.StreamReader = New IO.StreamReader(myHttpWebResponse.GetResponseStream())
@@ -351,6 +353,7 @@ Partial Public Class CL_CLOUD_SQL
 
             myHttpWebResponse.Close()
 
+            End Using
         Catch failure As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & failure.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & failure.Message, "")
@@ -387,7 +390,7 @@ Partial Public Class CL_CLOUD_SQL
             If DEV_DEBUG Then Debug.Print(Url_Insert_Categorie & HEXA_MD5_VAL & ARG)
 
             '= ENVOIE DE LA REQUETTE
-            Dim myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
+            Using myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
 
             '= On récupere toutes les entrées depuis les POSTS (lecture depuis response)
             Dim sr As IO.StreamReader = New IO.StreamReader(myHttpWebResponse.GetResponseStream())
@@ -403,6 +406,7 @@ Partial Public Class CL_CLOUD_SQL
             sr.Close()
             myHttpWebResponse.Close()
 
+            End Using
         Catch failure As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & failure.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & failure.Message, "")
@@ -464,7 +468,7 @@ Partial Public Class CL_CLOUD_SQL
                                       & _points & _points_penalités & Trim(URLDECODED))
 
             '= ENVOIE DE LA REQUETTE
-            Dim myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
+            Using myHttpWebResponse As Net.WebResponse = myHttpWebRequest.GetResponse()
 
             '= On récupere toutes les entrées depuis les POSTS (lecture depuis response)
             Dim sr As IO.StreamReader = New IO.StreamReader(myHttpWebResponse.GetResponseStream())
@@ -481,6 +485,7 @@ Partial Public Class CL_CLOUD_SQL
 
             myHttpWebResponse.Close()
 
+            End Using
         Catch failure As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & failure.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & failure.Message, "")

@@ -77,7 +77,7 @@ Partial Public Class CL_CLOUD_SQL
                       & "&a=" & _media & "&url=" & _url _
                       & "&a2=" & _media & "&url2=" & _url2 _
                       & STR_ARG_LOG)
-            Dim Reponse As WebResponse = Requete.GetResponse()
+            Using Reponse As WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(Reponse.GetResponseStream())
 
             Dim line As String
@@ -93,6 +93,7 @@ Partial Public Class CL_CLOUD_SQL
             sr.Close()
             Reponse.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
@@ -110,7 +111,7 @@ Partial Public Class CL_CLOUD_SQL
             Dim str_arg = FCT_URL(New String() {"q=" & _id_questionnaire & "", "g=" & _ids_groupe})
             Dim Requete As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(Url_Insert_Groupes_Au_Questionnaire & str_arg)
             If DEV_DEBUG = True Then Debug.Print(Url_Insert_Groupes_Au_Questionnaire & str_arg)
-            Dim Reponse As WebResponse = Requete.GetResponse()
+            Using Reponse As WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(Reponse.GetResponseStream())
             Dim line As String
 
@@ -126,6 +127,7 @@ Partial Public Class CL_CLOUD_SQL
             sr.Close()
             Reponse.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
@@ -147,7 +149,7 @@ Partial Public Class CL_CLOUD_SQL
 
             Dim Requete As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(Url_Update_Questionnaire & str_arg)
             If DEV_DEBUG = True Then Debug.Print(Url_Update_Questionnaire & str_arg)
-            Dim Reponse As WebResponse = Requete.GetResponse()
+            Using Reponse As WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(Reponse.GetResponseStream())
             Dim line As String
 
@@ -163,6 +165,7 @@ Partial Public Class CL_CLOUD_SQL
             sr.Close()
             Reponse.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
@@ -182,7 +185,7 @@ Partial Public Class CL_CLOUD_SQL
             Dim Requete As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(Url_Delete_Association_Groupe_Questionnaire & str_md5 & str_arg)
             If DEV_DEBUG = True Then Debug.Print(Url_Delete_Association_Groupe_Questionnaire & str_md5 & str_arg)
 
-            Dim Reponse As WebResponse = Requete.GetResponse()
+            Using Reponse As WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(Reponse.GetResponseStream())
             Dim line As String
 
@@ -198,6 +201,7 @@ Partial Public Class CL_CLOUD_SQL
             sr.Close()
             Reponse.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
@@ -217,7 +221,7 @@ Partial Public Class CL_CLOUD_SQL
             Dim Requete As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(Url_Delete_Questionnaire & str_md5 & str_arg)
             If DEV_DEBUG = True Then Debug.Print(Url_Delete_Questionnaire & str_md5 & str_arg)
 
-            Dim Reponse As WebResponse = Requete.GetResponse()
+            Using Reponse As WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(Reponse.GetResponseStream())
             Dim line As String
 
@@ -233,6 +237,7 @@ Partial Public Class CL_CLOUD_SQL
             sr.Close()
             Reponse.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
@@ -309,7 +314,7 @@ Partial Public Class CL_CLOUD_SQL
             Dim str_arg = FCT_URL(New String() {"g=" & _id_groupe})
             Dim Requete As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(Url_Show_Participants_Du_Groupe & str_arg)
             If DEV_DEBUG = True Then Debug.Print(Url_Show_Participants_Du_Groupe & str_arg)
-            Dim Reponse As WebResponse = Requete.GetResponse()
+            Using Reponse As WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(Reponse.GetResponseStream())
             Dim line As String
             Do
@@ -350,6 +355,7 @@ Partial Public Class CL_CLOUD_SQL
             sr.Close()
             Reponse.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
@@ -407,7 +413,7 @@ Partial Public Class CL_CLOUD_SQL
 
             Dim Requete As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(Url_Insert_Groupe & str_md5 & str_arg)
             If DEV_DEBUG = True Then Debug.Print(Url_Insert_Groupe & str_md5 & str_arg)
-            Dim Reponse As WebResponse = Requete.GetResponse()
+            Using Reponse As WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(Reponse.GetResponseStream())
             Dim line As String
 
@@ -429,6 +435,7 @@ Partial Public Class CL_CLOUD_SQL
             sr.Close()
             Reponse.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & ex.Message, "")

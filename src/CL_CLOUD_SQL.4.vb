@@ -42,7 +42,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
 
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -63,6 +63,7 @@ Partial Public Class CL_CLOUD_SQL
             reader.Close()
             resp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -105,7 +106,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
 
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -126,6 +127,7 @@ Partial Public Class CL_CLOUD_SQL
             reader.Close()
             resp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -167,7 +169,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
 
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -188,6 +190,7 @@ Partial Public Class CL_CLOUD_SQL
             reader.Close()
             resp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -229,7 +232,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
 
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -250,6 +253,7 @@ Partial Public Class CL_CLOUD_SQL
             reader.Close()
             resp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -291,7 +295,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
 
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -312,6 +316,7 @@ Partial Public Class CL_CLOUD_SQL
             reader.Close()
             resp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -567,7 +572,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
 
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -588,6 +593,7 @@ Partial Public Class CL_CLOUD_SQL
             reader.Close()
             resp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -643,7 +649,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
 
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -664,6 +670,7 @@ Partial Public Class CL_CLOUD_SQL
             reader.Close()
             resp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -705,7 +712,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
 
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -726,6 +733,7 @@ Partial Public Class CL_CLOUD_SQL
             reader.Close()
             resp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -767,7 +775,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
 
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -788,6 +796,7 @@ Partial Public Class CL_CLOUD_SQL
             reader.Close()
             resp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -830,7 +839,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
 
             ' Réponse du serveur
-            Dim resp As System.Net.WebResponse = Request.GetResponse()
+            Using resp As System.Net.WebResponse = Request.GetResponse()
 
             ' Recupération des données depuis la page Web
             Dim reader As New IO.StreamReader(resp.GetResponseStream())
@@ -851,6 +860,7 @@ Partial Public Class CL_CLOUD_SQL
             reader.Close()
             resp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod.Name & " ] - " & ex.Message, "")

@@ -52,7 +52,7 @@ Partial Public Class CL_CLOUD_SQL
                 System.Diagnostics.Debug.Print(CL_CLOUD.Url_Insert_Groupes_A_La_Ressource & _MD5_STR & _ARG_STR)
             End If
             ' Get the response. 
-            Dim _response As WebResponse = _request.GetResponse()
+            Using _response As WebResponse = _request.GetResponse()
             Dim _reader As StreamReader = New StreamReader(_response.GetResponseStream())
             Dim s As String
             Do
@@ -64,6 +64,7 @@ Partial Public Class CL_CLOUD_SQL
             ' Clean up the streams. 
             _reader.Close()
             _response.Close()
+            End Using
         Catch _error As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & _error.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & _error.Message, "")
@@ -84,7 +85,7 @@ Partial Public Class CL_CLOUD_SQL
                 System.Diagnostics.Debug.Print(CL_CLOUD.Url_Insert_Ressources_Au_Questionnaire & _MD5_STR & _ARG_STR)
             End If
             ' Get the response. 
-            Dim _response As WebResponse = _request.GetResponse()
+            Using _response As WebResponse = _request.GetResponse()
             Dim _reader As StreamReader = New StreamReader(_response.GetResponseStream())
             Dim s As String
             Do
@@ -96,6 +97,7 @@ Partial Public Class CL_CLOUD_SQL
             ' Clean up the streams. 
             _reader.Close()
             _response.Close()
+            End Using
         Catch _error As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & _error.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & _error.Message, "")
@@ -116,7 +118,7 @@ Partial Public Class CL_CLOUD_SQL
                 System.Diagnostics.Debug.Print(CL_CLOUD.Url_Insert_Ressources_Au_Groupe & _MD5_STR & _ARG_STR)
             End If
             ' Get the response. 
-            Dim _response As WebResponse = _request.GetResponse()
+            Using _response As WebResponse = _request.GetResponse()
             Dim _reader As StreamReader = New StreamReader(_response.GetResponseStream())
             Dim s As String
             Do
@@ -128,6 +130,7 @@ Partial Public Class CL_CLOUD_SQL
             ' Clean up the streams. 
             _reader.Close()
             _response.Close()
+            End Using
         Catch _error As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & _error.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & _error.Message, "")
@@ -223,7 +226,7 @@ Partial Public Class CL_CLOUD_SQL
             Dim _request As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(CL_CLOUD.Url_Show_Equipe_Membres & _ARG_STR)
             System.Diagnostics.Debug.Print(CL_CLOUD.Url_Show_Equipe_Membres & _ARG_STR)
             ' Get the response. 
-            Dim _response As WebResponse = _request.GetResponse()
+            Using _response As WebResponse = _request.GetResponse()
             Dim _reader As StreamReader = New StreamReader(_response.GetResponseStream())
             Dim s As String
             Do
@@ -262,6 +265,7 @@ Partial Public Class CL_CLOUD_SQL
             ' Clean up the streams. 
             _reader.Close()
             _response.Close()
+            End Using
         Catch _error As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & _error.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & _error.Message, "")
@@ -282,7 +286,7 @@ Partial Public Class CL_CLOUD_SQL
             Dim _request As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(CL_CLOUD.Url_Show_Equipe_Groupes & _ARG_STR)
             System.Diagnostics.Debug.Print(CL_CLOUD.Url_Show_Equipe_Groupes & _ARG_STR)
             ' Get the response. 
-            Dim _response As WebResponse = _request.GetResponse()
+            Using _response As WebResponse = _request.GetResponse()
             Dim _reader As StreamReader = New StreamReader(_response.GetResponseStream())
             Dim s As String
             Do
@@ -322,6 +326,7 @@ Partial Public Class CL_CLOUD_SQL
             ' Clean up the streams. 
             _reader.Close()
             _response.Close()
+            End Using
         Catch _error As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & _error.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & _error.Message, "")
@@ -342,7 +347,7 @@ Partial Public Class CL_CLOUD_SQL
             Dim _request As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(CL_CLOUD.Url_Show_Equipe_Questionnaires & _ARG_STR)
             System.Diagnostics.Debug.Print(CL_CLOUD.Url_Show_Equipe_Questionnaires & _ARG_STR)
             ' Get the response. 
-            Dim _response As WebResponse = _request.GetResponse()
+            Using _response As WebResponse = _request.GetResponse()
             Dim _reader As StreamReader = New StreamReader(_response.GetResponseStream())
             Dim s As String
             Do
@@ -389,6 +394,7 @@ Partial Public Class CL_CLOUD_SQL
             ' Clean up the streams. 
             _reader.Close()
             _response.Close()
+            End Using
         Catch _error As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & _error.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & _error.Message, "")
@@ -408,7 +414,7 @@ Partial Public Class CL_CLOUD_SQL
             Dim _request As HttpWebRequest = CL_CLOUD.HTTPWEBREQUEST(CL_CLOUD.Url_Show_Equipe_Ressources & _ARG_STR)
             System.Diagnostics.Debug.Print(CL_CLOUD.Url_Show_Equipe_Ressources & _ARG_STR)
             ' Get the response. 
-            Dim _response As WebResponse = _request.GetResponse()
+            Using _response As WebResponse = _request.GetResponse()
             Dim _reader As StreamReader = New StreamReader(_response.GetResponseStream())
             Dim s As String
             Do
@@ -451,6 +457,7 @@ Partial Public Class CL_CLOUD_SQL
             ' Clean up the streams. 
             _reader.Close()
             _response.Close()
+            End Using
         Catch _error As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & _error.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod().Name & " ] - " & _error.Message, "")

@@ -70,7 +70,7 @@ Partial Public Class CL_CLOUD_SQL
             End If
             ' GetResponse throws on network errors and on HTTP error statuses, so both end in the
             ' Catch below with 0 returned.
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             ' Every line is read and each numeric one overwrites resultat, so only the last
@@ -85,6 +85,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             ' The user sees the message and the error is logged. The caller only gets 0, which it
             ' cannot tell apart from a reply of 0.
@@ -111,7 +112,7 @@ Partial Public Class CL_CLOUD_SQL
             If CL_CLOUD.DEV_DEBUG Then
                 Debug.Print(CL_CLOUD.Url_Delete_Association_Membre_Equipe & querystring)
             End If
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             Do
@@ -124,6 +125,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical + vbOKOnly, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -148,7 +150,7 @@ Partial Public Class CL_CLOUD_SQL
             If CL_CLOUD.DEV_DEBUG Then
                 Debug.Print(CL_CLOUD.Url_Insert_Equipe & querystring)
             End If
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             ' Each line overwrites resultat, so a trailing line whose first comma field is not
@@ -172,6 +174,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical + vbOKOnly, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -194,7 +197,7 @@ Partial Public Class CL_CLOUD_SQL
             If CL_CLOUD.DEV_DEBUG Then
                 Debug.Print(CL_CLOUD.Url_Update_Equipe & querystring)
             End If
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             Do
@@ -207,6 +210,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical + vbOKOnly, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -228,7 +232,7 @@ Partial Public Class CL_CLOUD_SQL
             If CL_CLOUD.DEV_DEBUG Then
                 Debug.Print(CL_CLOUD.Url_Delete_Equipe & querystring)
             End If
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             Do
@@ -241,6 +245,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical + vbOKOnly, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -265,7 +270,7 @@ Partial Public Class CL_CLOUD_SQL
             If CL_CLOUD.DEV_DEBUG Then
                 Debug.Print(CL_CLOUD.Url_Insert_Association_Groupes_Equipe & querystring)
             End If
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             Do
@@ -278,6 +283,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical + vbOKOnly, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -299,7 +305,7 @@ Partial Public Class CL_CLOUD_SQL
             If CL_CLOUD.DEV_DEBUG Then
                 Debug.Print(CL_CLOUD.Url_Delete_Association_Groupe_Equipe & querystring)
             End If
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             Do
@@ -312,6 +318,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical + vbOKOnly, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -338,7 +345,7 @@ Partial Public Class CL_CLOUD_SQL
             If CL_CLOUD.DEV_DEBUG Then
                 Debug.Print(CL_CLOUD.Url_Insert_Association_Questionnaires_Equipe & querystring)
             End If
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             Do
@@ -351,6 +358,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical + vbOKOnly, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -373,7 +381,7 @@ Partial Public Class CL_CLOUD_SQL
             If CL_CLOUD.DEV_DEBUG Then
                 Debug.Print(CL_CLOUD.Url_Delete_Association_Questionnaire_Equipe & querystring)
             End If
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             Do
@@ -386,6 +394,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical + vbOKOnly, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -412,7 +421,7 @@ Partial Public Class CL_CLOUD_SQL
             If CL_CLOUD.DEV_DEBUG Then
                 Debug.Print(CL_CLOUD.Url_Insert_Association_Ressources_Equipe & querystring)
             End If
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             Do
@@ -425,6 +434,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical + vbOKOnly, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod.Name & " ] - " & ex.Message, "")
@@ -447,7 +457,7 @@ Partial Public Class CL_CLOUD_SQL
             If CL_CLOUD.DEV_DEBUG Then
                 Debug.Print(CL_CLOUD.Url_Delete_Association_Ressource_Equipe & querystring)
             End If
-            Dim reponse As Net.WebResponse = Requete.GetResponse()
+            Using reponse As Net.WebResponse = Requete.GetResponse()
             Dim sr As StreamReader = New StreamReader(reponse.GetResponseStream)
             Dim text As String
             Do
@@ -460,6 +470,7 @@ Partial Public Class CL_CLOUD_SQL
             Loop Until text Is Nothing
             sr.Close()
             reponse.Close()
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, vbCritical + vbOKOnly, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New StackFrame().GetMethod.Name & " ] - " & ex.Message, "")

@@ -463,7 +463,7 @@ Partial Public Class CL_CLOUD_SQL
 
             If CL_CLOUD.DEV_DEBUG Then Debug.Print(CL_CLOUD.Url_Update_Utilisateur_MotDePasse & m_fct_Update)
 
-            Dim m_hwrp As WebResponse = m_hwrq.GetResponse
+            Using m_hwrp As WebResponse = m_hwrq.GetResponse
 
             Dim m_strrd As New StreamReader(m_hwrp.GetResponseStream)
 
@@ -478,6 +478,7 @@ Partial Public Class CL_CLOUD_SQL
             m_strrd.Close()
             m_hwrp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
@@ -574,7 +575,7 @@ Partial Public Class CL_CLOUD_SQL
 
             If CL_CLOUD.DEV_DEBUG Then Debug.Print(CL_CLOUD.Url_Insert_Messages & str_md5 & str_args)
 
-            Dim m_hwrp As WebResponse = m_hwrq.GetResponse
+            Using m_hwrp As WebResponse = m_hwrq.GetResponse
 
             Dim m_strrd As New StreamReader(m_hwrp.GetResponseStream)
 
@@ -588,6 +589,7 @@ Partial Public Class CL_CLOUD_SQL
             m_strrd.Close()
             m_hwrp.Close()
 
+            End Using
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message, "")
