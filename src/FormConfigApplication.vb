@@ -97,8 +97,8 @@ Public Class FormConfigApplication
             TL = CL_LANGUAGE.MSG(22734)
             If Not IsNumeric(NUM) Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
             ' Channel must be 1 to 127. For example, 76 sends "&0:76" to the receiver.
-            If CInt(NUM) < 1 Or CInt(NUM) > 127 Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
-            _CL_PortSerie.serialPort.Write("&0:" & Trim(NUM))
+            If CDbl(NUM) < 1 Or CDbl(NUM) > 127 Or CDbl(NUM) <> Int(CDbl(NUM)) Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
+            _CL_PortSerie.serialPort.Write("&0:" & CInt(NUM).ToString())
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
 
@@ -166,8 +166,8 @@ Public Class FormConfigApplication
             TL = CL_LANGUAGE.MSG(22735)
             If Not IsNumeric(NUM) Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
             ' Receiver ID must be 1 to 255. For example, 210 sends "&1:210".
-            If CInt(NUM) < 1 Or CInt(NUM) > 255 Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
-            _CL_PortSerie.serialPort.Write("&1:" & Trim(NUM))
+            If CDbl(NUM) < 1 Or CDbl(NUM) > 255 Or CDbl(NUM) <> Int(CDbl(NUM)) Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
+            _CL_PortSerie.serialPort.Write("&1:" & CInt(NUM).ToString())
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
 
