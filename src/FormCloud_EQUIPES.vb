@@ -139,6 +139,7 @@ Public Class FormCloud_EQUIPES
             ' A positive Resultat is passed to Afficher_Liste as the team id to select. Zero or
             ' less means nothing was created and the list is not reloaded.
             If FORM_EQUIPE.Resultat > 0 Then Afficher_Liste(FORM_EQUIPE.Resultat)
+            FORM_EQUIPE.Dispose()
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message)
@@ -156,6 +157,7 @@ Public Class FormCloud_EQUIPES
             FORM_EQUIPE.ShowDialog()
             ' The reload uses the edited team's own id, not Resultat.
             If FORM_EQUIPE.Resultat > 0 Then Afficher_Liste(idEquipe)
+            FORM_EQUIPE.Dispose()
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message)
@@ -230,6 +232,7 @@ Public Class FormCloud_EQUIPES
             FORM_Select.ShowDialog()
             ' The member list is reloaded only when the dialog reports a positive Resultat.
             If FORM_Select.Resultat > 0 Then Afficher_Liste_Membres()
+            FORM_Select.Dispose()
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message)
@@ -292,6 +295,7 @@ Public Class FormCloud_EQUIPES
             Dim FORM_Select As New FormCloud_AssocierGroupes(idEquipe, CL_CLOUD_SQL.ENUM_SELECT_Liste_Groupe.NotEquipe, Titre)
             FORM_Select.ShowDialog()
             If FORM_Select.Resultat > 0 Then Afficher_Liste_Groupes()
+            FORM_Select.Dispose()
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message)
@@ -357,6 +361,7 @@ Public Class FormCloud_EQUIPES
             Dim FORM_Select As New FormCloud_AssocierQuestionnaires(idEquipe, CL_CLOUD_SQL.ENUM_SELECT_Liste_Questionnaire.NotEquipe, Titre)
             FORM_Select.ShowDialog()
             If FORM_Select.Resultat > 0 Then Afficher_Liste_Questionnaires()
+            FORM_Select.Dispose()
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message)
@@ -416,6 +421,7 @@ Public Class FormCloud_EQUIPES
             Dim FORM_Select As New FormCloud_AssocierRessources(idEquipe, CL_CLOUD_SQL.ENUM_SELECT_Liste_Ressources.NotEquipe, Titre)
             FORM_Select.ShowDialog()
             If FORM_Select.Resultat > 0 Then Afficher_Liste_Ressources()
+            FORM_Select.Dispose()
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] - " & ex.Message)

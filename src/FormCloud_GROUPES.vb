@@ -119,6 +119,7 @@ Public Class FormCloud_GROUPES : Implements IMASQUER
             Dim f As New FormCloud_AddGroupe()
             f.ShowDialog()
             If f.Resultat > 0 Then Afficher_Liste()
+            f.Dispose()
         Catch ex As Exception
             Erreur(ex)
         End Try
@@ -131,6 +132,7 @@ Public Class FormCloud_GROUPES : Implements IMASQUER
             Dim f As New FormCloud_AddGroupe(g.Id, g.Nom, g.Description, If(g.Actif, 1, 0), If(g.Publique, 1, 0), If(g.Disponible_Sur_HighScore, 1, 0), g.Tag)
             f.ShowDialog()
             If f.Resultat > 0 Then Afficher_Liste()
+            f.Dispose()
         Catch ex As Exception
             Erreur(ex)
         End Try
@@ -178,6 +180,7 @@ Public Class FormCloud_GROUPES : Implements IMASQUER
             Dim f As New FormCloud_AssocierQuestionnaires(Id_Selection(), CL_CLOUD_SQL.ENUM_SELECT_Liste_Questionnaire.NotGroupe, Nom_Selection())
             f.ShowDialog()
             If f.Resultat > 0 Then Afficher_Questionnaires()
+            f.Dispose()
         Catch ex As Exception
             Erreur(ex)
         End Try
@@ -196,6 +199,7 @@ Public Class FormCloud_GROUPES : Implements IMASQUER
             Dim f As New FormCloud_AssocierRessources(Id_Selection(), CL_CLOUD_SQL.ENUM_SELECT_Liste_Ressources.NotGroupe, Nom_Selection())
             f.ShowDialog()
             If f.Resultat > 0 Then Afficher_Ressources()
+            f.Dispose()
         Catch ex As Exception
             Erreur(ex)
         End Try

@@ -42,6 +42,7 @@ Public Class FormCloud_ModifierExamen
             Me.Obj_Eti_Questionnaire.Text = Str(formulaire.id)
             Me.Detecte_Modifications(12)
         End If
+        formulaire.Dispose()
 
     End Sub
 
@@ -53,6 +54,7 @@ Public Class FormCloud_ModifierExamen
             Me.Obj_Eti_Groupe.Text = Str(formulaire.id)
             Me.Detecte_Modifications(13)
         End If
+        formulaire.Dispose()
     End Sub
 
     Private Sub FormCloud_ModifierExamen_Shown(sender As Object, e As EventArgs) Handles Me.Shown

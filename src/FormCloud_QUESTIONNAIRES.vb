@@ -122,6 +122,7 @@ Public Class FormCloud_QUESTIONNAIRES : Implements IMASQUER
             Dim f As New FormCloud_ModifierQuestionnaire(q.Id, q.Titre, q.Difficulte, q.Rubrique, q.Tag, If(q.Actif, 1, 0), If(q.Publique, 1, 0), If(q.Une, 1, 0))
             f.ShowDialog()
             If f.Resultat Then Afficher_Liste()
+            f.Dispose()
         Catch ex As Exception
             Erreur(ex)
         End Try
@@ -140,6 +141,7 @@ Public Class FormCloud_QUESTIONNAIRES : Implements IMASQUER
             Dim f As New FormCloud_AssocierGroupes(Id_Selection(), CL_CLOUD_SQL.ENUM_SELECT_Liste_Groupe.NotQuestionnaire, Titre_Selection())
             f.ShowDialog()
             If f.Resultat > 0 Then Afficher_Groupes()
+            f.Dispose()
         Catch ex As Exception
             Erreur(ex)
         End Try
@@ -158,6 +160,7 @@ Public Class FormCloud_QUESTIONNAIRES : Implements IMASQUER
             Dim f As New FormCloud_AssocierRessources(Id_Selection(), CL_CLOUD_SQL.ENUM_SELECT_Liste_Ressources.NotQuestionnaire, Titre_Selection())
             f.ShowDialog()
             If f.Resultat > 0 Then Afficher_Ressources()
+            f.Dispose()
         Catch ex As Exception
             Erreur(ex)
         End Try
