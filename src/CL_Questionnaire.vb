@@ -354,9 +354,10 @@ Public Class CL_Questionnaire
         If _cloud Then
             CL_CLOUD.LISTE_FICHIERS_EXPORTS.Clear()
         Else
-            Dim _Dialog As New FolderBrowserDialog With {.ShowNewFolderButton = True, .SelectedPath = Export_Chemin}
+            Using _Dialog As New FolderBrowserDialog With {.ShowNewFolderButton = True, .SelectedPath = Export_Chemin}
             If _Dialog.ShowDialog() <> DialogResult.OK Then Return False
             _dossier = _Dialog.SelectedPath & "\"
+            End Using
         End If
         Dim _etape As CL_SEANCE.Phase = CL_SEANCE.Etape
         ' Written through a FileStream so that the path goes through the framework's file access.

@@ -46,13 +46,14 @@ Public Class FormConfigApplication
     End Sub
 
     Private Sub Obj_Bt_Generer_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Generer.Click
-        Dim FB As New FolderBrowserDialog
+        Using FB As New FolderBrowserDialog
         ' Browsing is rooted at My Documents, so folders outside it cannot be picked.
         FB.RootFolder = Environment.SpecialFolder.MyDocuments
         If FB.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Créer les dossiers liés au stockage
             CL_Variables._Creer_Dossiers_Stockages(FB.SelectedPath)
         End If
+        End Using
     End Sub
 
     Private Sub Obj_Bt_Reinitialiser_Language_Click(sender As Object, e As EventArgs) Handles Obj_Bt_Reinitialiser_EvvaNex.Click

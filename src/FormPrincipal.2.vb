@@ -155,16 +155,19 @@ Partial Public Class FormPrincipal
     Private Sub MENU_APPLICATION_MATERIELS_CONFIGURER_TELECOMMANDE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MENU_APPLICATION_MATERIELS_CONFIGURER_TELECOMMANDE.Click
         Dim Frm As New FormConfigTel(MOTEUR)
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub MENU_APPLICATION_MATERIELS_CONFIGURER_CALIBRATION_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MENU_APPLICATION_MATERIELS_CONFIGURER_CALIBRATION.Click
         Dim Frm As New FormRemoteCalibrage(MOTEUR)
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub MENU_SEANCE_RECUPERATION_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MENU_SEANCE_RECUPERATION.Click
         Dim Frm As New FormSeanceRecup(MOTEUR)
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub MENU_GROUPE_UNIQUE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MENU_GROUPE_UNIQUE.Click
@@ -183,6 +186,7 @@ Partial Public Class FormPrincipal
         ' Only Yes goes on; No, Cancel and closing the box do nothing.
         If (Resultat = MsgBoxResult.Yes) Then
             FBD = New FolderBrowserDialog
+            Using FBD
             FBD.Description = CL_LANGUAGE.MSG(22728)
             FBD.ShowNewFolderButton = True
             ' Cancelling the folder choice stops before anything is copied.
@@ -201,6 +205,7 @@ Partial Public Class FormPrincipal
                 MsgBox(CL_LANGUAGE.MSG(22729) & EX.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22740))
 
             End Try
+            End Using
         End If
 
 
@@ -280,6 +285,7 @@ Partial Public Class FormPrincipal
     Private Sub MENU_CLOUD_GERER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MENU_CLOUD_GERER.Click
         Dim Frm As New FormCloud(MOTEUR)
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub TestToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -289,11 +295,13 @@ Partial Public Class FormPrincipal
     Private Sub MENU_CLOUD_SE_CONNECTER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MENU_CLOUD_SE_CONNECTER.Click
         Dim Frm As New FormConnect(MOTEUR)
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub MENU_CLOUD_GERER_LICENCES_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MENU_CLOUD_GERER_LICENCES.Click
         Dim Frm As New FormCloud_Licences(MOTEUR)
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
 #End Region
@@ -339,6 +347,7 @@ Partial Public Class FormPrincipal
         CL_Variables.Var_Modification = True
         Dim Frm As New FormQuiz(MOTEUR)
         Frm.ShowDialog()
+        Frm.Dispose()
         CL_Variables.Var_Modification = False
 
     End Sub

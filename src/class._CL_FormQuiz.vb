@@ -1058,6 +1058,7 @@ Public Class _CL_FormQuiz
         'si default cacher le checkbox
         _frm.Obj_Opt_ParDefaut.Visible = Not _CacherParDefaut
         _frm.ShowDialog()
+        _frm.Dispose()
         FORM.Location = _pt
         FORM.Size = _sz
         CL_MOTEUR2D.BACKBUFFER_OK = False
@@ -1176,7 +1177,7 @@ Public Class _CL_FormQuiz
     End Sub
 
     Public Sub Selectionner_Nouvel_Emplacement_Quiz()
-        Dim _chgt As New FolderBrowserDialog
+        Using _chgt As New FolderBrowserDialog
         _chgt.ShowNewFolderButton = True
         _chgt.Description = CL_LANGUAGE.MSG(20565)
         _chgt.SelectedPath = CL_Variables.Questionnaire_Chemin
@@ -1191,6 +1192,7 @@ Public Class _CL_FormQuiz
         End If
         CL_Variables.Questionnaire_Chemin = _chgt.SelectedPath
         CL_Questionnaire.QUESTIONNAIRE_MODIFIE = True
+        End Using
     End Sub
 
 End Class
