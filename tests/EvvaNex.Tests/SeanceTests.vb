@@ -107,6 +107,11 @@ Public Class SeanceTests
         CL_Variables.Rapport_Chemin = D & "Rapports"
         If Directory.Exists(CL_Variables.Rapport_Chemin) Then Directory.Delete(CL_Variables.Rapport_Chemin, True)
         Directory.CreateDirectory(CL_Variables.Rapport_Chemin)
+        ' With every question off there is nothing to start, and the séance can still start later.
+        CL_Questionnaire.Liste_Questions.ForEach(Sub(q) q.Activée = False)
+        Assert.Single(Menu(F.MENU_SEANCE_DEMARRER))
+        Assert.Equal(CL_SEANCE.ENUM_PAUSE.Aucune_Seance, CL_SEANCE.Etat_Seance)
+        CL_Questionnaire.Liste_Questions.ForEach(Sub(q) q.Activée = True)
         Menu(F.MENU_SEANCE_DEMARRER)
         Assert.Equal(CL_SEANCE.Phase.Init, CL_SEANCE.Etape)
         Assert.True(M._FLAG_CRASH_CHECK())
@@ -303,7 +308,7 @@ Public Class SeanceTests
         Using R As New Recepteur("42 250")
             R.Brancher()
             Assert.True(Programme.Attendre(Function() _CL_PARAMETRES.IdBoitier = 250))
-            Dim T As FormConfigTel = Nothing, Vu As String = "", Trame As Boolean
+            Dim T As FormConfigTel = Nothing, Vu As String = "", Trame As Boolean, Hors As New List(Of String)
             Menu(Programme.Fenetre.MENU_APPLICATION_MATERIELS_CONFIGURER_TELECOMMANDE,
                 Function(f)
                     T = TryCast(f, FormConfigTel)
@@ -312,11 +317,13 @@ Public Class SeanceTests
                     Clic(T.Obj_Bt_Envoyer_Canal) : Clic(T.Obj_Bt_Envoyer_IdBoitier)
                     T.Obj_Zt_IdTel.Text = "7" : Clic(T.Obj_Bt_Envoyer_IdTel)
                     Trame = Programme.Attendre(Function() T.Obj_Liste_Debug.Items.Contains("7 0 49 0 0 0 250"))
+                    T.Obj_Zt_IdTel.Text = "99999999999" : Hors = Programme.Avec_Dialogues(Sub() T.Obj_Bt_Envoyer_IdTel.PerformClick())
                     T.Obj_Zt_CMD.Text = "AT" : Clic(T.Obj_Bt_Envoyer_CMD)
                     Return False
                 End Function)
             Assert.Equal("42/250", Vu)
             Assert.True(Trame)
+            Assert.StartsWith("EvvaNex - Id Télécommande", Hors.Single())
             For Each c As String In {"< &2:1", "< &3:1", "< &4:7", "< AT"}
                 R.Attendre(c)
             Next
@@ -325,7 +332,8 @@ Public Class SeanceTests
     End Sub
 
     ' A run from the stand-in scores 0%; the same frames again with counter 1 missing give one
-    ' anomaly on D (the first key), 100 / 64 = 1.56%.
+    ' anomaly on D (the first key), 100 / 64 = 1.56%; so does the frame lost where the counter wraps
+    ' from 254 to 0.
     <Fact>
     Public Sub Calibrage_Compte_Les_Trames_Et_Les_Anomalies()
         Using R As New Recepteur()
@@ -339,22 +347,27 @@ Public Class SeanceTests
                     R.Envoyer("c 6")
                     Programme.Attendre(Function() C.Obj_Resultats.Text.Contains("Note"))
                     Res.Add(C.Obj_Resultats.Text)
-                    C.Obj_Bt_Demarrer.PerformClick()
-                    Dim i As Integer = 0
-                    For Each l As String In R.Copie.Where(Function(x) x.StartsWith("> 6 "))
-                        Dim t As String() = Split(l.Substring(2), " ")
-                        t(4) = CStr(i + If(i > 0, 1, 0)) : i += 1
-                        R.Envoyer(String.Join(" ", t))
-                        Dim Fin As Date = Now.AddMilliseconds(120)
-                        Programme.Attendre(Function() Now > Fin)
+                    Dim Trames As List(Of String) = R.Copie.Where(Function(x) x.StartsWith("> 6 ")).ToList()
+                    For Each Depart As Integer In {0, 253}
+                        C.Obj_Bt_Demarrer.PerformClick()
+                        Dim i As Integer = 0
+                        For Each l As String In Trames
+                            Dim t As String() = Split(l.Substring(2), " ")
+                            t(4) = CStr((Depart + i + If(i > 0, 1, 0)) Mod 255) : i += 1
+                            R.Envoyer(String.Join(" ", t))
+                            Dim Fin As Date = Now.AddMilliseconds(120)
+                            Programme.Attendre(Function() Now > Fin)
+                        Next
+                        Programme.Attendre(Function() C.Obj_Resultats.Text.Contains("Note"))
+                        Res.Add(C.Obj_Resultats.Text)
                     Next
-                    Programme.Attendre(Function() C.Obj_Resultats.Text.Contains("Note"))
-                    Res.Add(C.Obj_Resultats.Text)
                     Return False
                 End Function)
             Assert.Contains("Note : 0%", Res(0))
-            Assert.Contains("Anomalie D : 1" & vbLf, Res(1))
-            Assert.Matches("Note : 1[.,]56%", Res(1))
+            For Each Texte As String In Res.Skip(1)
+                Assert.Contains("Anomalie D : 1" & vbLf, Texte)
+                Assert.Matches("Note : 1[.,]56%", Texte)
+            Next
         End Using
     End Sub
 
