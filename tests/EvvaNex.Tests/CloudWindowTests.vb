@@ -370,6 +370,11 @@ Public Class CloudWindowTests
                     Assert.Equal({x}, Ids(f.Obj_Examens_Liste))
                     Choisir(f.Obj_Examens_Liste, x)
                     Assert.Equal({u}, Ids(f.Obj_Examen_Resultats_Liste))
+                    ' Modifier stays enabled until the window's next tick: with no row chosen it only asks for one.
+                    Assert.True(Programme.Attendre(Function() f.Obj_Examens_Bt_Modifier.Enabled))
+                    f.Obj_Examens_Liste.SelectedIndices.Clear()
+                    Assert.Single(Programme.Avec_Dialogues(Sub() f.Obj_Examens_Bt_Modifier.PerformClick()))
+                    Choisir(f.Obj_Examens_Liste, x)
                     Cliquer(f.Obj_Examens_Bt_Modifier, Dialogue(Of FormCloud_ModifierExamen)(Sub(d)
                                                                                                 d.Obj_Zt_Titre_Examen.Focus() : d.Obj_Zt_Titre_Examen.Text = ""
                                                                                                 Dim avant As String = Ligne("examens", "id", CStr(x)).ToString

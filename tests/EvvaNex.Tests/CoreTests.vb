@@ -64,5 +64,7 @@ Public Class CoreTests
         Dim E As String = CL_Outils.URLENCODE("a b+c é;=&")
         Assert.Equal("a+b%2Bc+%C3%A9%3B%3D%26", E)
         Assert.Equal("a b+c é;=&", CL_Outils.URLDECODE(E))
+        ' What other encoders write: %20 for a space, lowercase hex.
+        Assert.Equal("a b+c é", CL_Outils.URLDECODE("a%20b%2bc%20%c3%a9"))
     End Sub
 End Class

@@ -98,13 +98,18 @@ Public Class GroupeTests
             Assert.Equal("Classe A", Programme.MOTEUR.SEANCE.GROUPE.Nom)
             Assert.Equal(_CL_PARAMETRES.NombreMaxTelecommandes, CL_Groupe.Liste_Participants.Count)
             With CL_Groupe.Trouver_Participant_ID(1)
-                Assert.Equal({"Alice", "Alice Martin", "alice@ecole.example"}, {Trim(.Nom), Trim(.NomComplet), Trim(.AdresseElectronique)})
+                Assert.Equal({"Alice", "Alice Martin", "alice@ecole.example"}, {.Nom, .NomComplet, .AdresseElectronique})
                 Assert.True(.Autorise) : Assert.Equal(12, .Numero_Utilisateur)
             End With
             Assert.Equal(CL_LANGUAGE.MSG(1000), CL_Groupe.Trouver_Participant_ID(3).Nom)
             Assert.Equal(CL_LANGUAGE.MSG(1001) & " 3", CL_Groupe.Trouver_Participant_ID(3).NomComplet)
         Next
         Assert.Equal(g, CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe"))
+        ' A file that is no group is refused and the loaded group stays.
+        Dim autre As String = Path.Combine(Dossier, "Autre.groupe.xml")
+        File.WriteAllText(autre, "<Questionnaire/>")
+        Assert.StartsWith(CL_LANGUAGE.MSG(6008), Programme.Avec_Dialogues(Sub() F.MENU_GROUPE_CHARGER.PerformClick(), Fichier(autre)).Last())
+        Assert.Equal("Alice", CL_Groupe.Trouver_Participant_ID(1).Nom)
     End Sub
 
     ' Profil › gérer : chaque réglage changé, enregistré (deux fois : une copie .old), modèle créé, listé et appliqué ;

@@ -303,6 +303,7 @@ Public Class QuestionnaireTests
                          Dans(Of FormProprietesTexte)(ouvrir, Sub(fp)
                                                                  Programme.Attendre(Function() fp.Obj_Liste_Alignement.Items.Count > 0)
                                                                  Saisir(fp.Obj_Zt_Marges_Gauche, CStr(marge))
+                                                                 Saisir(fp.Obj_Zt_Font_Size, "0") ' no font has size 0: the size stays
                                                                  fp.Obj_Bt_Enregistrer.PerformClick()
                                                              End Sub)
                      End Sub
@@ -331,6 +332,9 @@ Public Class QuestionnaireTests
                     fq.MENU_STYLE_REPONSES_RESET.PerformClick()
                     Assert.All(q1.Reponses, Sub(r) Assert.Equal({32, 33}, {r.Titre._Marges.Gauche, r.Description._Marges.Gauche}))
                     Assert.Equal("Paris", q1.Reponses(0).Titre.Texte)
+                    CL_Questionnaire.QuestionCourante = Nothing ' an answer's style waits for a question
+                    Montrer(fq.Obj_Bt_MiseEnFormeA).PerformClick()
+                    Selectionner(fq, 0)
                 End Sub)
         Finally
             For i As Integer = 0 To 2
@@ -371,6 +375,8 @@ Public Class QuestionnaireTests
                             Programme.Avec_Dialogues(Sub() fc.Obj_Bt_Voir_Questions_Categorie.PerformClick(), Noter(vus))
                         End Sub)
                     Assert.Equal(3, fq.Obj_Liste_Question_Categorie.Items.Count)
+                    CL_Questionnaire.Liste_Categories.Clear() ' the manager opens on no category
+                    Dans(Of FormCategories)(Sub() Montrer(fq.Obj_Bt_Gerer_Categories).PerformClick(), Sub(fc) Assert.False(fc.Obj_Bt_Defaut.Enabled))
                 End Sub)
         Finally
             CL_INI.ECRIRE("CATEGORIES", "ETATS_DEFAUTS", "")
