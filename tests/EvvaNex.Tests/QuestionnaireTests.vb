@@ -509,7 +509,7 @@ Public Class QuestionnaireTests
 
     ' Le fichier CSV passe les quatre étapes de l'assistant ; champs : catégorie, question, A à D, bonne réponse.
     Private Shared Function Importer(csv As String, Optional mappe As Boolean = True) As List(Of String)
-        Dim codes() As String = {"CA", "Q", "RAT", "RBT", "RCT", "RDT", "BR"}, messages As New List(Of String)
+        Dim codes() As String = {"CA", "Q", "RAT", "RBT", "RCT", "RDT", "BR", "M"}, messages As New List(Of String)
         Dans(Of FormImportCSV)(Sub() F.MENU_QUESTION_IMPORTER.PerformClick(),
             Sub(fi)
                 Programme.Avec_Dialogues(Sub() fi.Obj_Bt_Charger.PerformClick(), Function(fm) Fichier(csv)(fm) OrElse Noter(messages)(fm))
@@ -531,13 +531,14 @@ Public Class QuestionnaireTests
     <Fact>
     Public Sub Import_Csv_En_Quatre_Etapes_Avec_Categories()
         Preparer_Questionnaire()
-        File.WriteAllText(Dossier & "quiz.csv", "# Catégorie;Question;A;B;C;D;Bonne" & vbCrLf &
-                          "2 - Histoire;Année de la prise de la Bastille ?;1789;1792;1804;1815;a" & vbCrLf &
-                          "G - Géographie;Capitale de l'Italie ?;Rome;Milan;;;B" & vbCrLf & "2;Fin de la Première Guerre mondiale ?;1918;1945;;;A" & vbCrLf)
+        File.WriteAllText(Dossier & "quiz.csv", "# Catégorie;Question;A;B;C;D;Bonne;Modèle" & vbCrLf &
+                          "2 - Histoire;Année de la prise de la Bastille ?;1789;1792;1804;1815;a;9" & vbCrLf &
+                          "G - Géographie;Capitale de l'Italie ?;Rome;Milan;;;B;1" & vbCrLf & "2;Fin de la Première Guerre mondiale ?;1918;1945;;;A;" & vbCrLf)
         Dim messages As List(Of String) = Importer(Dossier & "quiz.csv")
         Assert.Equal("Année de la prise de la Bastille ?|Capitale de l'Italie ?|Fin de la Première Guerre mondiale ?", Textes)
         Assert.Equal({"2", "G", "2"}, CL_Questionnaire.Liste_Questions.Select(Function(x) x.Categorie))
         Assert.Equal({"A", "B", "A"}, CL_Questionnaire.Liste_Questions.Select(Function(x) x.BonneReponse))
+        Assert.Equal({0, 1, 0}, CL_Questionnaire.Liste_Questions.Select(Function(x) x.Modele)) ' no model 9: the default
         Assert.Equal("Milan", CL_Questionnaire.Liste_Questions(1).Reponses(1).Titre.Texte)
         Assert.Equal("Histoire", CL_Questionnaire.Liste_Categories("2").Description)
         Assert.Equal("Géographie", CL_Questionnaire.Liste_Categories("G").Description)
