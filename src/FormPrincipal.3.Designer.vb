@@ -1,4 +1,0 @@
-Partial Class FormPrincipal
-    Inherits System.Windows.Forms.Form
-
-End Class
