@@ -80,7 +80,7 @@ Public Class CL_SEANCE
             Exit Sub
         End If
 
-        '#0035 - l'ordinateur ne doit pas passer automatiquement à la question suivante si personne n'a rien voté
+        ' L'ordinateur ne doit pas passer automatiquement à la question suivante si personne n'a rien voté
         If Not QUESTIONNAIRE.A_Démarré Then Exit Sub
         Dim _tout_a_vote As Boolean
 

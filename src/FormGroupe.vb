@@ -240,7 +240,7 @@ Public Class FormGroupe
     ''' <remarks>0.9.701</remarks>
     Private Sub Obj_Liste_Participants_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Obj_Liste_Participants.SelectedIndexChanged
 
-        ' Initialisation des objets du participant (POINT 2).
+        ' Initialisation des objets du participant.
         _Initialisation_Objets_Participant()
 
         ' Zero or several selected rows leave the fields empty; with several they were also

@@ -1,5 +1,5 @@
 ' Stand-in for the program's cloud web service (HTTP_SERVEUR/sql/<dir>/<file>.php and the update check's
-' /download/version.txt), per shared/spec/cloud-endpoints.md. Tables live in a DataSet saved as XML after each change.
+' /download/version.txt). Tables live in a DataSet saved as XML after each change.
 ' Usage: mono CloudStandIn.exe <port> <datafile>   (datafile made from seed.xml when missing)
 '        mono CloudStandIn.exe --ftp <datafile>     (prints "quizftp-<ID>@<ftp host> <password>" per account)
 Imports System.Globalization

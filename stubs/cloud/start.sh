@@ -1,7 +1,7 @@
 #!/bin/bash
 # Starts the stand-ins for the program's cloud hosts: its web service (CloudStandIn.exe, this folder) on
-# 127.0.0.1:<http port> and its FTP server (Debian pure-ftpd, one virtual user per account of the data file,
-# cloudsql.md §6.4) on 127.0.0.1:<ftp port>; prints on stdout the config.ini lines that point the program at them
+# 127.0.0.1:<http port> and its FTP server (Debian pure-ftpd, one virtual user per account of the data file)
+# on 127.0.0.1:<ftp port>; prints on stdout the config.ini lines that point the program at them
 # (its proxy settings) and turn its cloud on.
 # usage: start.sh <http port> <ftp port> <work folder>   (data: <work>/cloud.xml, made from seed.xml when missing)
 # stop:  kill $(cat <work>/cloud.pid) $(cat <work>/pureftpd.pid)      needs root (pure-ftpd, useradd)

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
-' Issue #9 [cloud-server]: the cloud jobs of the main window through the cloud stand-in (Nuage).
+' The cloud jobs of the main window through the cloud stand-in (Nuage).
 Public Class CloudTests
     Public Sub New()
         Programme.Preparer()

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports System.Xml.Linq
 
-' Issue #10 [cloud-window]: Cloud › gérer (FormCloud), its seven tabs and their dialogs, against the cloud stand-in.
+' Cloud › gérer (FormCloud), its seven tabs and their dialogs, against the cloud stand-in.
 Public Class CloudWindowTests
     Public Sub New()
         Programme.Preparer()

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-' Issue [start]: the program starts to its main window.
+' The program starts to its main window.
 Public Class DemarrageTests
     Public Sub New()
         Programme.Preparer()

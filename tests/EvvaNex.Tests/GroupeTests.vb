@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
-' Issue [groups]: groupes, vérification cloud, export HTML, profils, rapport de fin de séance et statistiques.
+' Groupes, vérification cloud, export HTML, profils, rapport de fin de séance et statistiques.
 Public Class GroupeTests
     Private ReadOnly Dossier As String
 

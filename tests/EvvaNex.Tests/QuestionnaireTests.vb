@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports System.Reflection
 Imports System.Windows.Forms
 
-' Issue [questionnaire]: nouveau, éditeur, fichiers, styles, catégories, médias, exports, import CSV.
+' Nouveau, éditeur, fichiers, styles, catégories, médias, exports, import CSV.
 Public Class QuestionnaireTests
     Private ReadOnly Dossier As String
 

@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports System.Reflection
 Imports System.Windows.Forms
 
-' Issue [séance]: a séance of a questionnaire for a group. Votes go through the receiver's decoding
+' A séance of a questionnaire for a group. Votes go through the receiver's decoding
 ' (MOTEUR.COM._Action_Pression, as its reader thread does) or, for the receiver's own jobs, over the
 ' stand-in's pty (Recepteur below; the test host runs with LD_PRELOAD=libptyshim.so). A message box
 ' opened from within a dialog needs its own Avec_Dialogues (Mono's timers do not tick re-entrantly).
