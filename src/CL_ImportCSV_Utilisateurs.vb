@@ -216,7 +216,7 @@ Public Class CL_ImportCSV_Utilisateurs
                     ' These are the defaults for every row: checked, access level 3, password
                     ' "1234". A mapped column overrides them.
                     U.Checked = True
-                    U.SECURITE.Niveau_Acess = 3 'USER
+                    U.SECURITE.Niveau_Acess = CL_CLOUD.Acces.Participant 'USER
                     U.SECURITE.Mot_de_Passe = "1234"
 
                     Dim LI As New ListViewItem

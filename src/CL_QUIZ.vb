@@ -75,7 +75,7 @@ Public Class CL_QUIZ
 
     ReadOnly Property Est_Une_Question As Boolean
         Get
-            Return (Modele <> 3)
+            Return (Modele <> _CL_QUESTION.Modeles_de_question.Image)
         End Get
     End Property
 

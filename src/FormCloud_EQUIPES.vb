@@ -105,7 +105,7 @@ Public Class FormCloud_EQUIPES
                     Dim Is_Mine As Boolean = (Reg.Id_Auteur = CL_CLOUD.AUTEUR_ID)
                     Dim Item As ListViewItem = .Add("", IIf(Is_Mine, CL_CLOUD.Icones.Prive, CL_CLOUD.Icones.Equipes))
                     Item.Tag = IIf(Is_Mine, "1", "0")
-                    Item.StateImageIndex = 1
+                    Item.StateImageIndex = CL_CLOUD.Icones.Actif
                     Item.SubItems.Add(Reg.Id.ToString)
                     Item.SubItems.Add(Reg.Nom)
                     Item.SubItems.Add(IIf(Reg.Mode, "Oui", "Non"))

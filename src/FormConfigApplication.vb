@@ -99,7 +99,7 @@ Public Class FormConfigApplication
             If Not IsNumeric(NUM) Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
             ' Channel must be 1 to 127. For example, 76 sends "&0:76" to the receiver.
             If CDbl(NUM) < 1 Or CDbl(NUM) > 127 Or CDbl(NUM) <> Int(CDbl(NUM)) Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
-            _CL_PortSerie.serialPort.Write("&0:" & CInt(NUM).ToString())
+            _CL_PortSerie.serialPort.Write("&0:" & CInt(NUM))
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
 
@@ -168,7 +168,7 @@ Public Class FormConfigApplication
             If Not IsNumeric(NUM) Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
             ' Receiver ID must be 1 to 255. For example, 210 sends "&1:210".
             If CDbl(NUM) < 1 Or CDbl(NUM) > 255 Or CDbl(NUM) <> Int(CDbl(NUM)) Then MsgBox(TL, MsgBoxStyle.Exclamation, CL_Variables.Evvanex & " - " & CL_LANGUAGE.MSG(22738)) : Exit Sub
-            _CL_PortSerie.serialPort.Write("&1:" & CInt(NUM).ToString())
+            _CL_PortSerie.serialPort.Write("&1:" & CInt(NUM))
         Catch ex As Exception
             MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
 

@@ -57,7 +57,7 @@ Public Class FormConfigTel
             MsgBox("La valeur est en dehors de la plage autorisée. L'Id de la télécommande doit être compris entre 1 et 60.", vbExclamation, "EvvaNex - Id Télécommande")
         Else
             Try
-                _CL_PortSerie.serialPort.Write("&4:" & CInt(_Id).ToString())
+                _CL_PortSerie.serialPort.Write("&4:" & CInt(_Id))
             Catch ex As Exception
                 MsgBox("EvvaNex n'arrive pas à communiquer avec le récepteur USB." & vbLf & "Erreur : " & ex.Message, vbCritical, CL_Variables.Evvanex)
             End Try

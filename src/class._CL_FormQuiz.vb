@@ -283,7 +283,7 @@ Public Class _CL_FormQuiz
             If QU IsNot Nothing Then
                 ' Model 3 relabels the form and hides points, penalty, right-answer choices and
                 ' correction time.
-                Dim _m3 As Boolean = (QU.Modele = 3)
+                Dim _m3 As Boolean = (QU.Modele = _CL_QUESTION.Modeles_de_question.Image)
                 .Obj_Eti_Question_Titre.Text = CStr(IIf(_m3 = False, CL_LANGUAGE.MSG(20545), CL_LANGUAGE.MSG(20557))) & " :"
                 .Obj_Eti_Question_Slide.Text = CStr(IIf(_m3 = False, CL_LANGUAGE.MSG(20546), CL_LANGUAGE.MSG(20547))) & " :"
                 .Obj_Eti_Question_Point.Visible = _m3 = False
