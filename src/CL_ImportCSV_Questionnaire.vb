@@ -332,14 +332,14 @@ Public Class CL_ImportCSV_Questionnaire
                     ' The texts are saved before the theme clones replace Titre and Description,
                     ' then written back. Without this, the imported answer texts would be lost.
                     ' Images are not replaced.
-                    Dim temp1 As String = ques.Reponses(r).Titre.Texte
-                    Dim temp2 As String = ques.Reponses(r).Description.Texte
+                    Dim _Titre As String = ques.Reponses(r).Titre.Texte
+                    Dim _Description As String = ques.Reponses(r).Description.Texte
                     ' ques.Modele indexes the theme arrays. Traitement_Donnees keeps only M column
                     ' values within their range. Generer has no handler around this call.
                     ques.Reponses(r).Titre = CL_MOTEUR2D._VAR2_THEME_REPONSES_TITRE(ques.Modele).Clone 'Graphique
-                    ques.Reponses(r).Titre.Texte = temp1 'Texte
+                    ques.Reponses(r).Titre.Texte = _Titre 'Texte
                     ques.Reponses(r).Description = CL_MOTEUR2D._VAR2_THEME_REPONSES_DESCRIPTION(ques.Modele).Clone 'Graphique
-                    ques.Reponses(r).Description.Texte = temp2 'Texte
+                    ques.Reponses(r).Description.Texte = _Description 'Texte
                 Next
                 'Verifie si la categorie est deja presente, sinon la cree
                 Dim _categorie_id As String

@@ -885,7 +885,7 @@ Public Class CL_MOTEUR2D
     Private Property _c4s As SolidBrush = New SolidBrush(Color.FromArgb(128, 36, 34, 97))
 
     ''' <summary>
-    ''' Shared drawing surface of the chart functions. Brensenham and _Enregistrer_Point draw on it
+    ''' Shared drawing surface of the chart functions. Bresenham and _Enregistrer_Point draw on it
     ''' too, so it must point at the chart being built before they run.
     ''' </summary>
     Private _bmpGraphe As Bitmap = New Bitmap(600, 600)
@@ -1134,7 +1134,7 @@ Public Class CL_MOTEUR2D
                 ox As Integer = ctr.X + (d * Math.Cos(_r)),
                 oy As Integer = ctr.Y + (d * Math.Sin(_r))
             ' Records the item Positions; the polygons below need this pass first.
-            Brensenham(ctr.X, ctr.Y, ox, oy, P.Value)
+            Bresenham(ctr.X, ctr.Y, ox, oy, P.Value)
 
             Dim xx As Integer = 0, yy As Integer = 0
             Dim sz As SizeF = _grGraphe.MeasureString(P.Key.ToString, New Font("Arial", 12, FontStyle.Regular))
@@ -1176,7 +1176,7 @@ Public Class CL_MOTEUR2D
             Dim _r As Double = si * ind * Math.PI / 180,
                 ox As Integer = ctr.X + (d * Math.Cos(_r)),
                 oy As Integer = ctr.Y + (d * Math.Sin(_r))
-            Brensenham(ctr.X, ctr.Y, ox, oy, Nothing)
+            Bresenham(ctr.X, ctr.Y, ox, oy, Nothing)
             ind += 1
         Next
 
@@ -1187,7 +1187,7 @@ Public Class CL_MOTEUR2D
             Dim _r As Double = si * ind * Math.PI / 180,
                 ox As Integer = ctr.X + (d * Math.Cos(_r)),
                 oy As Integer = ctr.Y + (d * Math.Sin(_r))
-            Brensenham(ctr.X, ctr.Y, ox, oy, P.Value)
+            Bresenham(ctr.X, ctr.Y, ox, oy, P.Value)
             ind += 1
         Next
 
@@ -1282,9 +1282,9 @@ Public Class CL_MOTEUR2D
                 Dim _r As Double = si * ind * Math.PI / 180,
                 ox As Integer = ctr.X + (d * Math.Cos(_r)),
                 oy As Integer = ctr.Y + (d * Math.Sin(_r))
-                ' This first pass draws the axes and, through Brensenham, records the Position of
+                ' This first pass draws the axes and, through Bresenham, records the Position of
                 ' every item. The polygon passes below rely on it having run first.
-                Brensenham(ctr.X, ctr.Y, ox, oy, P.Value)
+                Bresenham(ctr.X, ctr.Y, ox, oy, P.Value)
 
                 ' Labels are anchored 20 px beyond the axis end. They are then moved left by their
                 ' width on the left half and up by their height on the upper half, which keeps
@@ -1398,7 +1398,7 @@ Public Class CL_MOTEUR2D
 
         ' Cercle
         ind = 0
-        ' Brensenham runs again on the same data to redraw the axis pixels and the limit dots
+        ' Bresenham runs again on the same data to redraw the axis pixels and the limit dots
         ' above the fills. The recorded positions come out the same as in the first pass.
         For Each P As KeyValuePair(Of String, List(Of _CL_DONNEES_GRAPHIQUE)) In liste_categories
 
@@ -1406,7 +1406,7 @@ Public Class CL_MOTEUR2D
                 ox As Integer = ctr.X + (d * Math.Cos(_r)),
                 oy As Integer = ctr.Y + (d * Math.Sin(_r))
 
-            Brensenham(ctr.X, ctr.Y, ox, oy, P.Value)
+            Bresenham(ctr.X, ctr.Y, ox, oy, P.Value)
 
             ind += 1
         Next
@@ -1452,7 +1452,7 @@ Public Class CL_MOTEUR2D
     ''' each item's Note / Sur fraction along the line and stores it in the item's Position. The
     ''' chart polygons are built from those points later. With Nothing, only a plain line is drawn.
     ''' </summary>
-    Private Sub Brensenham(xa As Integer, ya As Integer, xb As Integer, yb As Integer, ByRef _Data As List(Of _CL_DONNEES_GRAPHIQUE))
+    Private Sub Bresenham(xa As Integer, ya As Integer, xb As Integer, yb As Integer, ByRef _Data As List(Of _CL_DONNEES_GRAPHIQUE))
         Dim dx As Integer = xb - xa
         Dim dy As Integer = yb - ya
         Dim sx As Integer = 0
@@ -1561,7 +1561,7 @@ Public Class CL_MOTEUR2D
     End Sub
 
     ''' <summary>
-    ''' One value on a chart axis: Note out of Sur, plus the Position that Brensenham finds for it.
+    ''' One value on a chart axis: Note out of Sur, plus the Position that Bresenham finds for it.
     ''' Etat items get a dot; Participant items are only located.
     ''' </summary>
     Public Class _CL_DONNEES_GRAPHIQUE
@@ -2208,8 +2208,8 @@ Public Class CL_MOTEUR2D
                       New Pen(Brushes.White, 3),
                       New SolidBrush(Color.FromArgb(255, 178, 131, 19)))
 
-            Dim nbQuestions As Integer = _Numero_Question(CL_Questionnaire.QuestionCourante)
-            Dim str As String = nbQuestions.ToString
+            Dim _Numero As Integer = _Numero_Question(CL_Questionnaire.QuestionCourante)
+            Dim str As String = _Numero.ToString
 
             fo = New Font(_FONTC, 150, FontStyle.Bold)
             FCT_STRING_S(str,
@@ -2635,12 +2635,11 @@ Public Class CL_MOTEUR2D
             Dim _Tr As Double = (_L * (TIMER() - MOTEUR.Vars_Temps_Timer))
             If _Tr > VAR_IMG_TEMPS.Width Then _Tr = VAR_IMG_TEMPS.Width
 
-            Dim bmpx As Bitmap = _IMG_theme
-            GR.DrawImage(bmpx, New Rectangle(_Pts.X + Interface_Bandeau.X + 4, _Pts.Y + Interface_Bandeau.Y + 4, _Tr, VAR_IMG_TEMPS.Height), VAR_IMG_TEMPS, GraphicsUnit.Pixel)
+            GR.DrawImage(_IMG_theme, New Rectangle(_Pts.X + Interface_Bandeau.X + 4, _Pts.Y + Interface_Bandeau.Y + 4, _Tr, VAR_IMG_TEMPS.Height), VAR_IMG_TEMPS, GraphicsUnit.Pixel)
             ' A red marker shows the minimum time, drawn only when it falls inside the bar.
             If CL_SEANCE.PROFILS._PROFIL.Temps_Minimum_Si_Tout_Le_Monde_A_Voté < MOTEUR._TEMPS_MAX Then
-                Dim TMP As Integer = CInt(_L * CL_SEANCE.PROFILS._PROFIL.Temps_Minimum_Si_Tout_Le_Monde_A_Voté)
-                GR.FillRectangle(New SolidBrush(Color.FromArgb(60, Color.Red)), New Rectangle(_Pts.X + Interface_Bandeau.X + TMP, _Pts.Y + Interface_Bandeau.Y + 3, 4, VAR_IMG_TEMPS.Height + 1))
+                Dim _xMinimum As Integer = CInt(_L * CL_SEANCE.PROFILS._PROFIL.Temps_Minimum_Si_Tout_Le_Monde_A_Voté)
+                GR.FillRectangle(New SolidBrush(Color.FromArgb(60, Color.Red)), New Rectangle(_Pts.X + Interface_Bandeau.X + _xMinimum, _Pts.Y + Interface_Bandeau.Y + 3, 4, VAR_IMG_TEMPS.Height + 1))
             End If
 
             GR.DrawImage(_IMG_image_temps_cadre, _Pts.X, _Pts.Y - 5, _IMG_image_temps_cadre.Width, _IMG_image_temps_cadre.Height)

@@ -234,9 +234,9 @@ Public Class CL_Questionnaire
         Liste_Questionnaires_Recents.Add(Questionnaire_Chemin & Questionnaire_NomFichier)
         MOTEUR.Liste_Recents_Update()
 
-        Dim _QUESTINNAIRE_SAVE As String = Replace(LCase(Questionnaire_Chemin & Questionnaire_NomFichier), _EXTENSION, _EXTENSION & ".old")
-        If File.Exists(_QUESTINNAIRE_SAVE) Then File.Delete(_QUESTINNAIRE_SAVE)
-        If File.Exists(Questionnaire_Chemin & Questionnaire_NomFichier) Then Rename(Questionnaire_Chemin & Questionnaire_NomFichier, _QUESTINNAIRE_SAVE)
+        Dim _Fichier_Old As String = Replace(LCase(Questionnaire_Chemin & Questionnaire_NomFichier), _EXTENSION, _EXTENSION & ".old")
+        If File.Exists(_Fichier_Old) Then File.Delete(_Fichier_Old)
+        If File.Exists(Questionnaire_Chemin & Questionnaire_NomFichier) Then Rename(Questionnaire_Chemin & Questionnaire_NomFichier, _Fichier_Old)
 
         Enregistrer_Fichier(Questionnaire_Chemin & Questionnaire_NomFichier, True, _Chemin_Source)
     End Sub

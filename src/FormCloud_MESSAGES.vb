@@ -129,8 +129,8 @@ Public Class FormCloud_MESSAGES
         FORM.Obj_Messages_Liste_Groupes.Items.Clear()
 
         ' Boucle sur chacun des groupes
-        For Each mbr In CL_CLOUD_SQL.SELECT_Liste_Groupes(CL_CLOUD_SQL.ENUM_SELECT_Liste_Groupe.Aucun, -1)
-            FORM.Obj_Messages_Liste_Groupes.Items.Add(mbr.Id & " - " & mbr.Nom)
+        For Each _Groupe In CL_CLOUD_SQL.SELECT_Liste_Groupes(CL_CLOUD_SQL.ENUM_SELECT_Liste_Groupe.Aucun, -1)
+            FORM.Obj_Messages_Liste_Groupes.Items.Add(_Groupe.Id & " - " & _Groupe.Nom)
         Next
 
         FORM.Obj_Messages_Liste_Groupes.Items.Insert(0, "** " & CL_LANGUAGE.MSG(22749) & " **")

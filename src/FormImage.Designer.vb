@@ -39,11 +39,11 @@ Partial Class FormImage
         Me.OBj_Separation_Aide = New System.Windows.Forms.ToolStripSeparator()
         Me.Obj_Bt_Aide = New System.Windows.Forms.ToolStripButton()
         Me.Obj_Titre = New System.Windows.Forms.Label()
-        Me.test = New System.Windows.Forms.PictureBox()
+        Me.Obj_Apercu = New System.Windows.Forms.PictureBox()
         Me.Obj_Cadre.SuspendLayout()
         CType(Me.Obj_Image, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ToolStrip1.SuspendLayout()
-        CType(Me.test, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Obj_Apercu, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Obj_Cadre
@@ -204,20 +204,20 @@ Partial Class FormImage
         Me.Obj_Titre.TabIndex = 13
         Me.Obj_Titre.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'test
+        'Obj_Apercu
         '
-        Me.test.Location = New System.Drawing.Point(552, 80)
-        Me.test.Name = "test"
-        Me.test.Size = New System.Drawing.Size(831, 448)
-        Me.test.TabIndex = 15
-        Me.test.TabStop = False
+        Me.Obj_Apercu.Location = New System.Drawing.Point(552, 80)
+        Me.Obj_Apercu.Name = "Obj_Apercu"
+        Me.Obj_Apercu.Size = New System.Drawing.Size(831, 448)
+        Me.Obj_Apercu.TabIndex = 15
+        Me.Obj_Apercu.TabStop = False
         '
         'FormImage
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1392, 537)
-        Me.Controls.Add(Me.test)
+        Me.Controls.Add(Me.Obj_Apercu)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.Obj_Titre)
         Me.Controls.Add(Me.Obj_Cadre)
@@ -230,7 +230,7 @@ Partial Class FormImage
         CType(Me.Obj_Image, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ToolStrip1.ResumeLayout(False)
         Me.ToolStrip1.PerformLayout()
-        CType(Me.test, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Obj_Apercu, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -251,5 +251,5 @@ Partial Class FormImage
     Friend WithEvents Obj_Titre As System.Windows.Forms.Label
     Friend WithEvents OBj_Separation_Aide As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents Obj_Bt_Aide As System.Windows.Forms.ToolStripButton
-    Friend WithEvents test As System.Windows.Forms.PictureBox
+    Friend WithEvents Obj_Apercu As System.Windows.Forms.PictureBox
 End Class

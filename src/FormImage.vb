@@ -78,19 +78,19 @@ Partial Public Class FormImage
         Obj_Image.Image = BMP.Clone
         If ancienneImage IsNot Nothing Then ancienneImage.Dispose()
 
-        Dim BMP2 As Bitmap = New Bitmap(dimensionImageVoulue.Width, dimensionImageVoulue.Height)
-        Dim gr2 As Graphics = Graphics.FromImage(BMP2)
+        Dim BMP_Apercu As Bitmap = New Bitmap(dimensionImageVoulue.Width, dimensionImageVoulue.Height)
+        Dim GR_Apercu As Graphics = Graphics.FromImage(BMP_Apercu)
 
-        gr2.Clear(Color.Black)
+        GR_Apercu.Clear(Color.Black)
         ' The cropped source area is stretched to the wanted size. Any part outside the source
         ' stays black from the Clear.
-        gr2.DrawImage(BMP_SRC, New Rectangle(0, 0, BMP2.Width, BMP2.Height), New Rectangle(zoneSelection.X, zoneSelection.Y, zoneSelection.Width * zoom, zoneSelection.Height * zoom), GraphicsUnit.Pixel)
+        GR_Apercu.DrawImage(BMP_SRC, New Rectangle(0, 0, BMP_Apercu.Width, BMP_Apercu.Height), New Rectangle(zoneSelection.X, zoneSelection.Y, zoneSelection.Width * zoom, zoneSelection.Height * zoom), GraphicsUnit.Pixel)
 
-        Dim anciennePreview As Image = test.Image
-        test.Image = BMP2.Clone
+        Dim anciennePreview As Image = Obj_Apercu.Image
+        Obj_Apercu.Image = BMP_Apercu.Clone
         If anciennePreview IsNot Nothing Then anciennePreview.Dispose()
-        gr2.Dispose()
-        BMP2.Dispose()
+        GR_Apercu.Dispose()
+        BMP_Apercu.Dispose()
 
         GC.Collect()
 

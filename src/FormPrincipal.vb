@@ -195,40 +195,40 @@ Partial Public Class FormPrincipal
     ''' </summary>
     Private Sub _AFFICHER_SETTINGS()
 
-        Dim xx As String = ""
-        Dim yy As String = ""
+        Dim Chemin_Lu As String = ""
+        Dim Cle As String = ""
 
-        yy = "CHEMIN_Dernier_Seance"
-        xx = CL_INI.LIRE("DOSSIERS_RECENTS", yy)
-        If (Seance_Chemin & Seance_NomFichier <> xx) Then
-            CL_INI.ECRIRE("DOSSIERS_RECENTS", yy, Seance_Chemin & Seance_NomFichier)
+        Cle = "CHEMIN_Dernier_Seance"
+        Chemin_Lu = CL_INI.LIRE("DOSSIERS_RECENTS", Cle)
+        If (Seance_Chemin & Seance_NomFichier <> Chemin_Lu) Then
+            CL_INI.ECRIRE("DOSSIERS_RECENTS", Cle, Seance_Chemin & Seance_NomFichier)
         End If
 
-        yy = "CHEMIN_Dernier_Questionnaire"
-        xx = CL_INI.LIRE("DOSSIERS_RECENTS", yy)
-        If (Questionnaire_Chemin & Questionnaire_NomFichier <> xx) Then
-            CL_INI.ECRIRE("DOSSIERS_RECENTS", yy, Questionnaire_Chemin & Questionnaire_NomFichier)
+        Cle = "CHEMIN_Dernier_Questionnaire"
+        Chemin_Lu = CL_INI.LIRE("DOSSIERS_RECENTS", Cle)
+        If (Questionnaire_Chemin & Questionnaire_NomFichier <> Chemin_Lu) Then
+            CL_INI.ECRIRE("DOSSIERS_RECENTS", Cle, Questionnaire_Chemin & Questionnaire_NomFichier)
         End If
         ' The label keeps only the text before the first dot. For example, "quiz.v2.xml" shows
         ' "quiz", followed by the question count in brackets.
         Obj_Eti_Questionnaire.Text = Split(Questionnaire_NomFichier, ".").First & " (" & CL_Questionnaire.Liste_Questions.Count & ")"
-        Obj_Eti_Questionnaire.ToolTipText = CL_INI.LIRE("DOSSIERS_RECENTS", yy)
+        Obj_Eti_Questionnaire.ToolTipText = CL_INI.LIRE("DOSSIERS_RECENTS", Cle)
 
-        yy = "CHEMIN_Dernier_Groupe"
-        xx = CL_INI.LIRE("DOSSIERS_RECENTS", yy)
-        If (Groupe_Chemin & Groupe_NomFichier <> xx) Then
-            CL_INI.ECRIRE("DOSSIERS_RECENTS", yy, Groupe_Chemin & Groupe_NomFichier)
+        Cle = "CHEMIN_Dernier_Groupe"
+        Chemin_Lu = CL_INI.LIRE("DOSSIERS_RECENTS", Cle)
+        If (Groupe_Chemin & Groupe_NomFichier <> Chemin_Lu) Then
+            CL_INI.ECRIRE("DOSSIERS_RECENTS", Cle, Groupe_Chemin & Groupe_NomFichier)
         End If
         Obj_Eti_Groupe.Text = Split(Groupe_NomFichier, ".").First & " (" & CL_Groupe.Nombre_Participants_Enregistrés & ")"
-        Obj_Eti_Groupe.ToolTipText = CL_INI.LIRE("DOSSIERS_RECENTS", yy)
+        Obj_Eti_Groupe.ToolTipText = CL_INI.LIRE("DOSSIERS_RECENTS", Cle)
 
-        yy = "CHEMIN_Dernier_Profil"
-        xx = CL_INI.LIRE("DOSSIERS_RECENTS", yy)
-        If (Profil_Chemin & Profil_NomFichier <> xx) Then
-            CL_INI.ECRIRE("DOSSIERS_RECENTS", yy, Profil_Chemin & Profil_NomFichier)
+        Cle = "CHEMIN_Dernier_Profil"
+        Chemin_Lu = CL_INI.LIRE("DOSSIERS_RECENTS", Cle)
+        If (Profil_Chemin & Profil_NomFichier <> Chemin_Lu) Then
+            CL_INI.ECRIRE("DOSSIERS_RECENTS", Cle, Profil_Chemin & Profil_NomFichier)
         End If
         Obj_Eti_Profil.Text = Split(Profil_NomFichier, ".").First
-        Obj_Eti_Profil.ToolTipText = CL_INI.LIRE("DOSSIERS_RECENTS", yy)
+        Obj_Eti_Profil.ToolTipText = CL_INI.LIRE("DOSSIERS_RECENTS", Cle)
 
         Obj_Eti_Animateur2.Text = CL_SEANCE.Animateur
 

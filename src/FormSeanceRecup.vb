@@ -329,11 +329,11 @@ Public Class FormSeanceRecup
                             ElseIf Ligne.Contains("## MELANGE =") Then
                                 ' The answers as they were shuffled in the séance; a log without
                                 ' this line replays the questionnaire's own order.
-                                For Each _M As String() In Split(Trim(Split(Ligne, "=").Last), ", ").Select(Function(x) Split(x, ":"))
-                                    Dim _Question As CL_QUIZ = CL_Questionnaire.Trouver_Question_A_Partir_TagCode(_M(0))
+                                For Each _Champs As String() In Split(Trim(Split(Ligne, "=").Last), ", ").Select(Function(x) Split(x, ":"))
+                                    Dim _Question As CL_QUIZ = CL_Questionnaire.Trouver_Question_A_Partir_TagCode(_Champs(0))
                                     If _Question IsNot Nothing Then
-                                        _Question.OrdreReponses = _M(1).Select(Function(c) CInt(CStr(c))).ToArray
-                                        _Question.OrdreBonneReponse = _M(2)
+                                        _Question.OrdreReponses = _Champs(1).Select(Function(c) CInt(CStr(c))).ToArray
+                                        _Question.OrdreBonneReponse = _Champs(2)
                                     End If
                                 Next
                             ElseIf Ligne.Contains("####### QUESTION ") Then

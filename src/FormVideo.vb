@@ -2,8 +2,8 @@ Public Class FormVideo
     Private finVideo As Integer = -1 'fin de la vidéo
     Private url As String = ""
 
-    Private S As Integer = 0 'Heure debut de la vidéo
-    Private Ee As Integer = 0 'heure de fin de la vidéo
+    Private Debut As Integer = 0 'Heure debut de la vidéo
+    Private Fin As Integer = 0 'heure de fin de la vidéo
 
     Public Sub New(media As CL_MEDIA, Optional fullscreen As Boolean = False)
 
@@ -15,15 +15,15 @@ Public Class FormVideo
             WindowState = FormWindowState.Maximized
 
             url = media.Fichier
-            S = media.Debut
-            Ee = media.Fin
+            Debut = media.Debut
+            Fin = media.Fin
 
-            If S > 0 Or Ee > 0 Then url &= "\?"
-            If S > 0 Then
-                url &= "start=" & S
-                If Ee > 0 Then url &= "&"
+            If Debut > 0 Or Fin > 0 Then url &= "\?"
+            If Debut > 0 Then
+                url &= "start=" & Debut
+                If Fin > 0 Then url &= "&"
             End If
-            If Ee > 0 Then url &= "end=" & Ee
+            If Fin > 0 Then url &= "end=" & Fin
 
             ' The file path is Questionnaire_Chemin followed directly by Fichier, with no
             ' separator added between them.
@@ -36,9 +36,9 @@ Public Class FormVideo
             Obj_Video.URL = CL_Variables.Questionnaire_Chemin & media.Fichier
             Obj_Video.uiMode = "mini"
             Obj_Video.stretchToFit = True
-            ' The start position is only set when S > 0. Otherwise playback begins at zero.
-            If S > 0 Then Obj_Video.Ctlcontrols.currentPosition = S
-            If Ee > 0 Then finVideo = Ee
+            ' The start position is only set when Debut > 0. Otherwise playback begins at zero.
+            If Debut > 0 Then Obj_Video.Ctlcontrols.currentPosition = Debut
+            If Fin > 0 Then finVideo = Fin
 
 
         Catch ex As Exception
@@ -78,12 +78,12 @@ Public Class FormVideo
     End Sub
 
     Private Sub RecommencerToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles RecommencerToolStripMenuItem1.Click
-        ' Restart seeks back to S and re-arms the end limit. An Ee of zero or less leaves no
+        ' Restart seeks back to Debut and re-arms the end limit. A Fin of zero or less leaves no
         ' limit.
-        Obj_Video.Ctlcontrols.currentPosition = S
+        Obj_Video.Ctlcontrols.currentPosition = Debut
         finVideo = -1
-        If Ee > 0 Then
-            finVideo = Ee
+        If Fin > 0 Then
+            finVideo = Fin
         End If
         Obj_Video.Ctlcontrols.play()
 

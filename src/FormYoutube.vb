@@ -1,8 +1,8 @@
 Public Class FormYoutube
 
     Private url As String = ""
-    Private S As Integer = 0  'Heure debut de la vidéo
-    Private Ee As Integer = 0  'heure de fin de la vidéo
+    Private Debut As Integer = 0  'Heure debut de la vidéo
+    Private Fin As Integer = 0  'heure de fin de la vidéo
 
 
     Public Sub New(media As CL_MEDIA, Optional fullscreen As Boolean = False)
@@ -15,17 +15,17 @@ Public Class FormYoutube
             WindowState = FormWindowState.Maximized
 
             url = media.Fichier
-            S = media.Debut
-            Ee = media.Fin
+            Debut = media.Debut
+            Fin = media.Fin
 
             ' For example, Fichier "abc" with Debut 30 and Fin 90 gives "abc\?start=30&end=90".
             ' Debut alone gives "abc\?start=30".
-            If S > 0 Or Ee > 0 Then url &= "\?"
-            If S > 0 Then
-                url &= "start=" & S
-                If Ee > 0 Then url &= "&"
+            If Debut > 0 Or Fin > 0 Then url &= "\?"
+            If Debut > 0 Then
+                url &= "start=" & Debut
+                If Fin > 0 Then url &= "&"
             End If
-            If Ee > 0 Then url &= "end=" & Ee
+            If Fin > 0 Then url &= "end=" & Fin
 
             Jouer()
         Catch ex As Exception

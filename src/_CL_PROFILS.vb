@@ -129,17 +129,17 @@ Public Class _CL_PROFILS
         End If
         '
         '
-        Dim _QUESTINNAIRE_SAVE As String
+        Dim _Fichier_Old As String
         '
-        _QUESTINNAIRE_SAVE = Replace(Profil_Chemin + Profil_NomFichier, MSG(6402), MSG(6402) + ".old", Compare:=CompareMethod.Text)
+        _Fichier_Old = Replace(Profil_Chemin + Profil_NomFichier, MSG(6402), MSG(6402) + ".old", Compare:=CompareMethod.Text)
         ' Only one backup is kept, so an older ".old" file is deleted first.
-        If File.Exists(_QUESTINNAIRE_SAVE) = True Then
-            File.Delete(_QUESTINNAIRE_SAVE)
+        If File.Exists(_Fichier_Old) = True Then
+            File.Delete(_Fichier_Old)
         End If
         '
         If File.Exists(Profil_Chemin + Profil_NomFichier) = True Then
             ' The existing file becomes the backup before the new content is written.
-            Rename(Profil_Chemin + Profil_NomFichier, _QUESTINNAIRE_SAVE)
+            Rename(Profil_Chemin + Profil_NomFichier, _Fichier_Old)
         End If
         '
         _Enregistrer_Fichier(Profil_Chemin + Profil_NomFichier, True)

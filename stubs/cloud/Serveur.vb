@@ -134,7 +134,7 @@ Module Serveur
     End Sub
 
     Sub Definir()
-        Const P13 = "id id_compte pseudo nom email mot_de_passe niveau_acces date_creation date_dernier_acces date_abonnement date_expiration actif @commentaire"
+        Const PCOLS = "id id_compte pseudo nom email mot_de_passe niveau_acces date_creation date_dernier_acces date_abonnement date_expiration actif @commentaire"
         Const GCOLS = "id id_compte nom description id_auteur date_creation actif date_inactif #u @id_auteur.nom publique #q tag #e highscore"
         Const QCOLS = "id titre rubrique id_auteur difficulte date_creation actif date_inactif @nb_questions @nb_inscrits publique une stockage @id_auteur.nom tag #e"
         Const RCOLS = "id titre description categorie type_media taille date_creation date_expiration actif @id_auteur.nom id_auteur #e"
@@ -154,8 +154,8 @@ Module Serveur
             Dim cles = p.Substring(p.IndexOf(" ") + 1)
             Def("stats/stats_" & Split(p)(0) & "_v2020", cles, Function() "<html><body><h1>Statistiques</h1><p>" & String.Join(", ", Split(cles).Select(Function(k) k & "=" & Arg(k))) & "</p></body></html>")
         Next
-        Def("u/show_participants_du_questionnaire_v2020", "q", Function() Liste(De("participants", Function(r) Lies("q", Arg("q"), "g").Any(Function(g) Lie("g", g, "u", S(r, "id")))), P13 & " @groupes @nb_reset"))
-        Def("u/show_participants_du_groupe_v2020", "g", Function() Liste(De("participants", Function(r) Lie("g", Arg("g"), "u", S(r, "id"))), P13))
+        Def("u/show_participants_du_questionnaire_v2020", "q", Function() Liste(De("participants", Function(r) Lies("q", Arg("q"), "g").Any(Function(g) Lie("g", g, "u", S(r, "id")))), PCOLS & " @groupes @nb_reset"))
+        Def("u/show_participants_du_groupe_v2020", "g", Function() Liste(De("participants", Function(r) Lie("g", Arg("g"), "u", S(r, "id"))), PCOLS))
         ' groups
         Def("g/show_groupes_v2020", "c a id op", Function() Liste(De("groupes", Function(r) Filtre(r, "qr", Val(Arg("op")), Arg("id"))), GCOLS))
         Def("g/insert_groupe_v2020", "c a t d o1 o2 o3 tag", Function() S(Poser("groupes", "c=id_compte a=id_auteur t=nom d=description o1=actif o2=publique o3=highscore tag=tag"), "id"))
