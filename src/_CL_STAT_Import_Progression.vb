@@ -140,7 +140,7 @@ Public Class _CL_STAT_Import_Progression
                                 ' participant; rows that come before any participant are dropped.
                                 If LISTE._liste_resultats_individuel.Count > 0 Then
                                     With LISTE._liste_resultats_individuel(LISTE._liste_resultats_individuel.Count - 1)
-                                        .ListeCategories.Add(Trim(Replace(DATA(0), "[++]", "")), New _CL_STAT_INDIVIDUEL._CL_STAT_INDIVIDUEL_STR._CL_STAT_INDIVIDUEL_CATEGORIE With {.Description = Trim(DATA(1)), .Etat = Trim(DATA(1)), .Taux = DATA(2)})
+                                        .ListeCategories.Add(Trim(Replace(DATA(0), "[++]", "")), New _CL_STAT_INDIVIDUEL._CL_STAT_INDIVIDUEL_STR._CL_STAT_INDIVIDUEL_CATEGORIE With {.Description = Trim(DATA(1)), .Etat = Trim(DATA(2)), .Taux = DATA(3)})
 
                                     End With
                                 End If
