@@ -123,16 +123,16 @@ Public Class CL_MOTEUR
 
         'Récupère les infos de la dernière séance
         CL_Variables.Seance_NomFichier = Split(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Seance"), "\").Last
-        CL_Variables.Seance_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Seance"), Len(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Seance")) - Len(CL_Variables.Seance_NomFichier))
+        CL_Variables.Seance_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Seance"), InStrRev(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Seance"), "\"))
 
         CL_Variables.Questionnaire_NomFichier = Split(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire"), "\").Last
-        CL_Variables.Questionnaire_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire"), Len(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire")) - Len(CL_Variables.Questionnaire_NomFichier))
+        CL_Variables.Questionnaire_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire"), InStrRev(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Questionnaire"), "\"))
 
         CL_Variables.Groupe_NomFichier = Split(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe"), "\").Last
-        CL_Variables.Groupe_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe"), Len(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe")) - Len(CL_Variables.Groupe_NomFichier))
+        CL_Variables.Groupe_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe"), InStrRev(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Groupe"), "\"))
 
         CL_Variables.Profil_NomFichier = Split(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Profil"), "\").Last
-        CL_Variables.Profil_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Profil"), Len(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Profil")) - Len(CL_Variables.Profil_NomFichier))
+        CL_Variables.Profil_Chemin = Left(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Profil"), InStrRev(CL_INI.LIRE("DOSSIERS_RECENTS", "CHEMIN_Dernier_Profil"), "\"))
 
         '------------------------------------
 
