@@ -612,7 +612,8 @@ DoReset:
         '-- Test si on avance ---------------------------------------------------
 
         If LISTE_FICHIERS_EXPORTS.Count = 0 Or echecIMG = True Then
-
+            FormCloud_Progression.Obj_Bt_Terminer.Enabled = True
+            CLOUD_CAPTURE = False
             Exit Sub
 
         End If

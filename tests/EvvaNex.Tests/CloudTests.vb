@@ -177,6 +177,13 @@ Public Class CloudTests
         Questionnaire(10)
         CL_Questionnaire.Liste_Questions(4).BonneReponse = ""
         Assert.Single(Messages(Sub() F.MENU_CLOUD_ENVOYER_QUESTIONNAIRE.PerformClick()), Function(m) m.StartsWith("Attention votre questionnaire comporte au moins une question sans bonne réponse."))
+        ' Image slides only: nothing to export, so the transfer stops, its window can be closed and the capture ends.
+        Questionnaire(10)
+        CL_Questionnaire.Liste_Questions.ForEach(Sub(x) x.Modele = _CL_QUESTION.Modeles_de_question.Image)
+        Messages(Sub() F.MENU_CLOUD_ENVOYER_QUESTIONNAIRE.PerformClick(), repondre:=Function(p) TypeOf p Is FormCloud_Progression)
+        Dim fp = Application.OpenForms.OfType(Of FormCloud_Progression).Single()
+        Assert.True(fp.Obj_Bt_Terminer.Enabled And Not CL_CLOUD.CLOUD_CAPTURE)
+        fp.Close()
         Assert.Equal(n, Nuage.Lignes("questionnaires").Count)
     End Sub
 
