@@ -661,26 +661,6 @@ DoReset:
 
         Try
 
-            'Calcul taille transfert
-            Dim tailleTransfert As Long = 0
-
-            Try
-                For Each paires As KeyValuePair(Of String, String) In LISTE_FICHIERS_EXPORTS
-                    If File.Exists(paires.Value) Then
-                        tailleTransfert += FileLen(paires.Value)
-                    End If
-                Next
-            Catch any As Exception
-                MsgBox(CL_LANGUAGE.MSG(22074) & any.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
-                CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] [ 0 ]- " & any.Message, "")
-            End Try
-
-            '------------------------------------------------------------------------
-
-            FormCloud_Progression.Ajouter_Etape("SQL QUESTIONNAIRE", FormCloud_Progression.ETAT_ICONE.Rien, "Inscription du questionnaire sur le serveur.", "En attente d'un numéro ...", "En Cours")
-
-            id_questionnaire = CL_CLOUD_SQL.INSERT_Questionnaire(MOTEUR.SEANCE.QUESTIONNAIRE.Titre.Texte, AUTEUR_ID, MOTEUR.SEANCE.QUESTIONNAIRE.Niveau, tailleTransfert, "", MOTEUR.SEANCE.QUESTIONNAIRE.Media.idSql(), MOTEUR.SEANCE.QUESTIONNAIRE.Media.MediaStructure())
-
             ' Lecture media du questionnaire si audio ou video
             With MOTEUR.SEANCE.QUESTIONNAIRE.Media
                 If Trim(.Fichier) <> "" Then
@@ -693,6 +673,29 @@ DoReset:
                     End If
                 End If
             End With
+
+            'Calcul taille transfert
+            Dim tailleTransfert As Long = 0
+
+            Try
+                For Each paires As KeyValuePair(Of String, String) In LISTE_FICHIERS_EXPORTS
+                    ' A media file named without its folder lies in the questionnaire's folder, as the upload finds it.
+                    Dim fichierChemin As String = paires.Value
+                    If (Not File.Exists(fichierChemin)) Then fichierChemin = CL_Variables.Questionnaire_Chemin & fichierChemin
+                    If File.Exists(fichierChemin) Then
+                        tailleTransfert += FileLen(fichierChemin)
+                    End If
+                Next
+            Catch any As Exception
+                MsgBox(CL_LANGUAGE.MSG(22074) & any.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
+                CL_Outils.LOGS_ADD("[ ERREUR ] [ " & New System.Diagnostics.StackFrame().GetMethod().Name & " ] [ 0 ]- " & any.Message, "")
+            End Try
+
+            '------------------------------------------------------------------------
+
+            FormCloud_Progression.Ajouter_Etape("SQL QUESTIONNAIRE", FormCloud_Progression.ETAT_ICONE.Rien, "Inscription du questionnaire sur le serveur.", "En attente d'un numéro ...", "En Cours")
+
+            id_questionnaire = CL_CLOUD_SQL.INSERT_Questionnaire(MOTEUR.SEANCE.QUESTIONNAIRE.Titre.Texte, AUTEUR_ID, MOTEUR.SEANCE.QUESTIONNAIRE.Niveau, tailleTransfert, "", MOTEUR.SEANCE.QUESTIONNAIRE.Media.idSql(), MOTEUR.SEANCE.QUESTIONNAIRE.Media.MediaStructure())
 
             FormCloud_Progression.Mettre_A_Jour_Etape("SQL QUESTIONNAIRE", IIf(id_questionnaire > 0, FormCloud_Progression.ETAT_ICONE.Ok, FormCloud_Progression.ETAT_ICONE.Probleme), "Questionnaire # " & id_questionnaire, IIf(id_questionnaire > 0, "Terminé", "Erreur"))
 

@@ -151,6 +151,10 @@ Public Class CloudTests
     Public Sub Envoi_Questionnaire_Tables_Dossier_FTP_Et_Etapes()
         Assert.True(Nuage.Connecter())
         Questionnaire(10)
+        ' The questionnaire's sound, named in its folder, goes with it and counts in the registered size.
+        Dim dossier = Path.Combine(Nuage.Dossier, "quiz")
+        Directory.CreateDirectory(dossier) : File.WriteAllBytes(Path.Combine(dossier, "intro.wav"), New Byte(199999) {})
+        CL_Variables.Questionnaire_Chemin = dossier : Programme.MOTEUR.SEANCE.QUESTIONNAIRE.Media.Fichier = "intro.wav"
         Dim vus = Messages(Sub() F.MENU_CLOUD_ENVOYER_QUESTIONNAIRE.PerformClick(), repondre:=Function(p) TypeOf p Is FormCloud_Progression)
         Assert.Equal({CL_LANGUAGE.MSG(22075)}, vus)
         Dim q = Nuage.Lignes("questionnaires").Last()
@@ -162,7 +166,9 @@ Public Class CloudTests
         Dim ftp = Path.Combine(Nuage.Dossier, "ftp", "quizftp-DEMO@ftp.cluster006.ovh.net", CL_CLOUD.FTP_CLOUD_AUTEUR, CL_Outils.CSTRMD5(id & "questionnaire-<salt>") & "_" & id)
         Dim k = CL_CLOUD.LISTE_FICHIERS_EXPORTS.Count
         Assert.True(k >= 10)
-        Assert.Equal(CL_CLOUD.LISTE_FICHIERS_EXPORTS.Values.Select(Function(v) Path.GetFileName(v)).OrderBy(Function(x) x), Directory.GetFiles(ftp).Select(Function(v) Path.GetFileName(v)).OrderBy(Function(x) x))
+        Assert.Equal(CL_CLOUD.LISTE_FICHIERS_EXPORTS.Select(Function(v) If(v.Key = "AUDIO.wav", v.Key, Path.GetFileName(v.Value))).OrderBy(Function(x) x), Directory.GetFiles(ftp).Select(Function(v) Path.GetFileName(v)).OrderBy(Function(x) x))
+        Dim taille = CL_CLOUD.LISTE_FICHIERS_EXPORTS.Values.Sum(Function(v) New FileInfo(If(File.Exists(v), v, Path.Combine(dossier, v))).Length)
+        Assert.Equal(CStr(CInt(taille / 1000)), q.Element("stockage").Value)
         Dim fp = Application.OpenForms.OfType(Of FormCloud_Progression).Single()
         Assert.Equal({"Questionnaire # " & id & " Terminé", "1 sur 1 Terminé", "10 sur 10 Terminé", k & " sur " & k & " Terminé"}, fp.Obj_Liste_Etapes.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text & " " & i.SubItems(3).Text))
         fp.Close()
