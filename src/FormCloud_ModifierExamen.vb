@@ -164,6 +164,10 @@ Public Class FormCloud_ModifierExamen
             Me.Obj_Erreur.SetError(Me.Obj_Text_XP, ERR_Point)
         End If
 
+        ' Plage horaire : marquée par le calcul de la durée.
+        Me.Calcul_Disponibilité_Examen(Nothing, Nothing)
+        If Me.Obj_Erreur.GetError(Me.Obj_Text_Calcul_Duree) <> "" Then erreur = True
+
         Return erreur
     End Function
 
@@ -215,7 +219,7 @@ Public Class FormCloud_ModifierExamen
             End If
 
             ' A zero or negative range flags all three controls. These errors stay shown until
-            ' Obj_Erreur.Clear runs when saving.
+            ' Obj_Erreur.Clear runs when saving, and Verification marks them again.
             If t.TotalMinutes <= 0 Then
                 Me.Obj_Erreur.SetError(Me.Obj_Liste_Heure_Debut, ERR_Plage_Incorrecte)
                 Me.Obj_Erreur.SetError(Me.Obj_Liste_Heure_Fin, ERR_Plage_Incorrecte)

@@ -381,6 +381,9 @@ Public Class CloudWindowTests
                                                                                                 d.Obj_Bt_Enregistrer.PerformClick() ' an empty title is marked and nothing is sent
                                                                                                 Assert.Equal({"Vous devez entrer un titre à votre examen.", avant}, {d.Obj_Erreur.GetError(d.Obj_Zt_Titre_Examen), Ligne("examens", "id", CStr(x)).ToString})
                                                                                                 d.Obj_Zt_Titre_Examen.Focus() : d.Obj_Zt_Titre_Examen.Text = "X6 Examen final"
+                                                                                                d.Obj_Liste_Date_Fin.Focus() : d.Obj_Liste_Date_Fin.Value = New Date(2024, 4, 30) ' an end before the start is marked and nothing is sent
+                                                                                                d.Obj_Bt_Enregistrer.PerformClick()
+                                                                                                Assert.Equal({"Il y a une erreur dans les horaires.", avant}, {d.Obj_Erreur.GetError(d.Obj_Text_Calcul_Duree), Ligne("examens", "id", CStr(x)).ToString})
                                                                                                 d.Obj_Coche_Duree.Focus() : d.Obj_Coche_Duree.Checked = True ' its 60 minutes alone
                                                                                                 d.Obj_Liste_Date_Fin.Focus() : d.Obj_Liste_Date_Fin.Value = New Date(2024, 5, 20)
                                                                                                 d.Obj_Liste_Heure_Fin.Focus() : d.Obj_Liste_Heure_Fin.SelectedItem = "12:30"
