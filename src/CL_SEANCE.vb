@@ -280,6 +280,7 @@ Public Class CL_SEANCE
             CL_INI.ENREGISTRER()
 
         Catch ex As Exception
+            MsgBox(CL_LANGUAGE.MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             CL_Outils.LOGS_ADD("Erreur : " & ex.Message, "")
         End Try
 

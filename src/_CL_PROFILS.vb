@@ -152,8 +152,7 @@ Public Class _CL_PROFILS
     ''' <param name="_msgbox"></param>
     ''' <remarks></remarks>
     Public Sub _Enregistrer_Fichier(ByVal _Fichier As String, ByVal _msgbox As Boolean)
-        ' Any failure is only logged. The caller is not told, no message is shown, and the INI
-        ' file is not saved.
+        ' A failure is shown and logged, as for a group, and the INI file is not saved.
         Try
             ' File.Create creates the file or truncates an existing one.
             Using fs As FileStream = File.Create(_Fichier)
@@ -174,6 +173,7 @@ Public Class _CL_PROFILS
             CL_INI.ENREGISTRER()
             '
         Catch ex As Exception
+            MsgBox(MSG(22074) & ex.Message, MsgBoxStyle.Critical, CL_Variables.Evvanex)
             LOGS_ADD("Erreur : " + ex.Message, "")
         End Try
 

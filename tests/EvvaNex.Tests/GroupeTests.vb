@@ -157,6 +157,8 @@ Public Class GroupeTests
             Assert.Contains("<OPTION_" & Split(v, "=")(0) & ">" & Split(v, "=")(1) & "</", x)
         Next
         Assert.Equal(x, File.ReadAllText(m)) : Assert.Equal(x, File.ReadAllText(p & ".old"))
+        ' A profile that cannot be written (a folder stands at its name) says so.
+        Assert.Single(Programme.Avec_Dialogues(Sub() CL_SEANCE.PROFILS._Enregistrer_Fichier(Dossier, True)), Function(b) b.StartsWith(CL_Variables.Evvanex & " |"))
 
         ' Profil › charger, puis le profil par défaut (définir, appliquer).
         CL_SEANCE.PROFILS._PROFIL = New _CL_PROFIL()

@@ -98,6 +98,9 @@ Public Class SeanceTests
         Assert.Contains(CL_LANGUAGE.MSG(8306), Programme.Avec_Dialogues(Sub() M.SEANCE.Charger_Fichier()).Single)
         Assert.Equal("", CL_Variables.Seance_NomFichier)
         Assert.Equal(D & "test.groupe.xml", CL_Variables.Groupe_NomFichier)
+        ' A séance that cannot be written (a folder stands at its name) says so.
+        Directory.CreateDirectory(D & "dossier.seance.xml")
+        Assert.Single(Programme.Avec_Dialogues(Sub() M.SEANCE.Enregistrer_Fichier(D & "dossier.seance.xml")), Function(b) b.StartsWith(CL_Variables.Evvanex & " |"))
     End Sub
 
     <Fact>
