@@ -35,10 +35,20 @@ Public Class _CL_RAPPORT
 
     ''' <summary>
     ''' Computes all statistics, then writes the combined report and/or the separate pages depending
-    ''' on the profile options. An empty _fichier makes the combined report ask for a path.
+    ''' on the profile options. An empty _fichier makes it ask for a path first.
     ''' </summary>
     Public Sub _Generer(Optional ByVal _fichier As String = "",
                         Optional _ouvrir As Boolean = False) 'Génération rapport autmatique
+
+        ' With no file name the user is asked for one first, so that the combined report, its file
+        ' list and the separate pages all use it. Cancelling leaves before anything is computed.
+        If _fichier = "" Then
+            Using _File As New SaveFileDialog With {.Title = MSG(4005), .Filter = MSG(4006) & "|*.html", .InitialDirectory = CL_Variables.Rapport_Chemin}
+                If _File.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+                ' Folder and name joined by "\", the form that the separate pages and the file list split.
+                _fichier = IO.Path.GetDirectoryName(Trim(_File.FileName)) & "\" & IO.Path.GetFileName(Trim(_File.FileName))
+            End Using
+        End If
 
         _Activer_Form_Patienter()
 
@@ -155,9 +165,7 @@ Public Class _CL_RAPPORT
         Try
             Dim Affich_Note_Questionnaire As Boolean = PROFILS._PROFIL.OPTION_Note_Questionnaire
             ' The report name without ".html" becomes a folder next to it. For example,
-            ' "C:\R\s.html" gives the folder "C:\R\s" and the session name "s". An empty _fichier
-            ' gives an empty folder path, so CreateDirectory throws and only the error message
-            ' appears.
+            ' "C:\R\s.html" gives the folder "C:\R\s" and the session name "s".
             Dim _CheminDossierRapport As String = Replace(_fichier, ".html", "")
             Dim _NomFichierSeance As String = Split(Split(_fichier, "\").Last, ".html").First
             If Not IO.Directory.Exists(_CheminDossierRapport) Then

@@ -259,6 +259,11 @@ Public Class GroupeTests
                                                                                     Return False
                                                                                 End Function)
         Assert.All(vus, Sub(m) Assert.Contains(h, m))
+        ' Without a name the path is asked first: the report, its list of files and the separate pages all take it.
+        Dim e As String = Path.Combine(Dossier, "Rapports", "Export.html")
+        Programme.Avec_Dialogues(Sub() Programme.MOTEUR.RAPPORT._Generer("", False), Function(b) TypeOf b Is FormAttente OrElse Fichier(e)(b))
+        Assert.Contains("<td>Export.html</td></tr>", File.ReadAllText(e))
+        Assert.True(File.Exists(Path.Combine(Dossier, "Rapports", "Export", "Export_QUESTIONNAIRE.html")))
     End Sub
 
     ' Sans notes, pas de volet du groupe : six onglets pour six volets, les réponses par participant en 5, par question en 6.
