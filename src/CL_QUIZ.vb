@@ -49,6 +49,7 @@ Public Class CL_QUIZ
                 .Reponses(i) = Reponses(i).Clone
             Next
             .BonneReponse = BonneReponse
+            .CorrectionSource = CorrectionSource.Clone()
 
             ' This shares the same array with the copy. Melanger_Reponses assigns a new array
             ' before swapping, so shuffling one question leaves the other's order unchanged.

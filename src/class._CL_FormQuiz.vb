@@ -480,9 +480,13 @@ Public Class _CL_FormQuiz
     End Sub
 
     Public Sub Mémoriser_Quizs_Originales()
-        ' The snapshot is a new list, so later Add, Remove, Insert or swaps on Liste_Questions do
-        ' not change it.
-        _liste_Si_Annulation = New List(Of CL_QUIZ)(CL_Questionnaire.Liste_Questions)
+        ' The snapshot is a new list of copies that keep their Tag, so later edits of a question, or
+        ' Add, Remove, Insert or swaps on Liste_Questions, do not change it.
+        _liste_Si_Annulation = CL_Questionnaire.Liste_Questions.ConvertAll(Function(_q)
+                                                                               Dim _copie As CL_QUIZ = _q.Clone()
+                                                                               _copie.Tag = _q.Tag
+                                                                               Return _copie
+                                                                           End Function)
         With MOTEUR.SEANCE.QUESTIONNAIRE
             ' Slots 0 to 5 hold title, author, theme, level, mobile-only flag and media.
             ' Restaurer_Quizs_Originales reads them back by the same index, so both must change
@@ -509,6 +513,8 @@ Public Class _CL_FormQuiz
             ' object that was in place.
             .Media = New CL_MEDIA(Autres(5))
         End With
+        ' The restored questions are now edited in place: a new snapshot keeps the originals.
+        Mémoriser_Quizs_Originales()
     End Sub
 
     Public Function Retourne_Groupe(_description As String) As ListViewGroup

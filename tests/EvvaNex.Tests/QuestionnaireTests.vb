@@ -269,6 +269,7 @@ Public Class QuestionnaireTests
             Sub(fq)
                 Programme.Avec_Dialogues(Sub() fq.MENU_FICHIER_ENREGISTRER_SOUS.PerformClick(), Fichier(Dossier & "copie\geo"))
                 Assert.True(File.Exists(copie)) : Assert.True(File.Exists(Dossier & "copie\fond.png"))
+                Selectionner(fq, 0) : Saisir(fq.Obj_Zt_Question_Titre, "Autre")
                 fq.ICONE_Ajouter.PerformClick()
                 Programme.Avec_Dialogues(Sub() fq.MENU_FICHIER_ANNULER.PerformClick())
                 Assert.Equal(avant, Empreinte())
