@@ -781,7 +781,8 @@ Public Class CL_MOTEUR2D
                 ' Changement de colonne
                 If I > 20 Then
                     ' After 21 rows, the next entry starts a new column at x = 620 with its own
-                    ' header.
+                    ' header; once that column is full too, the table ends.
+                    If _posX >= 620 Then Exit For
                     yT = _yOrigine
                     _posX = 620
                     _Newline = False

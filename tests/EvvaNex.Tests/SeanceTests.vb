@@ -155,6 +155,23 @@ Public Class SeanceTests
     End Sub
 
     ' The master remote's keys are posted by the reader thread and run by the main window's timer.
+    ' The score table of the statistics page holds two columns of 21 active participants; the others are left out,
+    ' not drawn over the second column.
+    <Fact>
+    Public Sub Tableau_Des_Scores_Deux_Colonnes_Au_Plus()
+        M.SEANCE.NAVIGATION.ACTION_Abandonner()
+        CL_SEANCE.PROFILS._PROFIL = New _CL_PROFIL(M) With {.OPTION_Resultats_Triés_Par_Numéro = True}
+        Dim Dessin = Function(n As Integer) As String
+                         CL_Groupe.Liste_Participants = Enumerable.Range(1, n).Select(Function(i) New _CL_PARTICIPANT(i, "Eleve" & i, "", 0, "", False) With {.Actif = True}).ToList()
+                         M.MOTEUR2D.GR.Clear(Color.Black) : M.MOTEUR2D._Dessiner_Tableau_Participant(190)
+                         Using s As New MemoryStream
+                             M.MOTEUR2D.BMP.Save(s, Imaging.ImageFormat.Png)
+                             Return Convert.ToBase64String(s.ToArray())
+                         End Using
+                     End Function
+        Assert.Equal(Dessin(42), Dessin(50))
+    End Sub
+
     <Fact>
     Public Sub Telecommande_Maitre_Demarre_Navigue_Et_Met_En_Pause()
         Charger()
