@@ -482,18 +482,8 @@ Public Class _CL_RAPPORT
             ' An empty subtitle falls back to the standard message.
             If _sous_titre = "" Then _sous_titre = "<small>" & MSG(4004) & "</small>"
 
-            Dim _File As New SaveFileDialog
-            ' With no file name, the user is asked for one. Cancelling leaves the method before
-            ' anything is written or opened.
-            If _fichierHTML = "" Then
-                _File.Title = MSG(4005)
-                _File.Filter = MSG(4006) & "|*.html"
-                _File.InitialDirectory = CL_Variables.Rapport_Chemin
-                If _File.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
-                _fichier_html_final = Trim(_File.FileName)
-            Else
-                _fichier_html_final = Trim(_fichierHTML)
-            End If
+            ' Every caller names the file; _Generer asks the user for one before this.
+            _fichier_html_final = Trim(_fichierHTML)
 
 
             ' Any existing file is overwritten, and the output is written as UTF-8.
